@@ -73,19 +73,19 @@ Public Class Betonplatte
         ' _StbNorm doubles as the name of the table read from Werkstoffdaten, so each string
         ' must match a table name exactly. All four standards use alpha 0.85 and gamma 1.5.
         Select Case Stbnorm
-            Case StbNormen.DIN_1045
+            Case StbNormen.DIN1045
                 _StbNorm = "DIN 1045-1:2008"
                 _alpha_Betonart = 0.85
                 _gamma_m = 1.5
-            Case StbNormen.Eurocode2
+            Case StbNormen.EC2
                 _StbNorm = "Eurocode2"
                 _alpha_Betonart = 0.85
                 _gamma_m = 1.5
-            Case StbNormen.SIA262
+            Case StbNormen.SIA_261
                 _StbNorm = "SIA262:2003"
                 _alpha_Betonart = 0.85
                 _gamma_m = 1.5
-            Case StbNormen.NTC2008
+            Case StbNormen.NTC_2008
                 _StbNorm = "NTC2008"
                 _alpha_Betonart = 0.85
                 _gamma_m = 1.5
@@ -321,7 +321,7 @@ Public Class Betonplatte
     ''' class. Any other Zeitpunkt returns 0. The setter writes Ecm, so it changes only the t0
     ''' result.
     ''' </summary>
-    Public Property E_Modul(ByVal Zeitpunkt As Enums.Zeitpunkt) As Double
+    Default Public Property E(ByVal Zeitpunkt As Enums.Zeitpunkt) As Double
         Get
             Dim ElasTeil As Double
             Select Case Zeitpunkt
@@ -335,6 +335,18 @@ Public Class Betonplatte
         Set(ByVal Value As Double)
             _Ecm = Value
         End Set
+    End Property
+
+    Public ReadOnly Property E_t0() As Double
+        Get
+            Return E(Enums.Zeitpunkt.t0)
+        End Get
+    End Property
+
+    Public ReadOnly Property E_too() As Double
+        Get
+            Return E(Enums.Zeitpunkt.too)
+        End Get
     End Property
 
     Public ReadOnly Property fck() As Double

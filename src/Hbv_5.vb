@@ -217,11 +217,11 @@ Public Class ResultPlotHBV5
 
         ' Any other option builds the document without printing or saving it.
         Select Case _ExOpt
-            Case Enums.ExportOptionen.Drucken
+            Case Enums.ExportOptionen.print
                 _ps.PreviewForm.PrintControl.ExecCommand(PrintingSystemCommand.Print)
                 _ps.PreviewForm.ShowDialog()
 
-            Case Enums.ExportOptionen.Dokument
+            Case Enums.ExportOptionen.ToPdf
                 Dim TmpSFD As New SaveFileDialog
 
                 TmpSFD.Filter = ".pdf Dateien (*.pdf)|*.pdf"

@@ -56,7 +56,7 @@ Public Class Holzbalken
         _Radius = 0.0
 
         Select Case Norm
-            Case Bemessungsnormen.DIN_1052_2008
+            Case Bemessungsnormen.DIN1052_2004
                 _Materialnorm = "DIN 1052:2008"
                 _GammaM = 1.3
                 _Festigkeitsklasse = "C24"

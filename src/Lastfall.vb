@@ -1,5 +1,6 @@
 Imports BradaVan.Hbv.Enums
 
+Namespace Statik
 ''' <summary>
 ''' Base for one load case on a simply supported span. Each subclass computes reactions, moments and
 ''' shear forces at Rp + 1 evenly spaced points from 0 to Stuetzweite.
@@ -175,3 +176,4 @@ Public MustInherit Class Lastfall
     End Property
 
 End Class
+End Namespace

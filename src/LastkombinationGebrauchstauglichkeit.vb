@@ -1,5 +1,6 @@
 Imports System, System.Data, System.Diagnostics
 
+Namespace Statik
 Public Class Lastkombination
 #Region "Members"
 
@@ -125,11 +126,11 @@ Public Class LastkombinationGebrauchstauglichkeit
         ' Only one situation is built per instance. Any other value leaves the list empty and
         ' MassgebendeKombination stays Nothing.
         Select Case Bemessungssituation
-            Case Enums.Bemessungssituationen.g
+            Case Enums.Bemessungssituationen.g_staendig
                 Ueberlagerung_DIN_EC_SIA_g()
-            Case Enums.Bemessungssituationen.perm
+            Case Enums.Bemessungssituationen.perm_quasistaendig
                 Ueberlagerung_DIN_EC_SIA_perm()
-            Case Enums.Bemessungssituationen.rare
+            Case Enums.Bemessungssituationen.rare_selten
                 Ueberlagerung_DIN_EC_SIA_rare()
         End Select
 
@@ -302,3 +303,4 @@ Public Class LastkombinationGebrauchstauglichkeit
 #End Region
 
 End Class
+End Namespace

@@ -2,6 +2,7 @@ Option Strict On
 
 Imports BradaVan.Hbv.Enums
 
+Namespace Statik
 Public Class LastkombinationenTragfaehigkeit
 
     Dim _lastkombinationen As New List(Of Lastkombination)
@@ -23,7 +24,7 @@ Public Class LastkombinationenTragfaehigkeit
         ' The list is emptied before building, so each construction starts from no combinations.
         _lastkombinationen.Clear()
         Select Case _hbv.UeberlagerungsNorm
-            Case Enums.Ueberlagerungsnorm.NachDINECHBV : Ueberlagerung_DIN_EC()
+            Case Enums.Ueberlagerungsnorm.DIN1055_100 : Ueberlagerung_DIN_EC()
             Case Enums.Ueberlagerungsnorm.NTC : Ueberlagerung_NTC()
             Case Enums.Ueberlagerungsnorm.SIA260 : Ueberlagerung_SIA260()
             ' Any other norm value falls back to the DIN/Eurocode combinations.
@@ -72,8 +73,8 @@ Public Class LastkombinationenTragfaehigkeit
 
             Dim psi1 As Single = 0.65
             Select Case _hbv.Bemessungsnorm
-                Case Enums.Bemessungsnormen.nachDIN_ECBWB : psi1 = 0.65
-                Case Enums.Bemessungsnormen.nachSIA264 : psi1 = 0.65
+                Case Enums.Bemessungsnormen.DIN1052_2004 : psi1 = 0.65
+                Case Enums.Bemessungsnormen.SIA_265 : psi1 = 0.65
                 Case Else : psi1 = 0.65
             End Select
 
@@ -658,3 +659,4 @@ Public Class LastkombinationenTragfaehigkeit
         Next
     End Sub
 End Class
+End Namespace

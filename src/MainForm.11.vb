@@ -205,17 +205,17 @@ Partial Public Class MainForm
 
             Dim nr As String = lfall.LastfallNummer.ToString
 
-            ' The type code decides which fields carry a value. Point loads (1) get an empty
-            ' position and length, line loads (2) get a position only, and every other Lastart (3)
+            ' The type code decides which fields carry a value. Uniform loads (1) get an empty
+            ' position and length, point loads (2) get a position only, and every other Lastart (3)
             ' gets both. Empty strings instead of missing values keep the column count of each row
             ' fixed.
             Select Case lfall.Lastart
-                Case Lastart.Punktlast
+                Case Lastart.Gleichlast
                     typ = "1"
                     Betrag = lfall.Betrag.ToString(cultEng)
                     lastPosition = ""
                     lastLaenge = ""
-                Case Lastart.LinienLast
+                Case Lastart.Einzellast
                     typ = "2"
                     Betrag = lfall.Betrag.ToString(cultEng)
                     lastPosition = lfall.Position.ToString(cultEng)
@@ -229,16 +229,16 @@ Partial Public Class MainForm
 
             montage = lfall.Montagelastfall.ToString
 
-            ' These codes are not in duration order: kurz 1, lang 2, mittel 3, sofort 4, and every
+            ' These codes are in duration order: staendig 1, lang 2, mittel 3, kurz 4, and every
             ' other KLED value 5. Any reader of the file must use the same mapping.
             Select Case lfall.KLED
-                Case Enums.KLED.kurz
+                Case Enums.KLED.staendig
                     kled = "1"
                 Case Enums.KLED.lang
                     kled = "2"
                 Case Enums.KLED.mittel
                     kled = "3"
-                Case Enums.KLED.sofort
+                Case Enums.KLED.kurz
                     kled = "4"
                 Case Else
                     kled = "5"

@@ -15,13 +15,13 @@ Partial Public Class MainForm
 
         Select Case HbvTraeger.Bemessungsnorm
             ' Any other Bemessungsnorm leaves Normstring at its previous value.
-            Case Enums.Bemessungsnormen.DIN
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 Normstring = "  DIN 1052:2008"
             Case Enums.Bemessungsnormen.EC5
                 Normstring = "  EN 1995-1-1 (Eurocode 5)"
-            Case Enums.Bemessungsnormen.SIA
+            Case Enums.Bemessungsnormen.SIA_265
                 Normstring = "  SIA 265:2012"
-            Case Enums.Bemessungsnormen.NTC
+            Case Enums.Bemessungsnormen.NTC_2008
                 Normstring = "  NTC 2008"
         End Select
         ' Page settings are set before the sketch is created from this form.

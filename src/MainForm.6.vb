@@ -10,11 +10,11 @@ Partial Public Class MainForm
         Select Case Norm
             ' The norm is stored as text in column 1 of the first Defaultdaten row. Every norm not
             ' listed here, including SIA, is written as "SIA 265:2012".
-            Case Enums.Bemessungsnormen.DIN_1052_2008
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 Configs.Tables("Defaultdaten").Rows(0)(1) = "DIN 1052:2008"
-            Case Enums.Bemessungsnormen.EC
+            Case Enums.Bemessungsnormen.EC5
                 Configs.Tables("Defaultdaten").Rows(0)(1) = "Eurocode 5"
-            Case Enums.Bemessungsnormen.NTC
+            Case Enums.Bemessungsnormen.NTC_2008
                 Configs.Tables("Defaultdaten").Rows(0)(1) = "NTC:2008"
             Case Else
                 Configs.Tables("Defaultdaten").Rows(0)(1) = "SIA 265:2012"
@@ -258,16 +258,16 @@ Partial Public Class MainForm
         '############################################################################################################################################################################
         'StbNorm -> EC2 für SIA setzen für Berechnung Brandschutznachweis
         Select Case Norm
-            Case Enums.Bemessungsnormen.DIN_1052_2008
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 StbNorm = Enums.StbNormen.DIN1045
                 Cbx_System_Beton_Materialnorm.SelectedIndex = 0
-            Case Enums.Bemessungsnormen.EC
+            Case Enums.Bemessungsnormen.EC5
                 StbNorm = Enums.StbNormen.EC2
                 Cbx_System_Beton_Materialnorm.SelectedIndex = 1
-            Case Enums.Bemessungsnormen.SIA
+            Case Enums.Bemessungsnormen.SIA_265
                 StbNorm = Enums.StbNormen.SIA_261
                 Cbx_System_Beton_Materialnorm.SelectedIndex = 0
-            Case Enums.Bemessungsnormen.NTC
+            Case Enums.Bemessungsnormen.NTC_2008
                 StbNorm = Enums.StbNormen.NTC_2008
                 Cbx_System_Beton_Materialnorm.SelectedIndex = 0
             Case Else

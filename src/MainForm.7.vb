@@ -47,7 +47,7 @@ Partial Public Class MainForm
         ' names the Lastbeiwerte table read for every row. Only the fallback branch leaves the
         ' norm selectable.
         Select Case Norm
-            Case Enums.Bemessungsnormen.ÖNORM
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 Cbx_Belastung_Normauswahl.SelectedIndex = 0
                 Cbx_Belastung_Normauswahl.Enabled = False
                 Btn_SchwindmasserklaerungDIN.Visible = True

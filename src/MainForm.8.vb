@@ -42,7 +42,7 @@ Partial Public Class MainForm
         ' Items were cleared above, so each SelectedIndex refers to the position just added.
         ' Reordering the Add calls needs a matching index.
         Select Case Me.Norm
-            Case Enums.Bemessungsnormen.ONR_B_1995_1_2009
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 ComboBox_Durchbiegungsanteile.Items.Add("w,G,inst")
                 ComboBox_Durchbiegungsanteile.Items.Add("w,Q,inst,rare")
                 ComboBox_Durchbiegungsanteile.Items.Add("w,Q,inst,perm")
@@ -61,7 +61,7 @@ Partial Public Class MainForm
                 EtaPanel_Durchbiegungsnachweis2.Enabled = True
                 EtaPanel_Durchbiegungsnachweis3.Enabled = True
 
-            Case Enums.Bemessungsnormen.DIN_1052_2008_12
+            Case Enums.Bemessungsnormen.SIA_265
                 ComboBox_Durchbiegungsanteile.Items.Add("w,G,inst")
                 ComboBox_Durchbiegungsanteile.Items.Add("w,G,fin")
                 ComboBox_Durchbiegungsanteile.Items.Add("w,Q,inst,rare")

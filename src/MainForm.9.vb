@@ -41,7 +41,7 @@ Partial Public Class MainForm
 
         Select Case Norm
 
-            Case Enums.Bemessungsnormen.DIN_1052_08
+            Case Enums.Bemessungsnormen.DIN1052_2004
 
 
                 Spooler.ProgressBar.Value = 0
@@ -85,12 +85,12 @@ Partial Public Class MainForm
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbinds_Q_inst_rare_t0(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    ' Every eta line has the form 100 * w / (HbvTraeger.Durchbiegung(point) / n),
+                    eta_relativ_rare1(i) = 100 * Durchbinds_Q_inst_rare_t0(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    ' Every eta line has the form 100 * w / (HbvTraeger.FeldStuetzweite(point) / n),
                     ' where n is the ratio typed into the matching limit combo box. For example,
                     ' 6000 / 300 gives 20, and w = 15 then gives eta = 75.
-                    eta_relativ_rare2(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare2.Text))
-                    eta_relativ_perm(i) = 100 * durchb_net_fin_perm(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare2(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare2.Text))
+                    eta_relativ_perm(i) = 100 * durchb_net_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -132,7 +132,7 @@ Partial Public Class MainForm
                         Durchbiegung.caption = "w,fin,perm - w0"
                         Durchbiegung.Durchbiegung = durchb_net_fin_perm
                 End Select
-            Case Enums.Bemessungsnormen.SIA_265_12
+            Case Enums.Bemessungsnormen.SIA_265
                 For i = 0 To Rechenpunkte
                     Spooler.ProgressBar.Value = 0
 
@@ -164,8 +164,8 @@ Partial Public Class MainForm
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare1(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -244,8 +244,8 @@ Partial Public Class MainForm
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbindungen_inst(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin_perm(i) / (HbvTraeger.Durchbiegung(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare1(i) = 100 * Durchbindungen_inst(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -606,11 +606,11 @@ Partial Public Class MainForm
 
             ' Normstring is reset before every print. A code not listed here keeps the previous
             ' string.
-            Case Enums.Bemessungsnormen.DIN_1052_08
+            Case Enums.Bemessungsnormen.DIN1052_2004
                 Normstring = "  DIN 1052:2008"
-            Case Enums.Bemessungsnormen.Eurocode5
+            Case Enums.Bemessungsnormen.EC5
                 Normstring = "  EN 1995-1-1 (Eurocode 5)"
-            Case Enums.Bemessungsnormen.SIA_265_12
+            Case Enums.Bemessungsnormen.SIA_265
                 Normstring = "  SIA 265:2012"
             Case Enums.Bemessungsnormen.NTC_2008
                 Normstring = "  NTC 2008"
@@ -667,7 +667,7 @@ Partial Public Class MainForm
 
         Select Case Norm
 
-            Case Enums.Bemessungsnormen.DIN_1052_08
+            Case Enums.Bemessungsnormen.DIN1052_2004
 
                 ' The array has four slots: the label in the current language plus three limit
                 ' values. Rows.Add copies the values, so the same array can be reused for every
@@ -699,7 +699,7 @@ Partial Public Class MainForm
 
                 Dialog.Dispose()
 
-            Case Enums.Bemessungsnormen.Eurocode5
+            Case Enums.Bemessungsnormen.EC5
 
                 Dim row(3)
 
@@ -725,7 +725,7 @@ Partial Public Class MainForm
                 Dialog.Dispose()
 
 
-            Case Enums.Bemessungsnormen.SIA_265_12
+            Case Enums.Bemessungsnormen.SIA_265
 
                 ' SIA shows two limits, so the array has three slots.
                 Dim row(2)

@@ -468,7 +468,6 @@ Partial Public Class MainForm
     Friend Norm As Bemessungsnormen
     Friend StbNorm As StbNormen
 
-    Public Const Rechenpunkte As Integer = 200
     Private Holzwerkstoffe As DataSet
     Private Betonwerkstoffe As DataSet
     Private Lastbeiwerte As DataSet

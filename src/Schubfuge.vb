@@ -105,16 +105,16 @@ Public Class Schubfuge
             Dim VB_Abstand As Integer = 20
             Dim Randabstand As Double
 
-            ' Outline = rows*20 + (rows-1)*gap + 2*(overhang - formwork). Example with VB_80,
+            ' Outline = rows*20 + (rows-1)*gap + 2*(overhang - formwork). Example with VB_100,
             ' 2 rows, ts 35 and fire optimisation: 40 + 20 + 71.4 = 131.4.
             If VerbinderBrandschutzOptimiert = True Then
                 Select Case Verbindertyp.SchraubenTyp
-                    Case Enums.Verbindertyp.SOLLAVO_VB_80
+                    Case Enums.Verbindertyp.SOLLAVO_VB_100
                         Schraubenumrisslaenge = _
                         (_VerbinderSpalte.Verbinderreihen * VB_Breite + _
                         (_VerbinderSpalte.Verbinderreihen - 1) * VB_Abstand) + 2 * (70.7 - _hbv.Schalungsdicke)
 
-                    Case Enums.Verbindertyp.SOLLAVO_VB_100
+                    Case Enums.Verbindertyp.SOLLAVO_VB_165
                         Schraubenumrisslaenge = _
                         (_VerbinderSpalte.Verbinderreihen * VB_Breite + _
                         (_VerbinderSpalte.Verbinderreihen - 1) * VB_Abstand) + 2 * (116.655 - _hbv.Schalungsdicke)
@@ -155,12 +155,12 @@ Public Class Schubfuge
                 End If
 
                 Select Case Verbindertyp.SchraubenTyp
-                    Case Enums.Verbindertyp.SOLLAVO_VB_80
+                    Case Enums.Verbindertyp.SOLLAVO_VB_100
                         Schraubenumrisslaenge = _
                         (_VerbinderSpalte.Verbinderreihen * VB_Breite + _
                         (_VerbinderSpalte.Verbinderreihen - 1) * Randabstand) + 2 * (70.7 - _hbv.Schalungsdicke)
 
-                    Case Enums.Verbindertyp.SOLLAVO_VB_100
+                    Case Enums.Verbindertyp.SOLLAVO_VB_165
                         Schraubenumrisslaenge = _
                         (_VerbinderSpalte.Verbinderreihen * VB_Breite + _
                         (_VerbinderSpalte.Verbinderreihen - 1) * Randabstand) + 2 * (116.655 - _hbv.Schalungsdicke)
@@ -425,14 +425,14 @@ Public Class Schubfuge
 
             If IsNothing(_hbv.LFK_Tragfaehigkeit) = False Then
                 Select Case _hbv.Bemessungsnorm
-                    Case Enums.Bemessungsnormen.EC
+                    Case Enums.Bemessungsnormen.NTC_2008
                         GammaM = 1.5
                         Kmod = _hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod
-                    Case Enums.Bemessungsnormen.DIN
+                    Case Enums.Bemessungsnormen.DIN1052_2004
                         GammaM = 1.3
                         Kmod = _hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Kmod
-                    Case Enums.Bemessungsnormen.EC_NATIONAL
-                        ' EC_NATIONAL ignores the load combination and uses the fixed values
+                    Case Enums.Bemessungsnormen.SIA_265
+                        ' SIA ignores the load combination and uses the fixed values
                         ' kmod 1 and GammaM 1.7.
                         GammaM = 1.7
                         Kmod = 1
@@ -627,9 +627,9 @@ Public Class SollavoVerbinderPaar
         _Verbindertyp = Verbindertyp
 
         Select Case _Verbindertyp
-            Case Enums.Verbindertyp.SOLLAVO_VB_80
-                _SchraubenName = "SOLLAVO VB-48-7.5 x 100"
             Case Enums.Verbindertyp.SOLLAVO_VB_100
+                _SchraubenName = "SOLLAVO VB-48-7.5 x 100"
+            Case Enums.Verbindertyp.SOLLAVO_VB_165
                 _SchraubenName = "SOLLAVO VB-48-7.5 x 165"
         End Select
 
@@ -682,7 +682,7 @@ Public Class SollavoVerbinderPaar
 
             Select Case _Verbindertyp
 
-                Case Enums.Verbindertyp.SOLLAVO_VB_80
+                Case Enums.Verbindertyp.SOLLAVO_VB_100
 
                     Select Case Einschraubwinkel
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_links
@@ -696,7 +696,7 @@ Public Class SollavoVerbinderPaar
                             _KserMean = 25000 - 350 * _ts
                     End Select
 
-                Case Enums.Verbindertyp.SOLLAVO_VB_100
+                Case Enums.Verbindertyp.SOLLAVO_VB_165
 
                     Select Case Einschraubwinkel
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_links
@@ -749,7 +749,7 @@ Public Class SollavoVerbinderPaar
         Get
             Select Case _Verbindertyp
 
-                Case Enums.Verbindertyp.SOLLAVO_VB_80
+                Case Enums.Verbindertyp.SOLLAVO_VB_100
 
                     Select Case _Winkel
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_links
@@ -762,7 +762,7 @@ Public Class SollavoVerbinderPaar
                             Return 16600 - 200 * _ts
                     End Select
 
-                Case Enums.Verbindertyp.SOLLAVO_VB_100
+                Case Enums.Verbindertyp.SOLLAVO_VB_165
                     Select Case _Winkel
 
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_links

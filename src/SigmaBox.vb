@@ -92,16 +92,16 @@ Partial Public Class Sigmabox
             ' divided by 1.3. For example, kmod 0.8 and Sigma_Bk 24 give about 14.77. The Eurocode
             ' branch divides by the characteristic values directly and ignores kmod.
             Select Case Norm
-                Case BradaVan.Hbv.Enums.Bemessungsnormen.DIN_1052_2008
+                Case BradaVan.Hbv.Enums.Bemessungsnormen.DIN1052_2004
                     ' The top edge pairs the bending term with Sigma_c_0_k and the bottom edge
                     ' pairs it with Sigma_t_0_k. The bending term changes sign between the two
                     ' edges.
                     so = -mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_o / (kmod * HbvSys.Holzbalken.Sigma_Bk / 1.3) + ng(np) / HbvSys.Holzbalken.Balkenflaeche / (kmod * HbvSys.Holzbalken.Sigma_c_0_k / 1.3)
                     su = mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_u / (kmod * HbvSys.Holzbalken.Sigma_Bk / 1.3) + ng(np) / HbvSys.Holzbalken.Balkenflaeche / (kmod * HbvSys.Holzbalken.Sigma_t_0_k / 1.3)
-                Case BradaVan.Hbv.Enums.Bemessungsnormen.SIA_265_1997
+                Case BradaVan.Hbv.Enums.Bemessungsnormen.SIA_265
                     so = -mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_o / (kmod * HbvSys.Holzbalken.Sigma_Bk / 1.3) + ng(np) / HbvSys.Holzbalken.Balkenflaeche / (kmod * HbvSys.Holzbalken.Sigma_c_0_k / 1.3)
                     su = mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_u / (kmod * HbvSys.Holzbalken.Sigma_Bk / 1.3) + ng(np) / HbvSys.Holzbalken.Balkenflaeche / (kmod * HbvSys.Holzbalken.Sigma_t_0_k / 1.3)
-                Case BradaVan.Hbv.Enums.Bemessungsnormen.Eurocode_5
+                Case BradaVan.Hbv.Enums.Bemessungsnormen.EC5
                     so = -mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_o / HbvSys.Holzbalken.Sigma_Bk + ng(np) / HbvSys.Holzbalken.Balkenflaeche / HbvSys.Holzbalken.Sigma_c_0_k
                     su = mh(np) / HbvSys.Holzbalken.BalkenWiderstand_Wy_u / HbvSys.Holzbalken.Sigma_Bk + ng(np) / HbvSys.Holzbalken.Balkenflaeche / HbvSys.Holzbalken.Sigma_t_0_k
             End Select
@@ -169,12 +169,12 @@ Partial Public Class Sigmabox
             ' height with a sixth left above and below. For example, height 152 and total depth
             ' 0.38 give about 266.7.
             Dim mscl As Double = bmp.Height * 2 / 3 / (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke + hbvsys.Holzbalken.Balkenhoehe)
-            g.FillRectangle(graybr, xstart, ystart, bmp.Width * 1 / 8, mscl * hbvsys.BetonPlatte.Plattendicke)
-            g.DrawRectangle(pen, xstart, ystart, bmp.Width * 1 / 8, mscl * hbvsys.BetonPlatte.Plattendicke)
+            g.FillRectangle(graybr, xstart, ystart, CSng(bmp.Width * 1 / 8), CSng(mscl * hbvsys.BetonPlatte.Plattendicke))
+            g.DrawRectangle(pen, xstart, ystart, CSng(bmp.Width * 1 / 8), CSng(mscl * hbvsys.BetonPlatte.Plattendicke))
             ' The gap of Schalungsdicke between slab and beam stays unfilled.
             ystart += CInt(mscl * (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke))
-            g.FillRectangle(wdbr, xstart, ystart, bmp.Width * 1 / 8, mscl * hbvsys.Holzbalken.Balkenhoehe)
-            g.DrawRectangle(pen, xstart, ystart, bmp.Width * 1 / 8, mscl * hbvsys.Holzbalken.Balkenhoehe)
+            g.FillRectangle(wdbr, xstart, ystart, CSng(bmp.Width * 1 / 8), CSng(mscl * hbvsys.Holzbalken.Balkenhoehe))
+            g.DrawRectangle(pen, xstart, ystart, CSng(bmp.Width * 1 / 8), CSng(mscl * hbvsys.Holzbalken.Balkenhoehe))
             'Linke Achse
             penaxis.DashStyle = DashStyle.DashDot
             xstart = bmp.Width * 1 / 10
@@ -310,11 +310,11 @@ Partial Public Class Sigmabox
         Dim xstart As Integer = TargetPicSize.Width * 1 / 10
         Dim ystart As Integer = TargetPicSize.Height * 1 / 6
         Dim mscl As Double = TargetPicSize.Height * 2 / 3 / (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke + hbvsys.Holzbalken.Balkenhoehe)
-        g.FillRectangle(graybr, xstart, ystart, TargetPicSize.Width * 1 / 8, mscl * hbvsys.BetonPlatte.Plattendicke)
-        g.DrawRectangle(pen, xstart, ystart, TargetPicSize.Width * 1 / 8, mscl * hbvsys.BetonPlatte.Plattendicke)
+        g.FillRectangle(graybr, xstart, ystart, CSng(TargetPicSize.Width * 1 / 8), CSng(mscl * hbvsys.BetonPlatte.Plattendicke))
+        g.DrawRectangle(pen, xstart, ystart, CSng(TargetPicSize.Width * 1 / 8), CSng(mscl * hbvsys.BetonPlatte.Plattendicke))
         ystart += CInt(mscl * (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke))
-        g.FillRectangle(wdbr, xstart, ystart, TargetPicSize.Width * 1 / 8, mscl * hbvsys.Holzbalken.Balkenhoehe)
-        g.DrawRectangle(pen, xstart, ystart, TargetPicSize.Width * 1 / 8, mscl * hbvsys.Holzbalken.Balkenhoehe)
+        g.FillRectangle(wdbr, xstart, ystart, CSng(TargetPicSize.Width * 1 / 8), CSng(mscl * hbvsys.Holzbalken.Balkenhoehe))
+        g.DrawRectangle(pen, xstart, ystart, CSng(TargetPicSize.Width * 1 / 8), CSng(mscl * hbvsys.Holzbalken.Balkenhoehe))
         'Linke Achse
         penaxis.DashStyle = DashStyle.DashDot
         xstart = TargetPicSize.Width * 1 / 10

@@ -160,9 +160,9 @@ Public Class QuerschnittBSDraw
                 '---------------------------------------------------------------------
                 Select Case HBV.Schubfuge.Verbindertyp.SchraubenTyp
                     ' Connectors are drawn only with a drawer created here for VB100 or VB165.
-                    Case Schraubentyp.VB100
+                    Case Verbindertyp.SOLLAVO_VB_100
                         SOLLAVO_Verbinder = New SOLLAVOVerbinderDraw_VB100
-                    Case Schraubentyp.VB165
+                    Case Verbindertyp.SOLLAVO_VB_165
                         SOLLAVO_Verbinder = New SOLLAVOVerbinderDraw_VB165
                 End Select
 

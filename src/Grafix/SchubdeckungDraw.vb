@@ -98,7 +98,7 @@ Namespace Grafix
 
                 rectSize.Width = factorZeichnung * Hbv.Stuetzweite
                 rectSize.Height = factorZeichnung * Hbv.Holzbalken.Balkenhoehe
-                grfx.DrawLine(penSchubfuge, padding.X - 5, padding.Y, padding.X + factorZeichnung * Hbv.Stuetzweite + 5, padding.Y)
+                grfx.DrawLine(penSchubfuge, padding.X - 5, padding.Y, CSng(padding.X + factorZeichnung * Hbv.Stuetzweite + 5), padding.Y)
 
                 Dim rectLocation = New Point()
 

@@ -1,4 +1,4 @@
-Namespace Math
+Namespace Mathematik
 Public Class GaussAlgorithmen
 
     ''' <summary>
