@@ -28,7 +28,12 @@ Namespace DevExpress.XtraPrinting
             PrintControl = New PrintControl(PS)
             Text = "Preview"
             Size = New Size(900, 1000)
-            Dim View As New PrintPreviewControl With {.Dock = DockStyle.Fill, .Document = PS.Document(), .Zoom = 0.5, .Columns = 2}
+            ' The pages as pictures (Mono's PrintPreviewControl shows nothing without a printer).
+            Dim View As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
+            For I As Integer = 0 To PS.PageCount - 1
+                Dim Page As Bitmap = PS.RenderPage(I, 100)
+                View.Controls.Add(New PictureBox With {.Image = Page, .Size = Page.Size, .Margin = New Padding(10)})
+            Next
             Dim Bar As New ToolStrip
             Bar.Items.Add("Print", Nothing, Sub() PrintControl.ExecCommand(PrintingSystemCommand.Print))
             Bar.Items.Add("PDF", Nothing,
