@@ -1,13 +1,25 @@
 ''' <summary>
-''' Interim (issue A): the A3 construction sketch. Issue E builds it.
+''' The construction sketch: one A3 landscape sheet on the form's PlanPlot with the connector
+''' layout (plot_VB_Anordnung) under the title block of ResultPlotHBV5 (project, position,
+''' version, logos), the design code in the caption; then preview and print.
 ''' </summary>
 Public Class KonstruktionSkizze
 
+    Private _form As MainForm
+
     Public Sub New(ByVal Form As MainForm)
+        _form = Form
     End Sub
 
     Public Sub PrintToPaper()
-        Throw New NotImplementedException("issue E")
+        With _form
+            Dim Plot As New ResultPlotHBV5(.PlanPlot, .Firmenlogo, .SFSlogo, True, .RichTextBox_Seitenkopf, .Projekt, .Pos,
+                                           Enums.ExportOptionen.print, "", .Sprache.String_von, MainForm.Version)
+            If .plot_VB_Anordnung IsNot Nothing Then
+                Plot.Add(New PrintingImage(.plot_VB_Anordnung) With {.Hint = _form.Sprache.String_Konstruktionsskizze & _form.Normstring})
+            End If
+            Plot.Print()
+        End With
     End Sub
 
 End Class
