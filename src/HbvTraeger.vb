@@ -122,8 +122,8 @@ Public Class HbvTraeger
       BetonPlatte.effIy_t0(i) = BetonPlatte.EffPlattenbreite * Math.Pow(BetonPlatte.Plattendicke, 3) / 12
       BetonPlatte.effA_t0(i) = BetonPlatte.EffPlattenbreite * BetonPlatte.Plattendicke
 
-      BetonPlatte.effIy_t0(i) = BetonPlatte.EffPlattenbreite * Math.Pow(BetonPlatte.Plattendicke, 3) / 12
-      BetonPlatte.effA_t0(i) = BetonPlatte.EffPlattenbreite * BetonPlatte.Plattendicke
+      BetonPlatte.effIy_too(i) = BetonPlatte.EffPlattenbreite * Math.Pow(BetonPlatte.Plattendicke, 3) / 12
+      BetonPlatte.effA_too(i) = BetonPlatte.EffPlattenbreite * BetonPlatte.Plattendicke
     Next
   End Sub
 #Region "Properties"

@@ -497,7 +497,7 @@ Public Class LastkombinationenTragfaehigkeit
                 SuperPosition(1.5, Lastkombi_mitmaxlastfall, lf_nicht_staendig(0))
 
                 For i As Integer = 1 To lf_nicht_staendig.Count - 1
-                    SuperPosition(lf_nicht_staendig(i).psi0, Lastkombi_mitmaxlastfall, lf_nicht_staendig(i))
+                    SuperPosition(1.5 * lf_nicht_staendig(i).psi0, Lastkombi_mitmaxlastfall, lf_nicht_staendig(i))
                 Next
 
                 _lastkombinationen.Add(Lastkombi_mitmaxlastfall)

@@ -54,8 +54,8 @@ Partial Public Class MainForm
          HbvTraeger.BetonPlatte.effIy_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12
          HbvTraeger.BetonPlatte.effA_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke)
 
-         HbvTraeger.BetonPlatte.effIy_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12
-         HbvTraeger.BetonPlatte.effA_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke)
+         HbvTraeger.BetonPlatte.effIy_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12
+         HbvTraeger.BetonPlatte.effA_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke)
 
       Next
 
@@ -146,6 +146,11 @@ Partial Public Class MainForm
                Exit Sub
 
             End If
+
+            ' Zustand 2 (cracked) where Get_Steifigkeit took its cracked branch, i.e. the secant
+            ' stiffness is below the uncracked E·I.
+            HbvTraeger.BetonPlatte.Zustand(i) = If(Iy_t_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy _
+                                                   Or Iy_too_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy, 2, 1)
 
             'Delta Steifigkeit Plattenberechnung ÷ Steifigkeit ungerissen
             Delta_Iy_t(i) = Iy_t_ist(i) / Iy_t0(i)

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Interim (issue A): the MainForm Subs that MainForm calls and nothing defines. Issue B writes
-''' the start-up ones, issue C Validate_SystemTab, issue G the checks.
+''' the start-up ones, issue G the checks.
 ''' </summary>
 Partial Public Class MainForm
 
@@ -34,10 +34,6 @@ Partial Public Class MainForm
 
     Private Sub TrittschallschutzMatrixLaden()
         Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        Throw New NotImplementedException("issue C")
     End Sub
 
     Private Sub Brandschutznachweis()

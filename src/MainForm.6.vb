@@ -167,6 +167,7 @@ Partial Public Class MainForm
         HbvTraeger.Stuetzweite = CSng(Tbx_System_Stuetzweite.Text) * 1000
         HbvTraeger.Schalungsdicke = ParseDbl(Tbx_System_Schalungsdicke.Text)
         HbvTraeger.Schalungswichte = CDbl(Tbx_System_Schalungswichte.Text)
+        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
         ' Beam height must be in mm before the Kerto size factor below compares it with 300.
         HbvTraeger.Holzbalken.Balkenhoehe = ParseDbl(Tbx_System_Balkenhoehe.Text) * 10 'umrechnung cm -> mm
         HbvTraeger.Holzbalken.Balkenbreite = ParseDbl(Tbx_System_Balkenbreite.Text) * 10 'umrechnung cm -> mm

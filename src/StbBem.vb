@@ -52,6 +52,9 @@ Public Class StbBem
         Dim e As Double = MEd / NEd
         'Biegezug ist maßgebend
         If e < h / 2 - (h - d) Then
+            'kleine Ausmitte: Querschnitt ganz gezogen, der Stahl fließt, keine Betondruckkraft
+            es = 25.0
+            FFcd = 0
             Stahlspannung(es)
             As1 = (NEd + FFcd) / sigsd
         Else
@@ -107,7 +110,7 @@ Public Class StbBem
                 ec = esx
 
                 'Warnung wenn d > 3,5
-                If dMd / MRd * 100 > Tol Or ess1 < -3.51 Then
+                If dMd / MRd * 100 > Tol Or esx < -3.51 Then
                     blnQuerschnitt = True
                     Exit Sub
                 End If
