@@ -75,4 +75,24 @@ Public Class VerbundtraegerTests
         Assert.True(s.Moment_Beton < 0 AndAlso s.Moment_Holz < 0)
     End Sub
 
+    <Fact>
+    Public Sub StuetzbewehrungBeiKleinerAusmitte()
+        ' Tension 100 kN with e = 1 mm < zs1 = 30 mm: the whole section is in tension, As1 = N/fyd.
+        Dim b As New StbBem(1000, 100, 25, 80)
+        b.MEd = 100000.0
+        b.NEd = 100000.0
+        b.Berechnen_EC2()
+        Assert.Equal(230.0, b.As1, 3)
+    End Sub
+
+    <Fact>
+    Public Sub ZustandISetztAuchLangzeitsteifigkeitZurueck()
+        Dim hbv = Traeger()
+        hbv.BetonPlatte.effIy_too(100) = 1
+        hbv.BetonPlatte.effA_too(100) = 1
+        hbv.ResetSteifigkeit()
+        Assert.Equal(hbv.BetonPlatte.PlattenTraegheit_Iy, hbv.BetonPlatte.effIy_too(100), 6)
+        Assert.Equal(hbv.BetonPlatte.Eff_Plattenflaeche, hbv.BetonPlatte.effA_too(100), 6)
+    End Sub
+
 End Class
