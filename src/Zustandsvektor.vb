@@ -3,7 +3,8 @@ Option Strict On
 ''' <summary>
 ''' The internal forces and the deflection at one calculation point, split into the timber and
 ''' the concrete part. Rechenpunkt is the x of the point in mm; the operators scale or add the
-''' forces and carry Rechenpunkt through unchanged from the left operand.
+''' forces and carry Rechenpunkt through: from the left operand, or from the right one where the
+''' left one is still 0 (a combination being summed up).
 ''' </summary>
 Public Structure Zustandsvektor
 
@@ -36,6 +37,8 @@ Public Structure Zustandsvektor
 
     Public Shared Operator -(ByVal z1 As Zustandsvektor, ByVal z2 As Zustandsvektor) As Zustandsvektor
         Dim temp As Zustandsvektor = z1
+        ' A combination starts at Rechenpunkt 0 and takes the point of the load case added to it.
+        If z1.Rechenpunkt = 0 Then temp.Rechenpunkt = z2.Rechenpunkt
         temp.Moment_Holz = z1.Moment_Holz - z2.Moment_Holz
         temp.Moment_Beton = z1.Moment_Beton - z2.Moment_Beton
         temp.Normalkraft_Holz = z1.Normalkraft_Holz - z2.Normalkraft_Holz
