@@ -1,40 +1,8 @@
 ''' <summary>
-''' Interim (issue A): the MainForm Subs that MainForm calls and nothing defines. Issue B writes
-''' the start-up ones, issue C Validate_SystemTab, issue G the checks.
+''' Interim (issue A): the MainForm Subs that MainForm calls and nothing defines. Issue C writes
+''' Validate_SystemTab, issue G the checks.
 ''' </summary>
 Partial Public Class MainForm
-
-    Private Sub TextBoxInit()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub NumericUpDownsInit()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub SchubfugeInit()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub InitDataGridViewBelastung()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub TabPageSystemInit()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub SeitenkopfInit()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub InitSchallschutzCombos()
-        Throw New NotImplementedException("issue B")
-    End Sub
-
-    Private Sub TrittschallschutzMatrixLaden()
-        Throw New NotImplementedException("issue B")
-    End Sub
 
     Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Throw New NotImplementedException("issue C")

@@ -45,7 +45,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' The Bitmap constructor throws if the file is missing, which aborts building the form.
     ''' </summary>
-    Public SFSlogo As New Bitmap(ResDir & "sfslogo.jpg")
+    Public SFSlogo As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(ResDir & "sfslogo.jpg")))
 
     Public Pos As String = ""
 

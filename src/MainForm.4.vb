@@ -231,11 +231,11 @@ Partial Public Class MainForm
         Try
             ' Fallback order: the configured path, then userdata\logo.bmp beside the executable,
             ' then a blank 10 x 10 bitmap if neither file loads.
-            Firmenlogo = New Bitmap(path)
+            Firmenlogo = New Bitmap(New MemoryStream(File.ReadAllBytes(path)))
         Catch
             Try
 
-                Firmenlogo = New Bitmap(ExeDir & "\userdata\logo.bmp")
+                Firmenlogo = New Bitmap(New MemoryStream(File.ReadAllBytes(ExeDir & "\userdata\logo.bmp")))
             Catch ex As Exception
 
                 Firmenlogo = New Bitmap(10, 10)
