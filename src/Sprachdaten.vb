@@ -1,10 +1,17 @@
 ''' <summary>
-''' Interim (issue A): the texts of one language. Issue B loads them from userdata.
+''' The texts of one language, read from userdata\sprachdaten.xml: table "Text" with the column
+''' "Name" (member name) and one column per language key (german, english, french, italian,
+''' polish, spanish).
 ''' </summary>
 Public Class Sprachdaten
 
     Public Sub New(ByVal LanguageKey As String, ByVal UserData_Dir As String)
-        Throw New NotImplementedException("issue B")
+        Dim Texte As New DataSet
+        Texte.ReadXml(UserData_Dir & "\sprachdaten.xml")
+        For Each r As DataRow In Texte.Tables("Text").Rows
+            CallByName(Me, CStr(r("Name")), CallType.Let, CStr(r(LanguageKey)))
+        Next
+        Sprache = LanguageKey
     End Sub
 
     Public Property Btn_Ausdruck_Drucken As String
