@@ -6,7 +6,7 @@ Partial Public Class MainForm
 
 #Region "NachweisAblaufen"
 
-    Private Sub Btn_Tragfaehigkeit_InDruckliste_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_Tragfaehigkeit_InDruckliste_Click(sender As Object, e As EventArgs) Handles Btn_Tragfaehigkeit_InDruckliste.Click
         Dim NamePunkt As String = Sprache.String_Bemessungswerte_der
         Dim Name3 As String = Lbl_Tragfaehigkeit_maxLFK_Moment.Text
         Dim NameZeitpunkt As String
@@ -49,7 +49,7 @@ Partial Public Class MainForm
     ''' One list entry and one image are added per click, so ListViewPrintGGT and PrintElementeGGT
     ''' stay in step.
     ''' </summary>
-    Private Sub Btn_ErgebnisseGebrauchstauglichkeitUebernehmen_Click(sender As Object, e As EventArgs)
+    Private Sub Btn_ErgebnisseGebrauchstauglichkeitUebernehmen_Click(sender As Object, e As EventArgs) Handles Btn_ErgebnisseGebrauchstauglichkeitUebernehmen.Click
         Dim LFKName As String
         LFKName = CStr(ComboBox_Durchbiegungsanteile.SelectedItem)
         ListViewPrintGGT.Items.Add(LFKName)
@@ -98,12 +98,12 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub RadioBtn_System_BalkenAbgespriesst_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioBtn_System_BalkenAbgespriesst_CheckedChanged(sender As Object, e As EventArgs) Handles RadioBtn_System_BalkenAbgespriesst.CheckedChanged
         HbvTraeger.AbspriessungVorhanden = RadioBtn_System_BalkenAbgespriesst.Checked
         PicBox_System.Refresh()
     End Sub
 
-    Private Sub CheckBox_System_Innenlager1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_System_Innenlager1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_System_Innenlager1.CheckedChanged
         ' sender is used as the CheckBox, so this handler only works when wired to a CheckBox.
         Dim chb As New CheckBox
         chb = sender
@@ -117,7 +117,7 @@ Partial Public Class MainForm
         PicBox_System.Refresh()
     End Sub
 
-    Private Sub CheckBox_System_Innenlager2_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_System_Innenlager2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_System_Innenlager2.CheckedChanged
         Dim chb As New CheckBox
         chb = sender
 
@@ -129,7 +129,7 @@ Partial Public Class MainForm
         PicBox_System.Refresh()
     End Sub
 
-    Private Sub RadioBtn_System_Dippelbaum_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioBtn_System_Dippelbaum_CheckedChanged(sender As Object, e As EventArgs) Handles RadioBtn_System_Dippelbaum.CheckedChanged
         Dim rbn As New RadioButton
         rbn = sender
         PicBox_System_DippelbaumNummer.Visible = rbn.Checked
@@ -167,14 +167,14 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub RadioButton_Tragfaehigkeit_t0_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton_Tragfaehigkeit_t0_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_Tragfaehigkeit_t0.CheckedChanged
         ' Returns early until FlagInitialized is set, so events raised while the form is being
         ' built do not refill the boxes.
         If Not FlagInitialized Then Exit Sub
         SetTragfaehigkeitsBoxen()
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton1_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_Tragfaehigkeit_too.CheckedChanged
         If Not FlagInitialized Then Exit Sub
         SetTragfaehigkeitsBoxen()
 
@@ -185,7 +185,7 @@ Partial Public Class MainForm
     ''' Flag_IterationDone is reset and the yellow background and Images(1) mark the shear coverage
     ''' as out of date.
     ''' </summary>
-    Private Sub CheckBox_Verbinder_AuflagerLinks90_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Verbinder_AuflagerLinks90_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Verbinder_AuflagerLinks90.CheckedChanged
         HbvTraeger.Schubfuge.AuflagerLinksAnders = CheckBox_Verbinder_AuflagerLinks90.Checked
         If HbvTraeger.Einfeldtraeger = True Then
             RefreshHBV()
@@ -206,7 +206,7 @@ Partial Public Class MainForm
     ''' Same rule as the left support: single-span recalculates directly, other systems reset
     ''' Flag_IterationDone and flag the shear coverage yellow.
     ''' </summary>
-    Private Sub CheckBox_Verbinder_AuflagerRechts90_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBox_Verbinder_AuflagerRechts90_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_Verbinder_AuflagerRechts90.CheckedChanged
         HbvTraeger.Schubfuge.AuflagerRechtsAnders = CheckBox_Verbinder_AuflagerRechts90.Checked
         If HbvTraeger.Einfeldtraeger = True Then
             RefreshHBV()
@@ -220,7 +220,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub RadioButton_Verbinder_Brandschutzverteilung_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub RadioButton_Verbinder_Brandschutzverteilung_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_Verbinder_Brandschutzverteilung.CheckedChanged
 
         ' Any state other than Gleichverteilung counts as fire-protection optimised, so one
         ' handler serves both radio buttons.
@@ -247,7 +247,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub PicBox_System_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PicBox_System_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_System.Paint
 
         ' Every paint builds a new screen bitmap and a separate print bitmap at 300 dpi,
         ' Seitenbreite wide and twice the box height. Drawing to each size lets the drawer scale
@@ -266,7 +266,7 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(Laengsschnitt, 0, 0)
     End Sub
 
-    Private Sub PicBox_Belastung_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PicBox_Belastung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Belastung.Paint
         LastGrafik = New Bitmap(PicBox_Belastung.Width, PicBox_Belastung.Height)
         print_LastGrafik = New Bitmap(Seitenbreite, PicBox_Belastung.Height * 2)
         print_LastGrafik.SetResolution(300, 300)
@@ -306,7 +306,7 @@ Partial Public Class MainForm
         Lbl_Verbinder_aktuelleAnzahl.Text = Zeichner.VerbinderStueckzahl.ToString("0")
     End Sub
 
-    Private Sub PicBox_SystemQuerschnitt_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PicBox_SystemQuerschnitt_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_SystemQuerschnitt.Paint
 
         ' Log-beam and rectangular sections use different drawers but fill the same screen and
         ' print fields.
@@ -356,7 +356,7 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(VB_Schubdeckung, 0, 0)
     End Sub
 
-    Private Sub PictureBox_Verbinder_Queschnitt_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PictureBox_Verbinder_Queschnitt_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_Verbinder_Queschnitt.Paint
         If RadioBtn_System_Dippelbaum.Checked = True Then
             Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
             print_Querschnitt_mitVB = New Bitmap(Seitenbreite, PictureBox_Verbinder_Queschnitt.Height * 5)
@@ -386,7 +386,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub PictureBox_BS_ideellerRestquerschnitt_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PictureBox_BS_ideellerRestquerschnitt_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_BS_ideellerRestquerschnitt.Paint
 
         If RadioBtn_System_Dippelbaum.Checked = True Then
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
@@ -420,7 +420,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub PictureBox_BS_Schubdeckung_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PictureBox_BS_Schubdeckung_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_BS_Schubdeckung.Paint
 
         ' This handler never builds the bitmap. The box stays blank while Schubdeckung_BS is
         ' Nothing.
@@ -431,7 +431,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub PictureBox_LegendeStahlbeton_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PictureBox_LegendeStahlbeton_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_LegendeStahlbeton.Paint
         StahlbetonGrafik = New Bitmap(PictureBox_LegendeStahlbeton.Width, PictureBox_LegendeStahlbeton.Height)
         print_StahlbetonGrafik = New Bitmap(Seitenbreite, PictureBox_LegendeStahlbeton.Height * 2)
         print_StahlbetonGrafik.SetResolution(300, 300)
@@ -448,7 +448,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ComboBox_Betondeckung_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ComboBox_Betondeckung_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cbx_Stb_Betondeckung.SelectedIndexChanged, Cbx_Stb_StabdurchmesserLaengs.SelectedIndexChanged
         ' Returns early until FlagInitialized is set, because the combo boxes raise this event
         ' while they are still being filled.
         If Not FlagInitialized Then Exit Sub

@@ -11,7 +11,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' exportiert die Eingabedaten und Ergebnisse zu einer Xml-Datei
     ''' </summary>
-    Private Sub MenuItem_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem_Save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_save.Click
 
         Dim ds As New DataSet("Hbv5Data")
 

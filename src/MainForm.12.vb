@@ -16,7 +16,7 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Menüpunkt Datei öffnen
     ''' </summary>
-    Private Sub MenuItem_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem_Open_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_open.Click
         ' Opening a file is allowed only while the first tab is active. Otherwise the user just
         ' gets the message below.
         If (TabControl.SelectedTab.Name = TabControl.TabPages(0).Name) Then

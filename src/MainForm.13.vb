@@ -167,7 +167,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub TrackBar_Position_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TrackBar_Position_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBar_Position.Scroll
         ' The slider value is a point index. Index times Delta_X, divided by 1000, gives the
         ' position shown with three decimals, e.g. index 100 with Delta_X 30 gives 3.000.
         Tbx_Tragfaehigkeit_Position.Text = (TrackBar_Position.Value * HbvTraeger.Delta_X / 1000).ToString("0.000")

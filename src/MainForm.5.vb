@@ -351,7 +351,7 @@ Partial Public Class MainForm
     End Sub
 
     'MENÜPUNTE EREIGNIS BEHANDLUNG
-    Private Sub MenuItem_new_Click(ByVal Sender As Object, ByVal e As EventArgs)
+    Private Sub MenuItem_new_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles MenuItem_new.Click
         Dim frmNew As MainForm
         ' On OK, saves the norm and language to config.xml and starts a fresh form. On Cancel,
         ' nothing changes.
@@ -401,7 +401,7 @@ Partial Public Class MainForm
     ''' Switches to DIN 1052 after confirmation, saves the norm and language, and restarts the same
     ''' way as MenuItem_new_Click.
     ''' </summary>
-    Private Sub DIN10522008ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DIN10522008ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DIN10522008ToolStripMenuItem.Click
         Dim newFrm As MainForm
         If MsgBox(Sprache.Dlg_Lastwechsel, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             Norm = Enums.Bemessungsnormen.DIN1052_2004
@@ -431,7 +431,7 @@ Partial Public Class MainForm
     ''' Switches to SIA 265 and restarts. The saved text "SIA 265:2012" matches the fallback text in
     ''' MenuItem_new_Click.
     ''' </summary>
-    Private Sub SIA2652003ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SIA2652003ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SIA2652003ToolStripMenuItem.Click
         Dim newFrm As MainForm
 
         If MsgBox(Sprache.Dlg_Lastwechsel, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -464,7 +464,7 @@ Partial Public Class MainForm
     ''' Switches to Eurocode 5 and restarts. Configs is disposed before the new form is created, and
     ''' this form is disposed without Close once the new form returns.
     ''' </summary>
-    Private Sub Eurocode5ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Eurocode5ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Eurocode5ToolStripMenuItem.Click
         Dim newFrm As MainForm
 
         If MsgBox(Sprache.Dlg_Lastwechsel, MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -522,7 +522,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub BenutzerwerkstoffToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BenutzerwerkstoffToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem_Benutzerwerkstoffe.Click
         Dim usermat As Frm_UserMaterials
         ' User materials come from holzwerkstoffe.xml in the user data directory, and the dialog
         ' receives the active language object.
@@ -531,7 +531,7 @@ Partial Public Class MainForm
         usermat.ShowDialog()
     End Sub
 
-    Private Sub MenuItem_Doks_Click(ByVal Sender As Object, ByVal e As EventArgs)
+    Private Sub MenuItem_Doks_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles MenuItem_Doks.Click
         '20120403 Referenz aufs Handbuch, readme nicht aufrufbar bei CP
         Dim filename As String
         ' Only the keys "german", "french" and "italian" choose a localized manual. Any other
@@ -555,7 +555,7 @@ Partial Public Class MainForm
         End Try
 
     End Sub
-    Private Sub MenuItem_Info_Click(ByVal Sender As Object, ByVal e As EventArgs)
+    Private Sub MenuItem_Info_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles MenuItem_Info.Click
         Dim info As New InfoCopyrights()
         info.ShowDialog()
     End Sub

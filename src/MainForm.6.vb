@@ -42,7 +42,7 @@ Partial Public Class MainForm
     '############################################################
 
     '-----------------Beenden---------------------------------------------------
-    Private Sub MenuItem_Beenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MenuItem_Beenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem_quit.Click
         ' Close raises FormClosing, so the defaults are written before Dispose runs.
         Me.Close()
         Me.Dispose()
@@ -91,7 +91,7 @@ Partial Public Class MainForm
     '##################################################################################
     '           Vor Register springen -> nicht erlaubt!
     '##################################################################################
-    Private Sub TabControl_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
+    Private Sub TabControl_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl.Selecting
         '1. Wenn Pfeilknöpfe in einem Register gedrückt werden -> Sperre
         Dim senderTab As New TabControl
         senderTab = CType(sender, TabControl)
@@ -119,7 +119,7 @@ Partial Public Class MainForm
     ''' All system inputs are converted to mm here. Spans, beam spacing and support positions are
     ''' entered in m, while beam size, radius and slab thickness are entered in cm.
     ''' </summary>
-    Private Sub TabPage_System_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage_System_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_System.Leave
         'Lagerpositon und Innenlager Exist zwingend einzulesen!
         HbvTraeger.InnenLager1.Lager_Existiert = CheckBox_System_Innenlager1.Checked
         HbvTraeger.InnenLager2.Lager_Existiert = CheckBox_System_Innenlager2.Checked

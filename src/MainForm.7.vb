@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
 #Region "Kontrollkarte Belastung"
 
-    Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Belastung.Enter
 
         Dim EDLcell As New DataGridViewComboBoxCell
         Dim initializing As Boolean
@@ -217,7 +217,7 @@ Partial Public Class MainForm
         PicBox_Belastung.Refresh()
     End Sub
 
-    Private Sub TabPage_Belastung_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage_Belastung_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Belastung.Leave
         Call AktualisiereLastfaelle()
 
         'verhindert das Flackern des Bildschirms
@@ -230,7 +230,7 @@ Partial Public Class MainForm
 
 #Region "Brandschutz"
 
-    Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Brandschutz.Enter
 
         ' The flag takes the inverse of the checkbox, so ticking it suppresses the hint on later
         ' visits.
@@ -512,7 +512,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Verbinderanordnung.Enter
 
 
         NumUp01_ValueChanged(NumUp01, New System.EventArgs) 'nötig für Elemente bei Dippelbaum

@@ -12,7 +12,7 @@ Partial Public Class MainForm
     ''' Die Tragfähigkeitsboxen müssen hier refresht werden, weil diese durch die Reiter "Gebrauchstauglichkeit" und "Stahlbeton" für die anderen Nachweise überdeckt werden
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub TabPage_Tragfaehigkeit_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage_Tragfaehigkeit_Enter(sender As Object, e As EventArgs) Handles TabPage_Tragfaehigkeit.Enter
         ' die Tragfähigkeitsboxen refreshen
         SetTragfaehigkeitsBoxen()
 
@@ -24,10 +24,10 @@ Partial Public Class MainForm
         Me.EtaPanel_Tragfaehigkeit_Schubspannung.Refresh()
     End Sub
 
-    Private Sub TabPage_Verbinderanordnung_Leave(sender As Object, e As System.EventArgs)
+    Private Sub TabPage_Verbinderanordnung_Leave(sender As Object, e As System.EventArgs) Handles TabPage_Verbinderanordnung.Leave
     End Sub
 
-    Private Sub TabPage_Gebrauchstauglichkeit_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage_Gebrauchstauglichkeit_Enter(sender As Object, e As EventArgs) Handles TabPage_Gebrauchstauglichkeit.Enter
         ' Inhalt aufräumen
         ComboBox_Durchbiegungsanteile.Items.Clear()
         ' Format "0" rounds to whole units, so 412.6 shows as 413.
@@ -109,7 +109,7 @@ Partial Public Class MainForm
 #Region "Stahlbeton"
     ' ====================================================== 
 
-    Private Sub TabPage_Stahlbeton_Enter(sender As Object, e As EventArgs)
+    Private Sub TabPage_Stahlbeton_Enter(sender As Object, e As EventArgs) Handles TabPage_Stahlbeton.Enter
         ' Stahlbetonplatte initialisieren
         Me.Lbl_Stb_Festigkeitsklasse.Text = Me.HbvTraeger.BetonPlatte.Festigkeitsklasse
         Me.Lbl_Stb_DruckfestigkeitBeton.Text = Me.HbvTraeger.BetonPlatte.fck.ToString
@@ -135,7 +135,7 @@ Partial Public Class MainForm
     ''' Begrenzt die Werte der NumericUpDown-Felder auf 80 bis Max-Vb-Abstand des gewählten Verbindertyps
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub NumUp01_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub NumUp01_ValueChanged(sender As Object, e As EventArgs) Handles NumUp01.ValueChanged, NumUp02.ValueChanged, NumUp03.ValueChanged, NumUp04.ValueChanged, NumUp05.ValueChanged, NumUp06.ValueChanged, NumUp07.ValueChanged, NumUp08.ValueChanged, NumUp09.ValueChanged, NumUp10.ValueChanged
 
         Dim VB_arr As Double()
         VB_arr = New Double(9) {}
@@ -270,13 +270,13 @@ Partial Public Class MainForm
 
 #Region "Start: System"
 
-    Private Sub Cbx_System_Nkl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_System_Nkl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_System_Nkl.SelectedIndexChanged
         ' The service class is counted from 1, so index 0 gives class 1. No selection (-1) gives
         ' 0.
         Me.HbvTraeger.Holzbalken.Nutzungsklasse = Me.Cbx_System_Nkl.SelectedIndex + 1
     End Sub
 
-    Private Sub Cbx_System_Materialnorm_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_System_Materialnorm_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_System_Materialnorm.SelectedIndexChanged
         Dim cbx As ComboBox = CType(sender, ComboBox)
         Dim input As String = CStr(cbx.SelectedItem)
         ' The shown name is localized, but the table in holzwerkstoffe.xml is looked up under the
@@ -315,7 +315,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Cbx_System_Festigkeitsklasse_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_System_Festigkeitsklasse_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_System_Festigkeitsklasse.SelectedIndexChanged
         ' Holzwerkstofftabellen einlesen oder neu laden
         Holzwerkstoffe = New DataSet
 
@@ -398,7 +398,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Cbx_System_FestigkeitsklasseBeton_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_System_FestigkeitsklasseBeton_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_System_FestigkeitsklasseBeton.SelectedIndexChanged
 
         ' Enum Betonklasse bestimmen
         Dim BetonKlasse As Enums.Beton
@@ -485,7 +485,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Cbx_System_Beton_Materialnorm_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_System_Beton_Materialnorm_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_System_Beton_Materialnorm.SelectedIndexChanged
         If FlagInitialized Then
             Dim cbx As ComboBox = CType(sender, ComboBox)
             Dim input As String = CStr(cbx.SelectedItem)
@@ -509,7 +509,7 @@ Partial Public Class MainForm
 
 #Region "Belastung"
 
-    Private Sub Cbx_Belastung_Normauswahl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_Belastung_Normauswahl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_Belastung_Normauswahl.SelectedIndexChanged
         ' ComboBox Cbx_Belastung_Normauswahl
         Dim comboboxLastfaktorEinwirkung As New DataGridViewComboBoxCell
 
@@ -532,7 +532,7 @@ Partial Public Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub Cbx_Verbinder_Verbindertyp_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub Cbx_Verbinder_Verbindertyp_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Cbx_Verbinder_Verbindertyp.SelectedIndexChanged
         If Me.FlagInitialized Then
             ' Verbinder, Gurtzahl updaten
             Select Case Me.Cbx_Verbinder_Verbindertyp.SelectedIndex
@@ -585,7 +585,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Cbx_Verbinder_Reihenanzahl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Cbx_Verbinder_Reihenanzahl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_Verbinder_Reihenanzahl.SelectedIndexChanged
         If Me.FlagInitialized Then
             ' The row count is counted from 1, so index 0 gives one row.
             Me.HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = CInt(Me.Cbx_Verbinder_Reihenanzahl.SelectedIndex + 1)

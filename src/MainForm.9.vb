@@ -5,7 +5,7 @@ Partial Public Class MainForm
 
 #Region " Baustatik (Auswertungstab)"
 
-    Private Sub ComboBox_Durchbiegungsanteile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ComboBox_Durchbiegungsanteile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Durchbiegungsanteile.SelectedIndexChanged
 
         Dim cbx As New ComboBox
         cbx = sender
@@ -402,7 +402,7 @@ Partial Public Class MainForm
 
 #Region "Brandschuztnachweis"
 
-    Private Sub Cbx_BS_Dauer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Cbx_BS_Dauer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Cbx_BS_Dauer.SelectedIndexChanged
         If FlagInitialized = True Then
 
             ' CInt assumes the list items are whole-number strings. A fractional entry is rounded,
@@ -413,7 +413,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub Cbx_BS_Dauer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Cbx_BS_Dauer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Cbx_BS_Dauer.Validating
         ' For non-numeric text only a message is shown. e.Cancel stays False, so focus can leave,
         ' and Feuerwidestand keeps its previous value.
         If IsNumeric(Cbx_BS_Dauer.Text) = True Then
@@ -444,7 +444,7 @@ Partial Public Class MainForm
 #Region "Verbindungsmittel => Menüpunkt 'Extras (Schubfugentab)'"
 
     ' Kopiert die Verbinderanordnung von der linken zur rechten Hälfte der Schubfuge
-    Private Sub Btn_Verbinder_Symmetrie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Verbinder_Symmetrie_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Verbinder_Symmetrie.Click
 
         ' Same index mapping as the zone selector: 2 means four zones, 3 means five, 4 means ten.
         Select Case Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex
@@ -529,7 +529,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Btn_Ausgabe_LogoLaden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Ausgabe_LogoLaden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Ausgabe_LogoLaden.Click
 
         Dim OpenDialog As New OpenFileDialog
         Dim bmp As Bitmap
@@ -560,7 +560,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Btn_Ausdruck_SeitenkopfLaden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Ausdruck_SeitenkopfLaden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Ausdruck_SeitenkopfLaden.Click
         Dim OpenDialog As New OpenFileDialog
 
         ' Define file filter.
@@ -577,7 +577,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Btn_Ausdruck_SeitenkopfSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Ausdruck_SeitenkopfSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Ausdruck_SeitenkopfSpeichern.Click
         Dim SaveDialog As New SaveFileDialog
 
         ' Define file filter.
@@ -599,7 +599,7 @@ Partial Public Class MainForm
     End Sub
 
     ' Drucken des Ausdrucks
-    Private Sub Btn_Ausdruck_Drucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_Ausdruck_Drucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Ausdruck_Drucken.Click
 
         ' zuerst den Bemessungsnormstring neu setzen 
         Select Case HbvTraeger.Bemessungsnorm
@@ -634,7 +634,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Btn_BS_Nachweis_fuehren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btn_BS_Nachweis_fuehren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_BS_Nachweis_fuehren.Click
         Call Brandschutznachweis()
     End Sub
 
