@@ -191,6 +191,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             'punkt2
             stuetzIpsi2.X = stuetzIpsi1.X + CSng(scale * randabstreihe)
             stuetzIpsi2.Y = stuetzIpsi1.Y
+            ML.show(Graphics, Font, stuetzIpsi1.X, stuetzIpsi1.Y, stuetzIpsi2.X, stuetzIpsi2.Y, randabstreihe.ToString("0"), MaszLinie.Place.Unten, Konstant_3tel, Color.Black)
             'Erzeugung Ipsilon-Linien
             For i As Integer = 0 To HBV.Schubfuge.VerbinderSpalte.Verbinderreihen - 2
                 stuetzIpsi1.X = stuetzIpsi2.X
@@ -198,14 +199,18 @@ Public Class VerbinderQuerschnittDippelBSDraw
 
 
                 stuetzIpsi1.Y = stuetzIpsi2.Y
+                ML.show(Graphics, Font, stuetzIpsi1.X, stuetzIpsi1.Y, stuetzIpsi2.X, stuetzIpsi2.Y, "20", MaszLinie.Place.Unten, Konstant_3tel, Color.Black)
                 stuetzIpsi1.X = stuetzIpsi2.X
                 stuetzIpsi2.X = stuetzIpsi2.X + CSng(scale * 40.0)
+                ML.show(Graphics, Font, stuetzIpsi1.X, stuetzIpsi1.Y, stuetzIpsi2.X, stuetzIpsi2.Y, "40", MaszLinie.Place.Unten, Konstant_3tel, Color.Black)
             Next
             stuetzIpsi1.X = stuetzIpsi2.X
             stuetzIpsi2.X = stuetzIpsi2.X + CSng(scale * 20.0)
             stuetzIpsi1.Y = stuetzIpsi2.Y
+            ML.show(Graphics, Font, stuetzIpsi1.X, stuetzIpsi1.Y, stuetzIpsi2.X, stuetzIpsi2.Y, "20", MaszLinie.Place.Unten, Konstant_3tel, Color.Black)
             stuetzIpsi1.X = stuetzIpsi2.X
             stuetzIpsi2.X = stuetzIpsi2.X + CSng(scale * randabstreihe)
+            ML.show(Graphics, Font, stuetzIpsi1.X, stuetzIpsi1.Y, stuetzIpsi2.X, stuetzIpsi2.Y, randabstreihe.ToString("0"), MaszLinie.Place.Unten, Konstant_3tel, Color.Black)
 
 
             ' Transverse reinforcement is drawn only for slabs thicker than 100 mm. Its lower bar

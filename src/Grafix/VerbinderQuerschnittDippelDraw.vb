@@ -185,6 +185,7 @@ Public Class VerbinderQuerschnittDippelDraw
 
             Mch.X = Mcp.X + CSng(scale * Step1)
             Mch.Y = Mcp.Y
+            MaszLinie.show(Graphics, WinkelFont, Mcp.X, Mcp.Y, Mch.X, Mch.Y, Step1.ToString("0"), MaszLinie.Place.Unten, Dim1, Color.Black)
 
             ' This runs once per gap, Verbinderreihen - 1 times. Margin + rows + gaps + margin
             ' adds back up to Balkenbreite.
@@ -193,16 +194,20 @@ Public Class VerbinderQuerschnittDippelDraw
                 Mcp.X = Mch.X
                 Mch.X = Mch.X + CSng(scale * 20)
                 Mcp.Y = Mch.Y
+                MaszLinie.show(Graphics, WinkelFont, Mcp.X, Mcp.Y, Mch.X, Mch.Y, "20", MaszLinie.Place.Unten, Dim1, Color.Black)
                 Mcp.X = Mch.X
                 Mch.X = Mch.X + CSng(scale * 40)
+                MaszLinie.show(Graphics, WinkelFont, Mcp.X, Mcp.Y, Mch.X, Mch.Y, "40", MaszLinie.Place.Unten, Dim1, Color.Black)
 
             Next
 
             Mcp.X = Mch.X
             Mch.X = Mch.X + CSng(scale * 20)
             Mcp.Y = Mch.Y
+            MaszLinie.show(Graphics, WinkelFont, Mcp.X, Mcp.Y, Mch.X, Mch.Y, "20", MaszLinie.Place.Unten, Dim1, Color.Black)
             Mcp.X = Mch.X
             Mch.X = Mch.X + CSng(scale * Step1)
+            MaszLinie.show(Graphics, WinkelFont, Mcp.X, Mcp.Y, Mch.X, Mch.Y, Step1.ToString("0"), MaszLinie.Place.Unten, Dim1, Color.Black)
 
             ' The reinforcement outline is drawn only for slabs thicker than 100 mm. The bottom
             ' bar lies 25 mm above the slab underside and the legs rise Plattendicke - 60 mm, so
