@@ -22,7 +22,7 @@ Public Class MaszLinie
         sf.Alignment = StringAlignment.Center
         sf.LineAlignment = StringAlignment.Center
         Dim a, b As PointF
-        Dim textAt As PointF
+        Dim textAt, textInnen As PointF
 
         Select Case place
             Case MaszLinie.Place.Oben, MaszLinie.Place.Unten
@@ -33,6 +33,7 @@ Public Class MaszLinie
                 g.DrawLine(pen, CSng(x1), CSng(y1), a.X, y + s * t)
                 g.DrawLine(pen, CSng(x2), CSng(y2), b.X, y + s * t)
                 textAt = New PointF((a.X + b.X) / 2, y + s * (textSize.Height / 2 + 1))
+                textInnen = New PointF(textAt.X, y - s * (textSize.Height / 2 + 1))
             Case Else
                 Dim s As Integer = If(place = MaszLinie.Place.Links, -1, 1)
                 Dim x As Single = CSng(If(place = MaszLinie.Place.Links, Math.Min(x1, x2), Math.Max(x1, x2)) + s * offset)
@@ -41,8 +42,11 @@ Public Class MaszLinie
                 g.DrawLine(pen, CSng(x1), CSng(y1), x + s * t, a.Y)
                 g.DrawLine(pen, CSng(x2), CSng(y2), x + s * t, b.Y)
                 textAt = New PointF(x + s * (textSize.Width / 2 + 2), (a.Y + b.Y) / 2)
+                textInnen = New PointF(x - s * (textSize.Width / 2 + 2), textAt.Y)
         End Select
 
+        ' Text that would leave the picture goes to the inner side of the line instead.
+        If Not g.VisibleClipBounds.Contains(New RectangleF(textAt.X - textSize.Width / 2, textAt.Y - textSize.Height / 2, textSize.Width, textSize.Height)) Then textAt = textInnen
         g.DrawLine(pen, a, b)
         For Each p As PointF In New PointF() {a, b}
             g.DrawLine(pen, p.X - t, p.Y + t, p.X + t, p.Y - t)
