@@ -3,6 +3,15 @@ Imports System.Linq
 
 ''' <summary>The Ausgabe tab: report, construction sketch, company logo, page header, print lists.</summary>
 Public Class AusgabeTests
+    Implements IDisposable
+
+    Private Shared Answering As Timer
+
+    ' Leaves no dialog answer or file-dialog timer to the next test.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        TestProgram.DialogAnswer = DialogResult.OK
+        TestProgram.Run(Sub(F) Answering?.Dispose())
+    End Sub
 
     ' Report on the example the program starts with: the pictures of the visited tabs, the ULS
     ' print list when its box is checked; header (page x of n) and footer (company text) on every page.
@@ -51,7 +60,7 @@ Public Class AusgabeTests
             TestProgram.Run(
                 Sub(F)
                     Show(F, F.TabPage_Ausgabe)
-                        AnswerFileDialog(Logo)
+                    AnswerFileDialog(Logo)
                     F.Btn_Ausgabe_LogoLaden.PerformClick()
                     Assert.Same(F.Firmenlogo, F.PictureBox_Firmenlogo.Image)
                     Assert.Equal(40, F.Firmenlogo.Width)
@@ -65,7 +74,6 @@ Public Class AusgabeTests
     <Fact>
     Public Sub PageHeader_SavedAsRtfAndLoadedBack()
         Dim Rtf As String = TempFile(".rtf")
-        TestProgram.DialogAnswer = DialogResult.OK
         TestProgram.Run(
             Sub(F)
                 Show(F, F.TabPage_Ausgabe)
@@ -133,6 +141,7 @@ Public Class AusgabeTests
     Private Shared Sub AnswerFileDialog(ByVal FileName As String)
         TestProgram.DialogAnswer = DialogResult.None
         Dim T As New Timer With {.Interval = 50}
+        Answering = T
         AddHandler T.Tick,
             Sub()
                 For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(W) W.Visible AndAlso W.Modal).ToList()
