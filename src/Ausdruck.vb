@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The printed report of the Ausgabe tab: a ResultPlotHBV5 on the form's PrintSystem with the
 ''' result pictures that exist and the chosen print lists and checks, then preview and print.
+''' The design code (Normstring) follows the program version at the top of the first page.
 ''' </summary>
 Public Class Ausdruck
 
@@ -14,7 +15,7 @@ Public Class Ausdruck
         With _form
             ' No Sprachdaten text for "Page": the page info reads "1 von 3" in each language.
             Dim Plot As New ResultPlotHBV5(.PrintSystem, .Firmenlogo, .SFSlogo, True, .RichTextBox_Seitenkopf, .Projekt, .Pos,
-                                           Enums.ExportOptionen.print, "", .Sprache.String_von, MainForm.Version)
+                                           Enums.ExportOptionen.print, "", .Sprache.String_von, MainForm.Version & .Normstring)
             Add(Plot, .print_Laengsschnitt, .Sprache.TabPage_System)
             Add(Plot, .print_Querschnitt_ohneVB, .Sprache.TabPage_System)
             Add(Plot, .print_LastGrafik, .Sprache.TabPage_Belastung)
