@@ -37,6 +37,20 @@ Public Class DxfHatchEdgeData
         _defined = True
     End Sub
 
+    ''' <summary>
+    ''' A line edge (type 1) from X1,Y1 to X2,Y2.
+    ''' </summary>
+    Public Shared Function Line(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double) As DxfHatchEdgeData
+        Return New DxfHatchEdgeData(x1, y1, x2, y2)
+    End Function
+
+    ''' <summary>
+    ''' An arc edge (type 2) around the centre X1,Y1 from Angle1 to Angle2 (degrees).
+    ''' </summary>
+    Public Shared Function Arc(ByVal cx As Double, ByVal cy As Double, ByVal radius As Double, ByVal angle1 As Double, ByVal angle2 As Double, ByVal ccw As Boolean) As DxfHatchEdgeData
+        Return New DxfHatchEdgeData(cx, cy, radius, angle1, angle2, ccw)
+    End Function
+
     Private _type As Integer
     Private _x1 As Double
     Private _y1 As Double
