@@ -1,0 +1,85 @@
+Imports System.IO
+
+Public Class DxfExportTests
+
+    ''' <summary>
+    ''' Exports a rectangular and a log beam and reads the files back as group code / value pairs:
+    ''' the HEADER extents and the solid hatches of slab, timber and connectors must match the
+    ''' section.
+    ''' </summary>
+    <Fact>
+    Public Sub ExportWritesTheConnectorCrossSection()
+        Dim hbv As New HbvTraeger(New Holzbalken(Enums.Bemessungsnormen.DIN1052_2004), New Betonplatte(), 6000)
+        hbv.BetonPlatte.Plattendicke = 120
+        hbv.Schalungsdicke = 20
+        hbv.Holzbalken.Balkenbreite = 160
+        hbv.Holzbalken.Balkenhoehe = 240
+        hbv.Schubfuge.VerbinderSpalte.Verbinderreihen = 2
+        Dim f As String = Path.GetTempFileName()
+
+        Dim dxf As New DxfExport
+        dxf.ExportVerbinderQuerschnitt(hbv, f)
+        Dim bp As Double = hbv.BetonPlatte.EffPlattenbreite
+        Dim datei = Lesen(f)
+        Assert.True(datei.Ext(0) <= 0 AndAlso datei.Ext(2) >= bp AndAlso datei.Ext(1) < 0 AndAlso datei.Ext(3) >= 380)
+        Assert.Equal({0.0, 260, bp, 380}, datei.Hatches("BETON").Single)
+        Assert.Equal({0.0, 240, bp, 260}, datei.Hatches("SCHALUNG").Single)
+        Assert.Equal({bp / 2 - 80, 0, bp / 2 + 80, 240}, datei.Hatches("HOLZ").Single)
+        Assert.Equal(4, datei.Hatches("VERBINDER").Count)
+
+        hbv.Holzbalken.IsDippelbaum = True
+        hbv.Holzbalken.RadiusDippelbaum = 40
+        hbv.Schalungsdicke = 0
+        hbv.Holzbalken.Balkenbreite = 300
+        dxf.ExportVerbinderQuerschnitt(hbv, f)
+        datei = Lesen(f)
+        Assert.Equal({0.0, 200, 1000, 360}, datei.Hatches("BETON").Single)
+        Dim logs = datei.Hatches("HOLZ")
+        Assert.Equal(4, logs.Count)
+        Assert.Equal({0.0, 0, 200, 240}, logs(0))
+        Assert.Equal({500.0, 0, 800, 240}, logs(2))
+        Assert.Equal(8, datei.Hatches("VERBINDER").Count)
+        File.Delete(f)
+    End Sub
+
+    Private Class DxfDatei
+        Public Ext(3) As Double
+        ''' <summary>Bounding box x0, y0, x1, y1 of each HATCH boundary, by layer.</summary>
+        Public Hatches As New Dictionary(Of String, List(Of Double()))
+    End Class
+
+    Private Shared Function Lesen(ByVal f As String) As DxfDatei
+        Dim z() As String = File.ReadAllLines(f)
+        Assert.Equal(0, z.Length Mod 2)
+        Dim p As New List(Of KeyValuePair(Of Integer, String))
+        For i As Integer = 0 To z.Length - 1 Step 2
+            p.Add(New KeyValuePair(Of Integer, String)(Integer.Parse(z(i).Trim), z(i + 1)))
+        Next
+        Assert.Equal("SECTION", p(0).Value)
+        Assert.Equal("EOF", p(p.Count - 1).Value)
+        Dim d As New DxfDatei
+        Dim zahl = Function(k As Integer) Double.Parse(p(k).Value, Globalization.CultureInfo.InvariantCulture)
+        For k As Integer = 0 To p.Count - 1
+            If p(k).Key = 9 AndAlso p(k).Value = "$ACADVER" Then Assert.Equal("AC1015", p(k + 1).Value)
+            If p(k).Key = 9 AndAlso p(k).Value = "$EXTMIN" Then d.Ext(0) = zahl(k + 1) : d.Ext(1) = zahl(k + 2)
+            If p(k).Key = 9 AndAlso p(k).Value = "$EXTMAX" Then d.Ext(2) = zahl(k + 1) : d.Ext(3) = zahl(k + 2)
+            If p(k).Key = 0 AndAlso p(k).Value = "HATCH" Then
+                Dim layer As String = p(k + 4).Value
+                Dim box() As Double = {Double.MaxValue, Double.MaxValue, Double.MinValue, Double.MinValue}
+                Dim j As Integer = k + 1
+                While p(j).Key <> 93 : j += 1 : End While
+                While p(j).Key <> 97
+                    If p(j).Key = 10 OrElse p(j).Key = 11 Then
+                        box(0) = Math.Min(box(0), zahl(j)) : box(2) = Math.Max(box(2), zahl(j))
+                        box(1) = Math.Min(box(1), zahl(j + 1)) : box(3) = Math.Max(box(3), zahl(j + 1))
+                    End If
+                    j += 1
+                End While
+                If Not d.Hatches.ContainsKey(layer) Then d.Hatches(layer) = New List(Of Double())
+                d.Hatches(layer).Add(box)
+            End If
+        Next
+        Return d
+    End Function
+
+End Class
