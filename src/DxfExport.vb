@@ -38,7 +38,9 @@ Public Class DxfExport
         _handle = &H10
         _xmin = Double.MaxValue : _ymin = Double.MaxValue : _xmax = Double.MinValue : _ymax = Double.MinValue
 
-        ' Tables, with the table entries AutoCAD expects in every R2000 file.
+        ' The nine R2000 tables with their standard entries (layer 0, line types ByBlock, ByLayer
+        ' and Continuous, text style STANDARD, APPID ACAD, DIMSTYLE Standard, model and paper space),
+        ' every table, record, block, entity and object with its handle and owner.
         W(0, "SECTION", 2, "TABLES")
         Dim t As String
         For Each leer As String In New String() {"VPORT", "VIEW", "UCS"}
