@@ -396,12 +396,13 @@ Public Class DxfExport
     End Sub
 
     ''' <summary>
-    ''' Writes group code / value pairs.
+    ''' Writes group code / value pairs. Reals get up to 12 decimals, so that the ends of arc edges,
+    ''' which readers compute from the angles, meet the line edges of a hatch loop.
     ''' </summary>
     Private Sub W(ByVal ParamArray paare() As Object)
         For i As Integer = 0 To paare.Length - 2 Step 2
             Dim v As Object = paare(i + 1)
-            If TypeOf v Is Double Then v = CDbl(v).ToString("0.0#####", CultureInfo.InvariantCulture)
+            If TypeOf v Is Double Then v = CDbl(v).ToString("0.0###########", CultureInfo.InvariantCulture)
             _sb.Append(CStr(paare(i)).PadLeft(3)).Append(vbCrLf).Append(CStr(v)).Append(vbCrLf)
         Next
     End Sub

@@ -5,7 +5,7 @@ Public Class DxfExportTests
     ''' <summary>
     ''' Exports a rectangular and a log beam and reads the files back as group code / value pairs:
     ''' the HEADER extents and the solid hatches of slab, timber and connectors must match the
-    ''' section.
+    ''' section, and every hatch loop must close (the logs cut at the strip edges end on arcs).
     ''' </summary>
     <Fact>
     Public Sub ExportWritesTheConnectorCrossSection()
@@ -28,17 +28,19 @@ Public Class DxfExportTests
         Assert.Equal(4, datei.Hatches("VERBINDER").Count)
 
         hbv.Holzbalken.IsDippelbaum = True
-        hbv.Holzbalken.RadiusDippelbaum = 40
+        hbv.Holzbalken.RadiusDippelbaum = 50
         hbv.Schalungsdicke = 0
-        hbv.Holzbalken.Balkenbreite = 300
+        hbv.Holzbalken.Balkenbreite = 120
         dxf.ExportVerbinderQuerschnitt(hbv, f)
         datei = Lesen(f)
-        Assert.Equal({0.0, 200, 1000, 360}, datei.Hatches("BETON").Single)
+        ' Nine logs from x = -40 in the 1000 mm strip; concrete reaches down to the corner arcs.
+        Assert.Equal({0.0, 190, 1000, 360}, datei.Hatches("BETON").Single)
         Dim logs = datei.Hatches("HOLZ")
-        Assert.Equal(4, logs.Count)
-        Assert.Equal({0.0, 0, 200, 240}, logs(0))
-        Assert.Equal({500.0, 0, 800, 240}, logs(2))
-        Assert.Equal(8, datei.Hatches("VERBINDER").Count)
+        Assert.Equal(9, logs.Count)
+        Assert.Equal({0.0, 0, 80, 240}, logs(0))
+        Assert.Equal({200.0, 0, 320, 240}, logs(2))
+        Assert.Equal({920.0, 0, 1000, 240}, logs(8))
+        Assert.Equal(18, datei.Hatches("VERBINDER").Count)
         File.Delete(f)
     End Sub
 
@@ -66,17 +68,27 @@ Public Class DxfExportTests
             If p(k).Key = 0 AndAlso p(k).Value = "HATCH" Then
                 Dim layer As String = p(k + 4).Value
                 Dim box() As Double = {Double.MaxValue, Double.MaxValue, Double.MinValue, Double.MinValue}
+                Dim kanten As New List(Of Double())
                 Dim j As Integer = k + 1
                 While p(j).Key <> 93 : j += 1 : End While
                 While p(j).Key <> 97
-                    If p(j).Key = 10 OrElse p(j).Key = 11 Then
-                        box(0) = Math.Min(box(0), zahl(j)) : box(2) = Math.Max(box(2), zahl(j))
-                        box(1) = Math.Min(box(1), zahl(j + 1)) : box(3) = Math.Max(box(3), zahl(j + 1))
+                    If p(j).Key = 72 AndAlso p(j).Value.Trim = "1" Then
+                        kanten.Add({zahl(j + 1), zahl(j + 2), zahl(j + 3), zahl(j + 4)})
+                    ElseIf p(j).Key = 72 Then
+                        ' Arc: centre, radius, start and end angle (counter-clockwise).
+                        Dim w1 = zahl(j + 4) * Math.PI / 180, w2 = zahl(j + 5) * Math.PI / 180
+                        kanten.Add({zahl(j + 1) + zahl(j + 3) * Math.Cos(w1), zahl(j + 2) + zahl(j + 3) * Math.Sin(w1),
+                                    zahl(j + 1) + zahl(j + 3) * Math.Cos(w2), zahl(j + 2) + zahl(j + 3) * Math.Sin(w2)})
                     End If
                     j += 1
                 End While
+                For i As Integer = 0 To kanten.Count - 1
+                    Dim e = kanten(i), n = kanten((i + 1) Mod kanten.Count)
+                    Assert.True(Math.Abs(e(2) - n(0)) < 0.000000001 AndAlso Math.Abs(e(3) - n(1)) < 0.000000001, "open hatch loop on " & layer)
+                    box = {Math.Min(box(0), Math.Min(e(0), e(2))), Math.Min(box(1), Math.Min(e(1), e(3))), Math.Max(box(2), Math.Max(e(0), e(2))), Math.Max(box(3), Math.Max(e(1), e(3)))}
+                Next
                 If Not d.Hatches.ContainsKey(layer) Then d.Hatches(layer) = New List(Of Double())
-                d.Hatches(layer).Add(box)
+                d.Hatches(layer).Add(box.Select(Function(v) Math.Round(v, 6)).ToArray)
             End If
         Next
         Return d
