@@ -144,17 +144,7 @@ Public Class DxfExport
         Masz(0, h + s + d, bp, h + s + d, bp.ToString, MaszLinie.Place.Oben, 30)
         Masz(bp, h + s + d, bp, h + s, Format(d, "0"), MaszLinie.Place.Rechts, 3)
         If s > 0 Then Masz(0, h + s, 0, h, Format(s, "0"), MaszLinie.Place.Rechts, 0)
-        Dim kette As New List(Of Double)
-        kette.Add(e1)
-        For r As Integer = 0 To n - 2
-            kette.Add(20) : kette.Add(du)
-        Next
-        kette.Add(20) : kette.Add(e1)
-        x = xb
-        For Each l As Double In kette
-            Masz(x, 0, x + l, 0, Format(l, "0"), MaszLinie.Place.Unten, 20)
-            x += l
-        Next
+        Reihenkette(xb, e1, du, n)
         If d > 100 Then Bewehrungsbuegel(bp / 2, h + s, b, d)
     End Sub
 
@@ -162,7 +152,7 @@ Public Class DxfExport
     ''' Log beam as VerbinderQuerschnittDippelDraw: a 1000 mm strip of slab and logs, the logs
     ''' (top corners rounded with RadiusDippelbaum, at most half the width as in DippelBaum)
     ''' centred on the strip and cut at its edges, two connectors 10 mm either side of each log
-    ''' centre, and the drawer's four dimensions.
+    ''' centre, and the drawer's dimensions.
     ''' </summary>
     Private Sub DippelQuerschnitt(ByVal Hbv As HbvTraeger)
         Dim d As Double = Hbv.BetonPlatte.Plattendicke, b As Double = Hbv.Holzbalken.Balkenbreite, h As Double = Hbv.Holzbalken.Balkenhoehe
@@ -200,7 +190,27 @@ Public Class DxfExport
         Masz(1000, h + d, 1000, h, d.ToString, MaszLinie.Place.Rechts, 20)
         Masz(x0 + 2 * b, h, x0 + 3 * b, h, b.ToString("0"), MaszLinie.Place.Unten, 50)
         Masz(x0 + 3 * b, h, x0 + 3 * b, 0, h.ToString, MaszLinie.Place.Rechts, 30)
+        ' Rows 20 mm wide and 40 mm apart, centred on the beam in the middle of the strip.
+        Dim reihen As Integer = Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen
+        Reihenkette(500 - b / 2, (b - (reihen * 20 + (reihen - 1) * 40)) / 2.0, 40, reihen)
         If d > 100 Then Bewehrungsbuegel(500, h, b, d)
+    End Sub
+
+    ''' <summary>
+    ''' Dimension chain of n connector rows along the beam underside from x: rand, then 20 and
+    ''' abstand for each gap, 20 and rand.
+    ''' </summary>
+    Private Sub Reihenkette(ByVal x As Double, ByVal rand As Double, ByVal abstand As Double, ByVal n As Integer)
+        Dim kette As New List(Of Double)
+        kette.Add(rand)
+        For r As Integer = 0 To n - 2
+            kette.Add(20) : kette.Add(abstand)
+        Next
+        kette.Add(20) : kette.Add(rand)
+        For Each l As Double In kette
+            Masz(x, 0, x + l, 0, Format(l, "0"), MaszLinie.Place.Unten, 20)
+            x += l
+        Next
     End Sub
 
     ''' <summary>
