@@ -91,6 +91,8 @@ Public Class BerechnungTests
                 Next
 
                 Assert.Equal(w(0), h.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(100).Verformung, 6)
+                ' A combination keeps the point x its deflection limit L/n is looked up with.
+                Assert.Equal(4500.0, h.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(150).Rechenpunkt)
                 Assert.Equal(0.3 * w(1), h.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(100).Verformung, 6)
                 Assert.Equal(w(1) + 0.6 * w(2), h.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(100).Verformung, 6)
             End Sub)
