@@ -36,4 +36,95 @@ Public Class StartupTests
         Assert.Equal(False, s(8))
     End Sub
 
+    <Fact>
+    Public Sub LanguageMenu_EachItemSwitchesTheTexts()
+        Dim items As New Dictionary(Of String, Func(Of MainForm, ToolStripMenuItem)) From {
+            {"english", Function(f) f.EnglishToolStripMenuItem}, {"french", Function(f) f.FrenshToolStripMenuItem},
+            {"italian", Function(f) f.ItalianToolStripMenuItem}, {"polish", Function(f) f.PolishToolStripMenuItem},
+            {"spanish", Function(f) f.SpanishToolStripMenuItem}, {"german", Function(f) f.DeutschToolStripMenuItem}}
+        For Each item In items
+            Dim shown = TestProgram.Run(Function(f)
+                                            item.Value(f).PerformClick()
+                                            Return f.Sprache.Sprache & "|" & f.Lbl_System_Stuetzweite.Text
+                                        End Function)
+            Assert.Equal(item.Key & "|" & Text("Lbl_System_Stuetzweite", item.Key), shown)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub NormMenu_RestartsWithTheNormsTables()
+        Dim norms = {({"DIN 1052:2008", "DIN 1052:2008", "DIN 1045-1:2008", "DIN 1055-100"}, CType(Function(f As MainForm) f.DIN10522008ToolStripMenuItem, Func(Of MainForm, ToolStripMenuItem))),
+                     ({"SIA 265:2012", "SIA 265:2012", "SIA262:2003", "SIA 260"}, Function(f As MainForm) f.SIA2652003ToolStripMenuItem),
+                     ({"NTC 2008", "NTC2008", "NTC2008", "NTC 2008"}, Function(f As MainForm) f.NTC2008ToolStripMenuItem),
+                     ({"Eurocode 5", "Eurocode 5", "Eurocode2", "Eurocode 0"}, Function(f As MainForm) f.Eurocode5ToolStripMenuItem)}
+        For Each n In norms
+            Dim old = TestProgram.Run(Function(f)
+                                          n.Item2(f).PerformClick()
+                                          Return f
+                                      End Function)
+            Assert.Contains(Text("Dlg_Lastwechsel", "german"), String.Join("|", TestProgram.Dialogs))
+            Dim shown = TestProgram.Run(Function(f)
+                                            Dim s = {f.Lbl_System_Bemessungsnorm.Text, f.Cbx_System_Materialnorm.Items(0).ToString, f.Cbx_System_Beton_Materialnorm.Text, ""}
+                                            f.TabControl.SelectedIndex = 1
+                                            s(3) = f.Cbx_Belastung_Normauswahl.Text
+                                            f.TabControl.SelectedIndex = 0
+                                            Assert.NotSame(old, f)
+                                            Return s
+                                        End Function)
+            Assert.Equal(n.Item1, shown)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub New_RestartsClean()
+        Dim old = TestProgram.Run(Function(f)
+                                      f.Tbx_System_Stuetzweite.Text = "8"
+                                      f.MenuItem_new.PerformClick()
+                                      Return f
+                                  End Function)
+        Assert.Contains(Text("Dlg_Neustart", "german"), String.Join("|", TestProgram.Dialogs))
+        TestProgram.Run(Sub(f)
+                            Assert.NotSame(old, f)
+                            Assert.Equal("6", f.Tbx_System_Stuetzweite.Text)
+                        End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Quit_ClosesAndWritesConfig()
+        Dim config As String = IO.Path.Combine(UserData, "config.xml")
+        Dim saved As Byte() = IO.File.ReadAllBytes(config)
+        Try
+            Dim form = TestProgram.Run(Function(f)
+                                           IO.File.WriteAllText(config, "<NewDataSet />")
+                                           f.MenuItem_quit.PerformClick()
+                                           Return f
+                                       End Function)
+            Assert.True(form.IsDisposed)
+            ' A window started by a restart menu closes out of its modal loop: the hidden windows
+            ' before it then close too, the last one writing config.xml.
+            Dim written As New DataSet
+            For i As Integer = 1 To 100
+                If IO.File.ReadAllText(config).Contains("Defaultdaten") Then Exit For
+                Threading.Thread.Sleep(100)
+            Next
+            written.ReadXml(config)
+            Assert.Contains(written.Tables("Defaultdaten").Rows(0)("Norm").ToString, {"DIN 1052:2008", "SIA 265:2012", "Eurocode 5", "NTC:2008"})
+            Assert.Equal("german", written.Tables("Defaultdaten").Rows(0)("Sprache"))
+        Finally
+            IO.File.WriteAllBytes(config, saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Licence_EmptyEntryIsRefusedAndPrintStaysDisabled()
+        Dim printEnabled = TestProgram.Run(Function(f)
+                                               GetType(MainForm).GetMethod("PasswordInit", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, Nothing)
+                                               Return f.Btn_Ausdruck_Drucken.Enabled
+                                           End Function)
+        Dim asked = TestProgram.Dialogs.FindIndex(Function(d) d.Contains(Text("String_PasswordDlg_1", "german")))
+        Assert.InRange(asked, 0, 10)
+        Assert.Contains(Text("String_WrongPassword", "german"), TestProgram.Dialogs(asked + 1))
+        Assert.False(printEnabled)
+    End Sub
+
 End Class

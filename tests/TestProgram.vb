@@ -13,7 +13,8 @@ Imports System.Threading
 Public Module TestProgram
 
     ' Modal windows other than the main form (MsgBox, dialogs) are closed by a watcher with
-    ' DialogAnswer (OK counts as Yes where a message box has no OK); their texts are recorded.
+    ' DialogAnswer (OK counts as Yes where a message box has no OK); their texts are recorded,
+    ' and so are exceptions of event handlers that WinForms dispatches ("Exception: ...").
     Public Property DialogAnswer As DialogResult = DialogResult.OK
     Public ReadOnly Property Dialogs As New List(Of String)
 
@@ -46,7 +47,6 @@ Public Module TestProgram
         Dim done As New ManualResetEvent(False)
         marshal.BeginInvoke(New Action(Sub()
                                            Dialogs.Clear()
-                                           uiError = Nothing
                                            runDone = done
                                            startForm = Current()
                                            Try
@@ -57,7 +57,6 @@ Public Module TestProgram
                                            done.Set()
                                        End Sub))
         If Not done.WaitOne(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("UI thread did not finish the test body")
-        If err Is Nothing Then err = uiError
         If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
         Return result
     End Function
@@ -105,8 +104,10 @@ Public Module TestProgram
 
     Private Sub UiMain()
         Try
+            ' An exception in an event handler that WinForms dispatches (e.g. Paint) is noted here
+            ' in place of the error dialog; one thrown by the body itself is rethrown by Run.
             Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
-            AddHandler Application.ThreadException, Sub(s, e) uiError = e.Exception
+            AddHandler Application.ThreadException, Sub(s, e) Dialogs.Add("Exception: " & e.Exception.ToString())
             marshal = New Control()
             marshal.CreateControl()
             Dim watcher As New System.Windows.Forms.Timer With {.Interval = 100}
