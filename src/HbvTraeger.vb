@@ -767,7 +767,7 @@ Public Class HbvTraeger
 
       ' Converts from mm units: / 1000 ^ 2 turns mm² into m², and dividing by the beam spacing
       ' in m gives stiffness per metre of floor width. Spacing 1000 mm divides by 1.
-      Return (5 * (_Stuetzweite ^ 4) * 10) / (384 * DurchbiegungMax) / 1000 ^ 2 / (BalkenAchsAbstand / 1000)
+      Return (10 * _Stuetzweite ^ 3) / (48 * DurchbiegungMax) / 1000 ^ 2 / (BalkenAchsAbstand / 1000)
     End Get
   End Property
 

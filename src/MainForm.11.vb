@@ -399,12 +399,11 @@ Partial Public Class MainForm
         ds.Tables("acoustic").Columns.Add("NachweisErg")
 
         With ds.Tables("acoustic").Rows
-            ' Values fill columns by position, so the Tbx_Schall_Ln_w text lands in
-            ' Schallschutznorm and the last three columns stay null. WriteXml leaves null columns
-            ' out of the row element.
+            ' Values fill columns by position, so Ln,w goes to vorhSchall, where Open reads it;
+            ' the other columns stay null, and WriteXml leaves null columns out of the row element.
             .Add({ImageCmbAufbauten.SelectedIndex _
                   , Me.ImageCmbDeckentypen.SelectedIndex _
-                  , Tbx_Schall_Ln_w.Text})
+                  , Nothing, Nothing, Tbx_Schall_Ln_w.Text})
         End With
 
 #End Region 'Table Acoustic

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Interim (issue A): the MainForm Subs that MainForm calls and nothing defines. Issue B writes
-''' the start-up ones, issue C Validate_SystemTab, issue G the checks.
+''' the start-up ones, issue C Validate_SystemTab.
 ''' </summary>
 Partial Public Class MainForm
 
@@ -38,14 +38,6 @@ Partial Public Class MainForm
 
     Private Sub Validate_SystemTab(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Throw New NotImplementedException("issue C")
-    End Sub
-
-    Private Sub Brandschutznachweis()
-        Throw New NotImplementedException("issue G")
-    End Sub
-
-    Private Sub RefreshStahlbetonNachweis()
-        Throw New NotImplementedException("issue G")
     End Sub
 
 End Class

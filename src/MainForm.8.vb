@@ -125,7 +125,7 @@ Partial Public Class MainForm
             Me.HbvTraeger.BetonPlatte.Stababstand_laengs = Parsing.ParseDbl(Me.Tbx_Stb_StababstandLaengs.Text) * 10
             Me.Tbx_Stb_DurchmesserLaengsbewehrung.Text = Cbx_Stb_StabdurchmesserLaengs.Text
             Me.HbvTraeger.BetonPlatte.Stabdurchmesser_quer = CType(Cbx_Stb_StabdurchmesserQuer.Text, Double)
-            Me.HbvTraeger.BetonPlatte.Stababstand_quer = Parsing.ParseDbl(Me.Tbx_Stb_StababstandLaengs.Text) * 10
+            Me.HbvTraeger.BetonPlatte.Stababstand_quer = Parsing.ParseDbl(Me.Tbx_Stb_StababstandQuer.Text) * 10
 
             Me.RefreshStahlbetonNachweis()
         End If

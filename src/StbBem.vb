@@ -51,7 +51,7 @@ Public Class StbBem
         'Berechnung der erforderlichen Sahlfläche
         Dim e As Double = MEd / NEd
         'Biegezug ist maßgebend
-        If e < h / 2 - (h - d) Then
+        If NEd > 0 And e < h / 2 - (h - d) Then
             Stahlspannung(es)
             As1 = (NEd + FFcd) / sigsd
         Else
