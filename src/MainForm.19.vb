@@ -197,8 +197,12 @@ Partial Public Class MainForm
 
 #Region "Schallschutz"
 
+    ''' <summary>
+    ''' Ln,w from the table TrittschallschutzMatrixLaden loaded: row = floor type, column =
+    ''' build-up.
+    ''' </summary>
     Private Sub Btn_SS_Uebernehmen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_SS_Uebernehmen.Click
-        Tbx_Schall_Ln_w.Text = TsdMatrix.Tables(0).Rows(ImageCmbDeckentypen.SelectedIndex).Item(ImageCmbAufbauten.SelectedIndex).ToString
+        Tbx_Schall_Ln_w.Text = TsdMatrix.Tables("Trittschall").Rows(ImageCmbDeckentypen.SelectedIndex).Item(ImageCmbAufbauten.SelectedIndex).ToString
     End Sub
 
     ''' <summary>
