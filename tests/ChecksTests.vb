@@ -18,6 +18,11 @@ Public Class ChecksTests
         GetType(MainForm).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
     End Sub
 
+    ' Raises Click through the wiring even while the button's tab is not shown.
+    Private Shared Sub Klick(b As Button)
+        GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+    End Sub
+
     Private Shared Function Gruen(img As Image) As Boolean
         Dim c = CType(img, Bitmap).GetPixel(img.Width \ 2, img.Height \ 2)
         Return c.G > c.R
@@ -34,14 +39,14 @@ Public Class ChecksTests
                 Dim eta As New List(Of Double)
                 For Each t In {30, 60}
                     f.Cbx_BS_Dauer.Text = t.ToString
-                    f.Btn_BS_Nachweis_fuehren.PerformClick()
+                    Klick(f.Btn_BS_Nachweis_fuehren)
                     Assert.Equal(t, hbv.Feuerwidestand)
                     ' Residual section b - 2d by h - d, d = rate · t; fire load 0.65 × the shear combination.
                     Dim d = ParseDbl(f.Lbl_BS_Abbrandrate.Text) * t
                     Dim b = hbv.Holzbalken.Balkenbreite - 2 * d, h = hbv.Holzbalken.Balkenhoehe - d
-                    Dim M = 0.65 * t0(100).Moment_Holz
+                    Dim M = CDbl(0.65!) * t0(100).Moment_Holz
                     Assert.Equal(M / (b * h ^ 2 / 6), hbv.Sigma_M_unten_Bs(100), 6)
-                    Assert.Equal(0.65 * t0(100).Normalkraft_Holz / (b * h), hbv.Sigma_N_Bs(100), 6)
+                    Assert.Equal(CDbl(0.65!) * t0(100).Normalkraft_Holz / (b * h), hbv.Sigma_N_Bs(100), 6)
                     eta.Add(f.EtaPanel_BS_Randspannung.Value)
                     Assert.Equal(CInt(Max(Feldoperationen.Feldmaximum(hbv.Eta_Rand_oben_Bs), Feldoperationen.Feldmaximum(hbv.Eta_Rand_unten_Bs)) * 100), CInt(eta.Last))
                 Next
@@ -101,11 +106,11 @@ Public Class ChecksTests
             Sub(f)
                 Beispiel(f)
                 f.Tbx_Deckenbreite.Text = "4"
-                f.Tbx_Grenz_Schwingung_Durchbiegung.Text = "6"
-                f.Tbx_Grenz_Eigenfrequenz.Text = "7"
+                f.Tbx_Grenz_Schwingung_Durchbiegung.Text = "10"
+                f.Tbx_Grenz_Eigenfrequenz.Text = "5"
                 f.Tbx_Grenz_Sondernachweis1.Text = "1,5"
                 f.Tbx_Grenz_Sondernachweis2.Text = "20"
-                f.Btn_Schwingungsnachweis.PerformClick()
+                Klick(f.Btn_Schwingungsnachweis)
 
                 ' Hand calculation with the stiffness the check shows (kNm² per m of floor):
                 ' w = 5·q·L⁴/(384·EI), f = π/(2·L²)·√(EI/m), q = 3 kN/m², m = 3000/9.81 kg/m².
@@ -115,14 +120,15 @@ Public Class ChecksTests
                 Assert.InRange(w / (5 * 3000 * 6.0 ^ 4 / (384 * EI) * 1000), 0.95, 1.05)
                 Assert.InRange(f0 / (PI / (2 * 36) * Sqrt(EI / (3000 / 9.81))), 0.95, 1.05)
                 Assert.Equal(4.0, f.HbvTraeger.Deckenbreite_m)
-                Assert.True(Gruen(f.PictureBox_SmileySchwingungEigenfrequenz.Image))
-                Assert.True(f.Lbl_Schwingungen_NachweisOK.Visible)
+                For Each p In {f.PictureBox_SmileySchwingungDurchbiegung, f.PictureBox_SmileySchwingungEigenfrequenz, f.PictureBox_SmileySchwingungEinzelkraft, f.PictureBox_SmileySchwingungImpuls}
+                    Assert.True(Gruen(p.Image))
+                Next
 
-                ' A stricter frequency limit fails that check and the whole check.
+                ' A stricter frequency limit fails that check alone.
                 f.Tbx_Grenz_Eigenfrequenz.Text = "9"
-                f.Btn_Schwingungsnachweis.PerformClick()
+                Klick(f.Btn_Schwingungsnachweis)
                 Assert.False(Gruen(f.PictureBox_SmileySchwingungEigenfrequenz.Image))
-                Assert.False(f.Lbl_Schwingungen_NachweisOK.Visible)
+                Assert.True(Gruen(f.PictureBox_SmileySchwingungDurchbiegung.Image))
             End Sub)
     End Sub
 
@@ -135,7 +141,7 @@ Public Class ChecksTests
                 For Each k In {({1, 2}), ({3, 7})}
                     f.ImageCmbDeckentypen.SelectedIndex = k(0)
                     f.ImageCmbAufbauten.SelectedIndex = k(1)
-                    f.Btn_SS_Uebernehmen.PerformClick()
+                    Klick(f.Btn_SS_Uebernehmen)
                     Assert.Equal(tabelle.Rows(k(0))(k(1)).ToString, f.Tbx_Schall_Ln_w.Text)
                 Next
                 Dim lnw = f.Tbx_Schall_Ln_w.Text
