@@ -1,4 +1,5 @@
 Imports System.Math
+Imports System.Linq
 Imports System.Reflection
 
 ''' <summary>
@@ -21,6 +22,32 @@ Public Class ChecksTests
     ' Raises Click through the wiring even while the button's tab is not shown.
     Private Shared Sub Klick(b As Button)
         GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(b, {EventArgs.Empty})
+    End Sub
+
+    ' Mono's file dialog reports OK only through its own Save/Open button: press it, then let the
+    ' watcher answer the rest.
+    Private Shared Sub MitDateidialog(aktion As Action)
+        Dim t As New Timer With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms
+                                   For Each b In d.Controls.OfType(Of Button)()
+                                       If d.Modal AndAlso (b.Text = "Save" OrElse b.Text = "Open") Then
+                                           t.Stop()
+                                           TestProgram.DialogAnswer = DialogResult.OK
+                                           b.PerformClick()
+                                           Return
+                                       End If
+                                   Next
+                               Next
+                           End Sub
+        TestProgram.DialogAnswer = DialogResult.None
+        t.Start()
+        Try
+            aktion()
+        Finally
+            t.Stop()
+            TestProgram.DialogAnswer = DialogResult.OK
+        End Try
     End Sub
 
     Private Shared Function Gruen(img As Image) As Boolean
@@ -59,7 +86,7 @@ Public Class ChecksTests
                 ' A duration that is no number is refused with the program's message.
                 f.Cbx_BS_Dauer.Text = "x"
                 Aufruf(f, "Cbx_BS_Dauer_Validating", f.Cbx_BS_Dauer, New ComponentModel.CancelEventArgs)
-                Assert.Contains(f.Sprache.EM_NotNumeric, TestProgram.Dialogs)
+                Assert.Contains(f.Sprache.EM_NotNumeric, String.Join(vbLf, TestProgram.Dialogs))
                 Assert.Equal(60, hbv.Feuerwidestand)
                 f.Cbx_BS_Dauer.Text = "30"
             End Sub)
@@ -147,11 +174,11 @@ Public Class ChecksTests
                 Dim lnw = f.Tbx_Schall_Ln_w.Text
 
                 f.SaveFileDlg.FileName = datei
-                Aufruf(f, "MenuItem_Save_Click", f, EventArgs.Empty)
+                MitDateidialog(Sub() Aufruf(f, "MenuItem_Save_Click", f, EventArgs.Empty))
                 f.Tbx_Schall_Ln_w.Text = "0"
                 f.ImageCmbAufbauten.SelectedIndex = 0
                 f.OpenFileDlg.FileName = datei
-                Aufruf(f, "MenuItem_Open_Click", f, EventArgs.Empty)
+                MitDateidialog(Sub() Aufruf(f, "MenuItem_Open_Click", f, EventArgs.Empty))
                 Assert.Equal(lnw, f.Tbx_Schall_Ln_w.Text)
                 Assert.Equal(7, f.ImageCmbAufbauten.SelectedIndex)
             End Sub)
