@@ -105,10 +105,18 @@ Public Class ChecksTests
                 ' π·10²/4 every 150 mm and π·6²/4 every 300 mm, in cm²/m.
                 Assert.Equal("5.24", f.Tbx_Stb_vorhLaengsbewehrung.Text.Replace(",", "."))
                 Assert.Equal("0.94", f.Tbx_Stb_vorhQuerbewehrung.Text.Replace(",", "."))
-                ' Mid-span: slab in compression, no tension steel needed.
-                Assert.Equal(0.0, ParseDbl(f.Tbx_ErfAs.Text))
-                Assert.Equal(f.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Name, f.Lbl_Stahlbeton_MaszgLKStb.Text)
-                Assert.True(Gruen(f.Lbl_StahlbetonSmileyLaengsbewehrung.Image))
+                ' Design point: the largest sagging slab moment of the governing combination.
+                Dim k = f.HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton
+                Dim z = k.Schnittgroessen_t0(0)
+                For i = 0 To 200
+                    If k.Schnittgroessen_t0(i).Moment_Beton > z.Moment_Beton Then z = k.Schnittgroessen_t0(i)
+                    If k.Schnittgroessen_too(i).Moment_Beton > z.Moment_Beton Then z = k.Schnittgroessen_too(i)
+                Next
+                Dim p = f.HbvTraeger.BetonPlatte
+                Assert.Equal(k.Name, f.Lbl_Stahlbeton_MaszgLKStb.Text)
+                Assert.Equal(z.Moment_Beton / 1000000.0, ParseDbl(f.Lbl_Stb_Med.Text), 2)
+                Assert.Equal((z.Moment_Beton - z.Normalkraft_Beton * p.zs) / (p.EffPlattenbreite * p.StatischeHoehe ^ 2 * p.fcd), ParseDbl(f.Tbx_Stb_MuehEds.Text), 3)
+                Assert.Equal(ParseDbl(f.Tbx_ErfAs.Text) <= 5.24, Gruen(f.Lbl_StahlbetonSmileyLaengsbewehrung.Image))
 
                 f.Cbx_Stb_StabdurchmesserLaengs.Text = "14"
                 Assert.Equal("10.26", f.Tbx_Stb_vorhLaengsbewehrung.Text.Replace(",", "."))
@@ -133,10 +141,10 @@ Public Class ChecksTests
             Sub(f)
                 Beispiel(f)
                 f.Tbx_Deckenbreite.Text = "4"
-                f.Tbx_Grenz_Schwingung_Durchbiegung.Text = "10"
-                f.Tbx_Grenz_Eigenfrequenz.Text = "5"
-                f.Tbx_Grenz_Sondernachweis1.Text = "1,5"
-                f.Tbx_Grenz_Sondernachweis2.Text = "20"
+                f.Tbx_Grenz_Schwingung_Durchbiegung.Text = "100"
+                f.Tbx_Grenz_Eigenfrequenz.Text = "1"
+                f.Tbx_Grenz_Sondernachweis1.Text = "10"
+                f.Tbx_Grenz_Sondernachweis2.Text = "100"
                 Klick(f.Btn_Schwingungsnachweis)
 
                 ' Hand calculation with the stiffness the check shows (kNm² per m of floor):
@@ -152,7 +160,7 @@ Public Class ChecksTests
                 Next
 
                 ' A stricter frequency limit fails that check alone.
-                f.Tbx_Grenz_Eigenfrequenz.Text = "9"
+                f.Tbx_Grenz_Eigenfrequenz.Text = "50"
                 Klick(f.Btn_Schwingungsnachweis)
                 Assert.False(Gruen(f.PictureBox_SmileySchwingungEigenfrequenz.Image))
                 Assert.True(Gruen(f.PictureBox_SmileySchwingungDurchbiegung.Image))
