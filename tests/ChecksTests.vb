@@ -7,7 +7,7 @@ Imports System.Reflection
 ''' </summary>
 Public Class ChecksTests
 
-    ' Worked example: the start-up beam (span 6 m, spacing 1 m) with g = 3 kN/m² permanent.
+    ' Worked example: the program's beam with g = 3 kN/m² permanent as its only load.
     Private Shared Sub Beispiel(f As MainForm)
         Dim hbv = f.HbvTraeger
         hbv.Lastfaelle.Clear()
@@ -152,8 +152,9 @@ Public Class ChecksTests
                 Dim EI = ParseDbl(f.Lbl_Schwingungen_Steifigkeit_Em.Text) * 1000.0
                 Dim w = ParseDbl(f.Tbx_DurchbiegungSchwingung.Text)
                 Dim f0 = ParseDbl(f.Tbx_Eigenfrequenz.Text)
-                Assert.InRange(w / (5 * 3000 * 6.0 ^ 4 / (384 * EI) * 1000), 0.95, 1.05)
-                Assert.InRange(f0 / (PI / (2 * 36) * Sqrt(EI / (3000 / 9.81))), 0.95, 1.05)
+                Dim L = f.HbvTraeger.Stuetzweite / 1000
+                Assert.InRange(w / (5 * 3000 * L ^ 4 / (384 * EI) * 1000), 0.95, 1.05)
+                Assert.InRange(f0 / (PI / (2 * L ^ 2) * Sqrt(EI / (3000 / 9.81))), 0.95, 1.05)
                 Assert.Equal(4.0, f.HbvTraeger.Deckenbreite_m)
                 For Each p In {f.PictureBox_SmileySchwingungDurchbiegung, f.PictureBox_SmileySchwingungEigenfrequenz, f.PictureBox_SmileySchwingungEinzelkraft, f.PictureBox_SmileySchwingungImpuls}
                     Assert.True(Gruen(p.Image))
