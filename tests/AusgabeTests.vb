@@ -7,10 +7,14 @@ Public Class AusgabeTests
 
     Private Shared Answering As Timer
 
-    ' Leaves no dialog answer or file-dialog timer to the next test.
+    ' Leaves no dialog answer or file-dialog timer to the next test, and the program on its first tab.
     Public Sub Dispose() Implements IDisposable.Dispose
         TestProgram.DialogAnswer = DialogResult.OK
-        TestProgram.Run(Sub(F) Answering?.Dispose())
+        TestProgram.Run(
+            Sub(F)
+                Answering?.Dispose()
+                Show(F, F.TabPage_System)
+            End Sub)
     End Sub
 
     ' Report on the example the program starts with: the pictures of the visited tabs, the ULS
