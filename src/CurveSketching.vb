@@ -149,7 +149,9 @@ Public Class CurveSketching
         g.DrawLine(marker, pk.X, 0, pk.X, size.Height)
         Dim text As String = (_curve(k) / UnitFactor).ToString("0.00") & Unit
         If deckung AndAlso k < Deckungslinie.Length Then text &= " / " & (Deckungslinie(k) / UnitFactor).ToString("0.00") & Unit
-        g.DrawString(text, font, Brushes.Black, pk.X + 2, textH)
+        ' The value stands beside the curve point, kept clear of the label lines.
+        Dim yText As Single = CSng(y0 + sy * _curve(k) / UnitFactor) - textH
+        g.DrawString(text, font, Brushes.Black, pk.X + 2, Math.Min(Math.Max(yText, textH), size.Height - 2.5! * textH))
 
         If ExtrempunkteEnabe Then
             Dim iMax As Integer = Array.IndexOf(_curve, _curve.Max())
