@@ -149,8 +149,9 @@ Public Class CurveSketching
         g.DrawLine(marker, pk.X, 0, pk.X, size.Height)
         Dim text As String = (_curve(k) / UnitFactor).ToString("0.00") & Unit
         If deckung AndAlso k < Deckungslinie.Length Then text &= " / " & (Deckungslinie(k) / UnitFactor).ToString("0.00") & Unit
-        ' The value stands beside the curve point, kept clear of the label lines.
-        Dim yText As Single = CSng(y0 + sy * _curve(k) / UnitFactor) - textH
+        ' The value stands beside the curve point, on the side away from the tick labels above
+        ' the base line, kept clear of the label lines.
+        Dim yText As Single = CSng(y0 + sy * _curve(k) / UnitFactor) + If(_curve(k) < 0, -textH, 2)
         g.DrawString(text, font, Brushes.Black, pk.X + 2, Math.Min(Math.Max(yText, textH), size.Height - 2.5! * textH))
 
         If ExtrempunkteEnabe Then
