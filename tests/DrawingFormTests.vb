@@ -100,10 +100,14 @@ Public Class DrawingFormTests
     <Fact>
     Public Sub Belastung_SketchShowsAllThreeLoadTypes()
         TestProgram.Run(Sub(f)
+                            ' Only the self-weight row to begin with (the tab rebuilds the loads on leaving).
                             System(f, False)
+                            Dim g = f.DataGridView_Belastung
+                            Do While g.Rows.Count > 2 : g.Rows.RemoveAt(1) : Loop
+                            Tab(f, 0)
+                            Tab(f, 1)
                             Dim blau As Func(Of Color, Boolean) = AddressOf DrawingTests.Blau
                             Dim nurEigengewicht = Inhalt(Bild(f.PicBox_Belastung), blau)
-                            Dim g = f.DataGridView_Belastung
                             Dim kat = g.Rows(0).Cells(6).Value
                             g.Rows.Add(Nothing, f.Sprache.String_Blocklast, 3.0, 1.5, 2.0, f.Sprache.String_mittel, kat, 0.7, 0.5, 0.3, "")
                             g.Rows.Add(Nothing, f.Sprache.String_Einzellast, 5.0, 4.5, Nothing, f.Sprache.String_kurz, kat, 0.7, 0.5, 0.3, "")
@@ -112,7 +116,7 @@ Public Class DrawingFormTests
                             Tab(f, 1)
                             Dim alle = Bild(f.PicBox_Belastung)
                             Dim arten = f.HbvTraeger.Lastfaelle.Select(Function(l) l.Lastart).ToArray()
-                            For i = 1 To 3 : g.Rows.RemoveAt(1) : Next
+                            Do While g.Rows.Count > 2 : g.Rows.RemoveAt(1) : Loop
                             Tab(f, 0)
 
                             Assert.Equal({Enums.Lastart.Gleichlast, Enums.Lastart.Blocklast, Enums.Lastart.Einzellast, Enums.Lastart.Gleichlast}, arten)
@@ -174,12 +178,12 @@ Public Class DrawingFormTests
     Public Sub Stahlbeton_LegendShowsTheBarsAtTheirSpacing()
         TestProgram.Run(Sub(f)
                             Dim platte = f.HbvTraeger.BetonPlatte
-                            Dim alt = platte.Stababstand_laengs
+                            Dim alt = {platte.Betondeckung, platte.Stabdurchmesser_laengs, platte.Stababstand_laengs}
                             platte.Betondeckung = 20 : platte.Stabdurchmesser_laengs = 10 : platte.Stababstand_laengs = 150
                             Dim weit = Bild(f.PictureBox_LegendeStahlbeton)
                             platte.Stababstand_laengs = 100
                             Dim eng = Bild(f.PictureBox_LegendeStahlbeton)
-                            platte.Stababstand_laengs = alt
+                            platte.Betondeckung = alt(0) : platte.Stabdurchmesser_laengs = alt(1) : platte.Stababstand_laengs = alt(2)
                             Assert.True(Inhalt(weit) > 3000)
                             Assert.True(Unterschied(weit, eng) > 200)
                             Assert.NotNull(f.print_StahlbetonGrafik)
@@ -201,7 +205,9 @@ Public Class DrawingFormTests
                             f.TrackBar_Position.Value = 50
                             Ausloesen(f.TrackBar_Position, "OnScroll")
                             Dim nachher = kurven.Select(Function(k) Bild(k.PicBoxCurve)).ToArray()
-                            Dim eta = f.EtaPanel_Tragfaehigkeit_Randspannung.Value
+                            Dim eta = f.EtaPanel_Tragfaehigkeit_Randspannung.Value, index = f.CurveNormBet.TrackIndex
+                            f.TrackBar_Position.Value = 0
+                            Ausloesen(f.TrackBar_Position, "OnScroll")
                             System(f, False)
 
                             For i = 0 To 5
@@ -210,7 +216,7 @@ Public Class DrawingFormTests
                                 ' A quarter of the span over 4/5 of the width.
                                 Assert.InRange(Marker(nachher(i)) - Marker(vorher(i)), 0.2 * nachher(i).Width - 3, 0.2 * nachher(i).Width + 3)
                             Next
-                            Assert.Equal(50, f.CurveNormBet.TrackIndex)
+                            Assert.Equal(50, index)
                             Assert.InRange(eta, f.HbvTraeger.EtaRandspannung_t0(50) * 100 - 1, f.HbvTraeger.EtaRandspannung_t0(50) * 100 + 1)
                             Assert.NotEqual(too, f.CurveMomentBet.Curve)
                         End Sub)
@@ -229,6 +235,9 @@ Public Class DrawingFormTests
                             Ausloesen(f.Tracker_Stuetzbewehrung.HBVTracker, "OnScroll")
                             Dim b = Bild(f.CurveErfAs.PicBoxCurve)
                             Dim erf = f.CurveErfAs.Curve
+                            Dim index = f.CurveErfAs.TrackIndex
+                            f.Tbx_Stuetzbewehrung_As1.Text = "0"
+                            Ausloesen(f.Btn_Stuetzbewehrung_As_uebernehmen, "OnClick")
                             System(f, False)
 
                             Dim rot = f.CurveErfAs.PolygonColor.ToArgb, blau = f.CurveErfAs.PolygonColorDeckung.ToArgb
@@ -237,7 +246,7 @@ Public Class DrawingFormTests
                             ' The provided 3 cm² from 2 m to 4 m: a blue line off the base line over a third of the span.
                             Dim deckung = DrawingTests.Spalten(b, CInt(b.Height * 0.2) + 3, b.Height - 1, Function(c) c.ToArgb = blau)
                             Assert.InRange(deckung.Item2 - deckung.Item1, 0.8 * b.Width / 3 - 8, 0.8 * b.Width / 3 + 8)
-                            Assert.Equal(100, f.CurveErfAs.TrackIndex)
+                            Assert.Equal(100, index)
                             Assert.InRange(Marker(b), b.Width / 2 - 3, b.Width / 2 + 3)
                         End Sub)
     End Sub
@@ -254,15 +263,19 @@ Public Class DrawingFormTests
                             Dim gzt = f.PrintElementeGZT.Count, ggt = f.PrintElementeGGT.Count
                             Ausloesen(f.Btn_Tragfaehigkeit_InDruckliste, "OnClick")
                             Ausloesen(f.Btn_ErgebnisseGebrauchstauglichkeitUebernehmen, "OnClick")
-
-                            Assert.Equal(gzt + 5, f.PrintElementeGZT.Count)
-                            Assert.Equal(ggt + 1, f.PrintElementeGGT.Count)
+                            Dim gztBilder = f.PrintElementeGZT.Count, ggtBilder = f.PrintElementeGGT.Count
                             Dim bild = GetType(PrintingImage).GetField("_pic", BindingFlags.NonPublic Or BindingFlags.Instance)
-                            ' 120 x 50 mm at 300 dpi, drawn; then the deflection picture 120 x 60 mm.
                             Dim erstes = CType(bild.GetValue(f.PrintElementeGZT(gzt)), Bitmap)
+                            Dim durchbiegung = CType(bild.GetValue(f.PrintElementeGGT(ggt)), Bitmap)
+                            Ausloesen(f.Btn_RemovePrintElementsGZT, "OnClick")
+                            Ausloesen(f.Btn_RemovePrintElementsGGT, "OnClick")
+
+                            Assert.Equal(gzt + 5, gztBilder)
+                            Assert.Equal(ggt + 1, ggtBilder)
+                            ' 120 x 50 mm at 300 dpi, drawn; then the deflection picture 120 x 60 mm.
                             Assert.Equal(New Size(1417, 591), erstes.Size)
                             Assert.True(Inhalt(erstes) > 10000)
-                            Assert.True(Inhalt(CType(bild.GetValue(f.PrintElementeGGT(ggt)), Bitmap)) > 10000)
+                            Assert.True(Inhalt(durchbiegung) > 10000)
                         End Sub)
     End Sub
 
