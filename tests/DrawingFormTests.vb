@@ -65,22 +65,22 @@ Public Class DrawingFormTests
         Loop
     End Sub
 
-    ''' <summary>Span 6 m with or without the inner support at 3 m, as typed on the System tab.</summary>
+    ''' <summary>Span 6 m with or without the inner support at 3 m, as typed on the System tab;
+    ''' leaving the tab takes the input, and the program is back on the System tab.</summary>
     Private Shared Sub System(f As MainForm, zweifeld As Boolean)
         Tab(f, 0)
         f.CheckBox_System_Innenlager1.Checked = zweifeld
         If zweifeld Then f.Tbx_System_Innenlager1.Text = "3"
         Tab(f, 1)
+        Tab(f, 0)
     End Sub
 
     <Fact>
     Public Sub System_ElevationShowsInnerSupportAndSectionItsShape()
         TestProgram.Run(Sub(f)
                             System(f, False)
-                            Tab(f, 0)
                             Dim einfeld = Bild(f.PicBox_System)
                             System(f, True)
-                            Tab(f, 0)
                             Dim zweifeld = Bild(f.PicBox_System)
                             Assert.True(Inhalt(einfeld) > 5000)
                             Assert.True(Unterschied(einfeld, zweifeld) > 50)
@@ -102,6 +102,7 @@ Public Class DrawingFormTests
         TestProgram.Run(Sub(f)
                             ' Only the self-weight row to begin with (the tab rebuilds the loads on leaving).
                             System(f, False)
+                            Tab(f, 1)
                             Dim g = f.DataGridView_Belastung
                             Do While g.Rows.Count > 2 : g.Rows.RemoveAt(1) : Loop
                             Tab(f, 0)
