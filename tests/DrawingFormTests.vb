@@ -167,8 +167,12 @@ Public Class DrawingFormTests
                             f.RadioBtn_System_Dippelbaum.Checked = True
                             Dim dippel = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
                             f.RadioBtn_System_Rechteckquerschnitt.Checked = True
-                            ' The charred layer is red in both.
+                            f.Cbx_BS_Dauer.Text = "60"
+                            Dim sechzig = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
+                            f.Cbx_BS_Dauer.Text = "30"
+                            ' The charred layer is red in both, and deeper after 60 minutes.
                             Assert.True(Inhalt(rechteck, rot) > 100)
+                            Assert.True(Inhalt(sechzig, rot) > 1.5 * Inhalt(rechteck, rot))
                             Assert.True(Inhalt(dippel, rot) > 100)
                             Assert.True(Unterschied(rechteck, dippel) > 1000)
                             Assert.NotNull(f.print_Querschnitt_BS)
@@ -176,17 +180,19 @@ Public Class DrawingFormTests
     End Sub
 
     <Fact>
-    Public Sub Stahlbeton_LegendShowsTheBarsAtTheirSpacing()
+    Public Sub Stahlbeton_LegendShowsTheBarDiameter()
         TestProgram.Run(Sub(f)
-                            Dim platte = f.HbvTraeger.BetonPlatte
-                            Dim alt = {platte.Betondeckung, platte.Stabdurchmesser_laengs, platte.Stababstand_laengs}
-                            platte.Betondeckung = 20 : platte.Stabdurchmesser_laengs = 10 : platte.Stababstand_laengs = 150
-                            Dim weit = Bild(f.PictureBox_LegendeStahlbeton)
-                            platte.Stababstand_laengs = 100
-                            Dim eng = Bild(f.PictureBox_LegendeStahlbeton)
-                            platte.Betondeckung = alt(0) : platte.Stabdurchmesser_laengs = alt(1) : platte.Stababstand_laengs = alt(2)
-                            Assert.True(Inhalt(weit) > 3000)
-                            Assert.True(Unterschied(weit, eng) > 200)
+                            Dim schwarz As Func(Of Color, Boolean) = Function(c) c.A > 0 AndAlso c.R < 30 AndAlso c.G < 30 AndAlso c.B < 30
+                            Dim alt = f.Cbx_Stb_StabdurchmesserLaengs.Text
+                            f.Tbx_Stb_StababstandLaengs.Text = "15"
+                            f.Cbx_Stb_StabdurchmesserLaengs.Text = "8"
+                            Dim duenn = Bild(f.PictureBox_LegendeStahlbeton)
+                            f.Cbx_Stb_StabdurchmesserLaengs.Text = "20"
+                            Dim dick = Bild(f.PictureBox_LegendeStahlbeton)
+                            f.Cbx_Stb_StabdurchmesserLaengs.Text = alt
+
+                            Assert.True(Inhalt(duenn) > 3000)
+                            Assert.True(Inhalt(dick, schwarz) > Inhalt(duenn, schwarz) + 50)
                             Assert.NotNull(f.print_StahlbetonGrafik)
                         End Sub)
     End Sub
