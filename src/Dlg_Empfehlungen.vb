@@ -1,11 +1,13 @@
-''' <summary>
-''' Interim (issue A): the recommended deflection limits. Issue H shows them.
-''' </summary>
 Public Class Dlg_Empfehlungen
-    Inherits Form
 
+    ''' <summary>
+    ''' Shows the recommended deflection limits of the given table read-only; the OK button
+    ''' closes the dialog. The title is the caption of the button that opens it.
+    ''' </summary>
     Public Sub New(ByVal Empfehlungen As DataTable)
-        Throw New NotImplementedException("issue H")
+        InitializeComponent()
+        Me.Text = MainForm.Sprache.Btn_EmpfehlungDurchbiegung
+        DataGridView_Empfehlungen.DataSource = Empfehlungen
     End Sub
 
 End Class

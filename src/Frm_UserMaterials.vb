@@ -29,6 +29,7 @@ Public Class Frm_UserMaterials
         Hinweis_EigeneWerkstoffe = Sprache.String_Hinweis_EigeneWerkstoffe
 
         InitializeComponent()
+        Me.Text = Caption
         _path = DatenbankPfad
         Try
             _dataset.ReadXml(_path)

@@ -339,7 +339,7 @@ Partial Public Class MainForm
                 Me.NumUp10.Value = Decimal.Parse(ds.Tables("fasterners").Rows(0).Item("num10"), myCI)
                 ' The change handler is called once, by hand, after all ten values are set, so it
                 ' sees the complete set instead of firing for each intermediate value.
-                Me.NumUp01_ValueChanged(NumericUpDown1, New System.EventArgs)
+                Me.NumUp01_ValueChanged(NumUp01, New System.EventArgs)
 
                 '==============================================================================
                 ' Tab 4 Stahlbeton
