@@ -21,10 +21,6 @@ Partial Public Class MainForm
         ' gets the message below.
         If (TabControl.SelectedTab.Name = TabControl.TabPages(0).Name) Then
 
-            ' This flag stays False while the controls are filled and is set back to True only
-            ' after loading, just before revalidation.
-            FlagInitialized = False
-
             '-------------- NEU: Datei öffnen ------------------------------------------
             If (OpenFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Dim ds As New DataSet("Hbv5Data")
@@ -54,6 +50,9 @@ Partial Public Class MainForm
                     MsgBox(Sprache.EM_OpenNorm & nl & SaveNorm, MsgBoxStyle.Information)
                     Exit Sub
                 End If
+                ' This flag stays False while the controls are filled and is set back to True only
+                ' after loading, just before revalidation.
+                FlagInitialized = False
                 ' A version mismatch only warns, and loading continues with the same file.
                 If Version.ToString <> ds.Tables("metadata").Rows(0).Item("version").ToString Then
                     MsgBox(Sprache.EM_OldVersion & " " & ds.Tables("metadata").Rows(0).Item("version").ToString & " (c) " & ds.Tables("metadata").Rows(0).Item("date").ToString)
