@@ -437,6 +437,8 @@ Partial Public Class MainForm
             ' the loaded values.
             Validate_SystemTab(Tbx_System_Balkenbreite, New System.ComponentModel.CancelEventArgs)
             Me.Btn_Stuetzbewehrung_uebernehmen_Click(Btn_Stuetzbewehrung_As_uebernehmen, New System.EventArgs)
+            ' The zone count was selected while the handler was idle; the model takes it here.
+            Cbx_Verbinderanordnung_OptiBereiche_SelectedIndexChanged(Cbx_Verbinderanordnung_OptiBereiche, New System.EventArgs)
             Me.Flag_IterationDone = False
             Me.CurveErfAs.Refresh()
         Else

@@ -127,6 +127,8 @@ Public Module TestProgram
 
     ''' <summary>Closes modal windows other than main windows, and notes new main windows.</summary>
     Private Sub Watch(sender As Object, e As EventArgs)
+        ' A file dialog shows the same window each time it opens.
+        Handled.RemoveWhere(Function(h) Not h.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If TypeOf f Is MainForm Then
                 If Seen.Add(f) Then AddHandler f.Shown, Sub() If f IsNot startForm AndAlso runDone IsNot Nothing Then runDone.Set()
@@ -137,7 +139,12 @@ Public Module TestProgram
                 If answer = DialogResult.OK AndAlso buttons IsNot Nothing AndAlso
                    CType(buttons.GetValue(f), MessageBoxButtons) >= MessageBoxButtons.YesNoCancel AndAlso
                    CType(buttons.GetValue(f), MessageBoxButtons) <= MessageBoxButtons.YesNo Then answer = DialogResult.Yes
-                f.DialogResult = answer
+                If answer = DialogResult.OK AndAlso f.AcceptButton IsNot Nothing AndAlso f.GetType().DeclaringType Is GetType(CommonDialog) Then
+                    ' A file dialog takes its preset FileName only through its own OK button.
+                    f.BeginInvoke(New Action(AddressOf f.AcceptButton.PerformClick))
+                Else
+                    f.DialogResult = answer
+                End If
             End If
         Next
     End Sub
@@ -151,6 +158,7 @@ Public Module TestProgram
         While pending.Count > 0
             Dim c As Control = pending.Pop()
             If Not String.IsNullOrEmpty(c.Text) Then texts.Add(c.Text)
+            If TypeOf c Is DataGridView Then texts.AddRange(From r As DataGridViewRow In CType(c, DataGridView).Rows, cell As DataGridViewCell In r.Cells Select CStr(cell.FormattedValue))
             For Each child As Control In c.Controls
                 pending.Push(child)
             Next
