@@ -26,19 +26,19 @@ Partial Class Dlg_Empfehlungen
         '
         Me.DataGridView_Empfehlungen.AllowUserToAddRows = False
         Me.DataGridView_Empfehlungen.AllowUserToDeleteRows = False
-        Me.DataGridView_Empfehlungen.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DataGridView_Empfehlungen.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DataGridView_Empfehlungen.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView_Empfehlungen.Location = New System.Drawing.Point(12, 12)
         Me.DataGridView_Empfehlungen.Name = "DataGridView_Empfehlungen"
         Me.DataGridView_Empfehlungen.ReadOnly = True
         Me.DataGridView_Empfehlungen.RowHeadersVisible = False
-        Me.DataGridView_Empfehlungen.Size = New System.Drawing.Size(600, 200)
+        Me.DataGridView_Empfehlungen.Size = New System.Drawing.Size(600, 120)
         Me.DataGridView_Empfehlungen.TabIndex = 0
         '
         'Btn_OK
         '
         Me.Btn_OK.DialogResult = System.Windows.Forms.DialogResult.OK
-        Me.Btn_OK.Location = New System.Drawing.Point(512, 222)
+        Me.Btn_OK.Location = New System.Drawing.Point(512, 142)
         Me.Btn_OK.Name = "Btn_OK"
         Me.Btn_OK.Size = New System.Drawing.Size(100, 28)
         Me.Btn_OK.TabIndex = 1
@@ -51,7 +51,7 @@ Partial Class Dlg_Empfehlungen
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Btn_OK
-        Me.ClientSize = New System.Drawing.Size(624, 262)
+        Me.ClientSize = New System.Drawing.Size(624, 182)
         Me.Controls.Add(Me.Btn_OK)
         Me.Controls.Add(Me.DataGridView_Empfehlungen)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
