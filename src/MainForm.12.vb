@@ -96,6 +96,7 @@ Partial Public Class MainForm
                 End If
 
                 Me.RadioBtn_System_Dippelbaum.Checked = CBool(ds.Tables("geometry").Rows(0).Item("isdippelbaum"))
+                Me.RadioBtn_System_Rechteckquerschnitt.Checked = Not CBool(ds.Tables("geometry").Rows(0).Item("isdippelbaum"))
 
                 ' Cross-section sizes are divided by 10 for display. Example: 160 becomes "16.00".
                 Me.Tbx_System_Balkenbreite.Text = (Double.Parse(ds.Tables("geometry").Rows(0).Item("balkenbreite"), myCI) / 10).ToString("0.00")
@@ -322,6 +323,8 @@ Partial Public Class MainForm
 
                 Me.CheckBox_Verbinder_AuflagerLinks90.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("links90"))
                 Me.CheckBox_Verbinder_AuflagerRechts90.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("rechts90"))
+                ' As above, the button to check is set True; its handler reads Gleichverteilung.
+                Me.RadioButton_Verbinder_Gleichverteilung.Checked = Not CBool(ds.Tables("fasterners").Rows(0).Item("querverteilung_bsopti"))
                 Me.RadioButton_Verbinder_Brandschutzverteilung.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("querverteilung_bsopti"))
 
                 ' Decimal.Parse uses the "." culture. Setting Value outside a NumericUpDown's

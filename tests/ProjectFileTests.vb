@@ -52,17 +52,20 @@ Public Class ProjectFileTests
             f.Tbx_Stb_StababstandQuer.Text = "15"
             f.ImageCmbAufbauten.SelectedIndex = 0
             f.Tbx_Ausdruck_Projekt.Text = ""
+            f.RadioBtn_System_Dippelbaum.Checked = True
+            f.RadioButton_Verbinder_Brandschutzverteilung.Checked = True
             f.OpenFileDlg.FileName = file
             f.MenuItem_open.PerformClick()
             Return New Object() {vorher, Lasten(f), f.Tbx_System_Stuetzweite.Text, f.HbvTraeger.Stuetzweite,
                 f.HbvTraeger.InnenLager1.Lager_Existiert, f.HbvTraeger.InnenLager1.LagerPosition,
                 f.HbvTraeger.OptBereiche, f.NumUp02.Value, f.Tbx_Stuetzbewehrung_As1.Text, f.Tbx_Stb_StababstandQuer.Text,
-                f.ImageCmbAufbauten.SelectedIndex, f.Tbx_Ausdruck_Projekt.Text}
+                f.ImageCmbAufbauten.SelectedIndex, f.Tbx_Ausdruck_Projekt.Text, f.RadioBtn_System_Rechteckquerschnitt.Checked,
+                f.HbvTraeger.Holzbalken.IsDippelbaum, f.RadioButton_Verbinder_Gleichverteilung.Checked, f.HbvTraeger.Schubfuge.VerbinderBrandschutzOptimiert}
         End Function)
 
         Assert.Equal(4, CStr(s(0)).Split(";"c).Length)
         Assert.Equal(s(0), s(1))
-        Assert.Equal(New Object() {"7.500", 7500.0!, True, 3500.0, 4, 240D, "3.50", "12.0", 3, "Projekt H"}, s.Skip(2).ToArray())
+        Assert.Equal(New Object() {"7.500", 7500.0!, True, 3500.0, 4, 240D, "3.50", "12.0", 3, "Projekt H", True, False, True, False}, s.Skip(2).ToArray())
     End Sub
 
     <Fact>
