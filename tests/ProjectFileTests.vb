@@ -37,6 +37,7 @@ Public Class ProjectFileTests
             f.Tbx_Stuetzbewehrung_As1.Text = "3.50"
             f.Tbx_Stb_StababstandQuer.Text = "12"
             f.ImageCmbAufbauten.SelectedIndex = 3
+            f.Cbx_BS_Dauer.SelectedIndex = 1
             f.Tbx_Ausdruck_Projekt.Text = "Projekt H"
             Dim vorher As String = Lasten(f)
             f.SaveFileDlg.FileName = file
@@ -51,6 +52,7 @@ Public Class ProjectFileTests
             f.Tbx_Stuetzbewehrung_As1.Text = "0"
             f.Tbx_Stb_StababstandQuer.Text = "15"
             f.ImageCmbAufbauten.SelectedIndex = 0
+            f.Cbx_BS_Dauer.SelectedIndex = 0
             f.Tbx_Ausdruck_Projekt.Text = ""
             f.RadioBtn_System_Dippelbaum.Checked = True
             f.RadioButton_Verbinder_Brandschutzverteilung.Checked = True
@@ -59,13 +61,13 @@ Public Class ProjectFileTests
             Return New Object() {vorher, Lasten(f), f.Tbx_System_Stuetzweite.Text, f.HbvTraeger.Stuetzweite,
                 f.HbvTraeger.InnenLager1.Lager_Existiert, f.HbvTraeger.InnenLager1.LagerPosition,
                 f.HbvTraeger.OptBereiche, f.NumUp02.Value, f.Tbx_Stuetzbewehrung_As1.Text, f.Tbx_Stb_StababstandQuer.Text,
-                f.ImageCmbAufbauten.SelectedIndex, f.Tbx_Ausdruck_Projekt.Text, f.RadioBtn_System_Rechteckquerschnitt.Checked,
+                f.ImageCmbAufbauten.SelectedIndex, f.HbvTraeger.Feuerwidestand, f.Tbx_Ausdruck_Projekt.Text, f.RadioBtn_System_Rechteckquerschnitt.Checked,
                 f.HbvTraeger.Holzbalken.IsDippelbaum, f.RadioButton_Verbinder_Gleichverteilung.Checked, f.HbvTraeger.Schubfuge.VerbinderBrandschutzOptimiert}
         End Function)
 
         Assert.Equal(4, CStr(s(0)).Split(";"c).Length)
         Assert.Equal(s(0), s(1))
-        Assert.Equal(New Object() {"7.500", 7500.0!, True, 3500.0, 4, 240D, "3.50", "12.0", 3, "Projekt H", True, False, True, False}, s.Skip(2).ToArray())
+        Assert.Equal(New Object() {"7.500", 7500.0!, True, 3500.0, 4, 240D, "3.50", "12.0", 3, 60, "Projekt H", True, False, True, False}, s.Skip(2).ToArray())
     End Sub
 
     <Fact>
