@@ -1,5 +1,11 @@
 ''' <summary>Jobs of issue H: project files (Save/Open) and the load grid's delete button.</summary>
 Public Class ProjectFileTests
+    Implements IDisposable
+
+    ''' <summary>Other tests expect the program as it starts: File > New after each test here.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        TestProgram.Run(Sub(f) f.MenuItem_new.PerformClick())
+    End Sub
 
     ''' <summary>Two spans (inner support at 3.5 m of 7.5 m) with a uniform, a point and a block
     ''' load entered in the load grid, committed by leaving the load tab.</summary>

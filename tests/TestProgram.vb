@@ -50,13 +50,22 @@ Public Module TestProgram
                                            runDone = done
                                            startForm = Current()
                                            Try
-                                               result = body(CType(startForm, MainForm))
+                                               If startForm IsNot Nothing Then result = body(CType(startForm, MainForm))
                                            Catch ex As Exception
                                                err = ex
                                            End Try
                                            done.Set()
                                        End Sub))
-        If Not done.WaitOne(TimeSpan.FromMinutes(5)) Then Throw New TimeoutException("UI thread did not finish the test body")
+        Dim waited As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do Until done.WaitOne(100)
+            If Not ui.IsAlive Then Exit Do
+            If waited.Elapsed > TimeSpan.FromMinutes(5) Then Throw New TimeoutException("UI thread did not finish the test body")
+        Loop
+        ' A program still quitting (Quit menu) has no main window left, or has ended: start anew.
+        If Not done.WaitOne(0) OrElse startForm Is Nothing Then
+            closing = True
+            Return Run(body)
+        End If
         If err IsNot Nothing Then ExceptionDispatchInfo.Capture(err).Throw()
         Return result
     End Function
