@@ -21,10 +21,6 @@ Partial Public Class MainForm
         ' gets the message below.
         If (TabControl.SelectedTab.Name = TabControl.TabPages(0).Name) Then
 
-            ' This flag stays False while the controls are filled and is set back to True only
-            ' after loading, just before revalidation.
-            FlagInitialized = False
-
             '-------------- NEU: Datei öffnen ------------------------------------------
             If (OpenFileDlg.ShowDialog = Windows.Forms.DialogResult.OK) Then
                 Dim ds As New DataSet("Hbv5Data")
@@ -54,6 +50,9 @@ Partial Public Class MainForm
                     MsgBox(Sprache.EM_OpenNorm & nl & SaveNorm, MsgBoxStyle.Information)
                     Exit Sub
                 End If
+                ' This flag stays False while the controls are filled and is set back to True only
+                ' after loading, just before revalidation.
+                FlagInitialized = False
                 ' A version mismatch only warns, and loading continues with the same file.
                 If Version.ToString <> ds.Tables("metadata").Rows(0).Item("version").ToString Then
                     MsgBox(Sprache.EM_OldVersion & " " & ds.Tables("metadata").Rows(0).Item("version").ToString & " (c) " & ds.Tables("metadata").Rows(0).Item("date").ToString)
@@ -97,6 +96,7 @@ Partial Public Class MainForm
                 End If
 
                 Me.RadioBtn_System_Dippelbaum.Checked = CBool(ds.Tables("geometry").Rows(0).Item("isdippelbaum"))
+                Me.RadioBtn_System_Rechteckquerschnitt.Checked = Not CBool(ds.Tables("geometry").Rows(0).Item("isdippelbaum"))
 
                 ' Cross-section sizes are divided by 10 for display. Example: 160 becomes "16.00".
                 Me.Tbx_System_Balkenbreite.Text = (Double.Parse(ds.Tables("geometry").Rows(0).Item("balkenbreite"), myCI) / 10).ToString("0.00")
@@ -323,6 +323,8 @@ Partial Public Class MainForm
 
                 Me.CheckBox_Verbinder_AuflagerLinks90.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("links90"))
                 Me.CheckBox_Verbinder_AuflagerRechts90.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("rechts90"))
+                ' As above, the button to check is set True; its handler reads Gleichverteilung.
+                Me.RadioButton_Verbinder_Gleichverteilung.Checked = Not CBool(ds.Tables("fasterners").Rows(0).Item("querverteilung_bsopti"))
                 Me.RadioButton_Verbinder_Brandschutzverteilung.Checked = CBool(ds.Tables("fasterners").Rows(0).Item("querverteilung_bsopti"))
 
                 ' Decimal.Parse uses the "." culture. Setting Value outside a NumericUpDown's
@@ -339,7 +341,7 @@ Partial Public Class MainForm
                 Me.NumUp10.Value = Decimal.Parse(ds.Tables("fasterners").Rows(0).Item("num10"), myCI)
                 ' The change handler is called once, by hand, after all ten values are set, so it
                 ' sees the complete set instead of firing for each intermediate value.
-                Me.NumUp01_ValueChanged(NumericUpDown1, New System.EventArgs)
+                Me.NumUp01_ValueChanged(NumUp01, New System.EventArgs)
 
                 '==============================================================================
                 ' Tab 4 Stahlbeton
@@ -438,6 +440,8 @@ Partial Public Class MainForm
             ' the loaded values.
             Validate_SystemTab(Tbx_System_Balkenbreite, New System.ComponentModel.CancelEventArgs)
             Me.Btn_Stuetzbewehrung_uebernehmen_Click(Btn_Stuetzbewehrung_As_uebernehmen, New System.EventArgs)
+            ' The zone count was selected while the handler was idle; the model takes it here.
+            Cbx_Verbinderanordnung_OptiBereiche_SelectedIndexChanged(Cbx_Verbinderanordnung_OptiBereiche, New System.EventArgs)
             Me.Flag_IterationDone = False
             Me.CurveErfAs.Refresh()
         Else
