@@ -75,6 +75,20 @@ Public Class DrawingFormTests
         Tab(f, 0)
     End Sub
 
+    ''' <summary>The picture with the log-beam section; switching back to the rectangle sets a
+    ''' 21 mm formwork, so the formwork the program had is put back.</summary>
+    Private Shared Function MitDippelbaum(f As MainForm, c As Control) As Bitmap
+        Dim dicke = f.Tbx_System_Schalungsdicke.Text, schalung = f.HbvTraeger.Schalungsdicke
+        f.RadioBtn_System_Dippelbaum.Checked = True
+        Try
+            Return Bild(c)
+        Finally
+            f.RadioBtn_System_Rechteckquerschnitt.Checked = True
+            f.Tbx_System_Schalungsdicke.Text = dicke
+            f.HbvTraeger.Schalungsdicke = schalung
+        End Try
+    End Function
+
     <Fact>
     Public Sub System_ElevationShowsInnerSupportAndSectionItsShape()
         TestProgram.Run(Sub(f)
@@ -87,9 +101,7 @@ Public Class DrawingFormTests
                             Assert.Equal(New Size(MainForm.Seitenbreite, f.PicBox_System.Height * 2), f.print_Laengsschnitt.Size)
 
                             Dim rechteck = Bild(f.PicBox_SystemQuerschnitt)
-                            f.RadioBtn_System_Dippelbaum.Checked = True
-                            Dim dippel = Bild(f.PicBox_SystemQuerschnitt)
-                            f.RadioBtn_System_Rechteckquerschnitt.Checked = True
+                            Dim dippel = MitDippelbaum(f, f.PicBox_SystemQuerschnitt)
                             System(f, False)
                             Assert.True(Inhalt(rechteck) > 3000)
                             Assert.True(Inhalt(dippel) > 3000)
@@ -136,9 +148,7 @@ Public Class DrawingFormTests
                             Assert.True(Inhalt(Bild(f.PicBox_Verbinderanordnung)) > 5000)
                             Assert.True(Inhalt(Bild(f.PicBox_Schubdeckung)) > 2000)
                             Dim rechteck = Bild(f.PictureBox_Verbinder_Queschnitt)
-                            f.RadioBtn_System_Dippelbaum.Checked = True
-                            Dim dippel = Bild(f.PictureBox_Verbinder_Queschnitt)
-                            f.RadioBtn_System_Rechteckquerschnitt.Checked = True
+                            Dim dippel = MitDippelbaum(f, f.PictureBox_Verbinder_Queschnitt)
                             Tab(f, 0)
 
                             Assert.True(Inhalt(rechteck) > 3000)
@@ -164,9 +174,7 @@ Public Class DrawingFormTests
         TestProgram.Run(Sub(f)
                             Dim rot As Func(Of Color, Boolean) = Function(c) c.R > 200 AndAlso c.G < 50 AndAlso c.B < 50
                             Dim rechteck = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
-                            f.RadioBtn_System_Dippelbaum.Checked = True
-                            Dim dippel = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
-                            f.RadioBtn_System_Rechteckquerschnitt.Checked = True
+                            Dim dippel = MitDippelbaum(f, f.PictureBox_BS_ideellerRestquerschnitt)
                             f.Cbx_BS_Dauer.Text = "60"
                             Dim sechzig = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
                             f.Cbx_BS_Dauer.Text = "30"
