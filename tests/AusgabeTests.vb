@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Linq
+Imports System.Reflection
 
 ''' <summary>The Ausgabe tab: report, construction sketch, company logo, page header, print lists.</summary>
 Public Class AusgabeTests
@@ -63,11 +64,19 @@ Public Class AusgabeTests
         Try
             TestProgram.Run(
                 Sub(F)
-                    Show(F, F.TabPage_Ausgabe)
-                    AnswerFileDialog(Logo)
-                    F.Btn_Ausgabe_LogoLaden.PerformClick()
-                    Assert.Same(F.Firmenlogo, F.PictureBox_Firmenlogo.Image)
-                    Assert.Equal(40, F.Firmenlogo.Width)
+                    ' The program keeps the path in its config table and writes that table again later
+                    ' (Quit, restarts): the old path goes back there too.
+                    Dim Row As DataRow = CType(GetType(MainForm).GetField("Configs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), DataSet).Tables(0).Rows(0)
+                    Dim Old As Object = Row("logo_path")
+                    Try
+                        Show(F, F.TabPage_Ausgabe)
+                        AnswerFileDialog(Logo)
+                        F.Btn_Ausgabe_LogoLaden.PerformClick()
+                        Assert.Same(F.Firmenlogo, F.PictureBox_Firmenlogo.Image)
+                        Assert.Equal(40, F.Firmenlogo.Width)
+                    Finally
+                        Row("logo_path") = Old
+                    End Try
                 End Sub)
             Assert.Contains("<logo_path>" & Logo & "</logo_path>", File.ReadAllText(Config))
         Finally
