@@ -45,9 +45,11 @@ Public Class StartupTests
         For Each item In items
             Dim shown = TestProgram.Run(Function(f)
                                             item.Value(f).PerformClick()
-                                            Return f.Sprache.Sprache & "|" & f.Lbl_System_Stuetzweite.Text
+                                            ' Every text of the language, not only this label, is filled.
+                                            Dim leer = From p In GetType(Sprachdaten).GetProperties() Where String.IsNullOrWhiteSpace(CStr(p.GetValue(f.Sprache))) Select p.Name
+                                            Return f.Sprache.Sprache & "|" & f.Lbl_System_Stuetzweite.Text & "|" & String.Join(",", leer)
                                         End Function)
-            Assert.Equal(item.Key & "|" & Text("Lbl_System_Stuetzweite", item.Key), shown)
+            Assert.Equal(item.Key & "|" & Text("Lbl_System_Stuetzweite", item.Key) & "|", shown)
         Next
     End Sub
 
