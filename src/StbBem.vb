@@ -106,11 +106,11 @@ Public Class StbBem
                     Beiw_alfaR_ka(esx)
                     ksi = Math.Abs(esx) / (Math.Abs(esx) + es)
                     Ber_MRd()
-                Loop Until dMd / MRd * 100 < Tol Or esx < -3.51
+                Loop Until dMd / Math.Abs(MRd) * 100 < Tol Or esx < -3.51
                 ec = esx
 
                 'Warnung wenn d > 3,5
-                If dMd / MRd * 100 > Tol Or esx < -3.51 Then
+                If dMd / Math.Abs(MRd) * 100 > Tol Or esx < -3.51 Then
                     blnQuerschnitt = True
                     Exit Sub
                 End If

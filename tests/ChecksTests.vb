@@ -125,7 +125,7 @@ Public Class ChecksTests
     End Sub
 
     <Fact>
-    Public Sub StahlbetonUnterDruckMitGrossemMoment()
+    Public Sub StahlbetonplatteUnterDruck()
         ' Slab 1000 x 70, d = 45, C20/25: N = -20 kN, M = 5 kNm. Rectangular block by hand:
         ' μ = (M + |N|·zs)/(b·d²·fcd) = 0.227, ω = 0.26, As = (ω·b·d·fcd - |N|)/fyd ≈ 260 mm².
         Dim b As New StbBem(1000, 70, 20, 45)
@@ -133,6 +133,12 @@ Public Class ChecksTests
         b.NEd = -20000.0
         b.Berechnen_EC2()
         Assert.InRange(b.As1, 240.0, 280.0)
+        ' M = 1 kNm, the usual slab in a composite beam: μ = 0.052, ω = 0.054, As ≈ 17 mm².
+        b = New StbBem(1000, 70, 20, 45)
+        b.MEd = 1000000.0
+        b.NEd = -20000.0
+        b.Berechnen_EC2()
+        Assert.InRange(b.As1, 14.0, 20.0)
     End Sub
 
     <Fact>
