@@ -124,6 +124,7 @@ Public Class HbvTraeger
 
       BetonPlatte.effIy_too(i) = BetonPlatte.EffPlattenbreite * Math.Pow(BetonPlatte.Plattendicke, 3) / 12
       BetonPlatte.effA_too(i) = BetonPlatte.EffPlattenbreite * BetonPlatte.Plattendicke
+      BetonPlatte.Zustand(i) = 1
     Next
   End Sub
 #Region "Properties"

@@ -90,7 +90,9 @@ Public Class VerbundtraegerTests
         Dim hbv = Traeger()
         hbv.BetonPlatte.effIy_too(100) = 1
         hbv.BetonPlatte.effA_too(100) = 1
+        hbv.BetonPlatte.Zustand(100) = 2
         hbv.ResetSteifigkeit()
+        Assert.Equal(1.0, hbv.BetonPlatte.Zustand(100))
         Assert.Equal(hbv.BetonPlatte.PlattenTraegheit_Iy, hbv.BetonPlatte.effIy_too(100), 6)
         Assert.Equal(hbv.BetonPlatte.Eff_Plattenflaeche, hbv.BetonPlatte.effA_too(100), 6)
     End Sub
