@@ -61,6 +61,9 @@ Public Class VerbundtraegerTests
         Dim hbv = Traeger()
         hbv.InnenLager1.Lager_Existiert = True
         hbv.InnenLager1.LagerPosition = 3000
+        ' 90° screws at both ends: a softer joint there, placed symmetrically.
+        hbv.Schubfuge.AuflagerLinksAnders = True
+        hbv.Schubfuge.AuflagerRechtsAnders = True
         Dim v As New Verbundtraegerschnittgroessen(hbv, Last(hbv), Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
 
         Dim R = v.Auflagerkraefte
@@ -71,6 +74,7 @@ Public Class VerbundtraegerTests
         Assert.InRange(R.Auflager_B1, 30000.0, 40000.0)
         Assert.Equal(0.0, v.Durchbiegung(100), 6)
         Assert.Equal(v.Durchbiegung(50), v.Durchbiegung(150), 6)
+        Assert.Equal(v.Schnittgroessen(0).Schubfluss, -v.Schnittgroessen(200).Schubfluss, 6)
         Dim s = v.Schnittgroessen(100)
         Assert.True(s.Moment_Beton < 0 AndAlso s.Moment_Holz < 0)
     End Sub

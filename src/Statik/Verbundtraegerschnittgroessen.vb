@@ -37,7 +37,7 @@ Namespace Statik
             For i = 0 To np
                 EIc(i) = Ec * effIy(i)
                 EAc(i) = Ec * effA(i)
-                k(i) = kLinie(i)
+                k(i) = (kLinie(i) + kLinie(Min(i + 1, np))) / 2
             Next
 
             'Statisch bestimmtes Grundsystem: Einfeldträger
