@@ -151,7 +151,7 @@ Public Class AusgabeTests
     ''' Answers the program's next file dialog with FileName (typed, then Open/Save pressed). Until
     ''' then the watcher leaves windows open (DialogAnswer None) and message boxes get OK here.
     ''' </summary>
-    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
+    Friend Shared Sub AnswerFileDialog(ByVal FileName As String)
         TestProgram.DialogAnswer = DialogResult.None
         Dim T As New Timer With {.Interval = 50}
         Answering = T

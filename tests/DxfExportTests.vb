@@ -3,45 +3,59 @@ Imports System.IO
 Public Class DxfExportTests
 
     ''' <summary>
-    ''' Exports a rectangular and a log beam and reads the files back as group code / value pairs:
-    ''' the HEADER extents and the solid hatches of slab, timber and connectors must match the
-    ''' section, and every hatch loop must close (the logs cut at the strip edges end on arcs).
+    ''' Exports the program's example (rectangular, then log beam) through the context menu of the
+    ''' connector layout and reads the files back as group code / value pairs: the HEADER extents
+    ''' and the solid hatches of slab, timber and connectors must match the section, and every hatch
+    ''' loop must close (the logs cut at the strip edges end on arcs).
     ''' </summary>
     <Fact>
     Public Sub ExportWritesTheConnectorCrossSection()
-        Dim hbv As New HbvTraeger(New Holzbalken(Enums.Bemessungsnormen.DIN1052_2004), New Betonplatte(), 6000)
-        hbv.BetonPlatte.Plattendicke = 120
-        hbv.Schalungsdicke = 20
-        hbv.Holzbalken.Balkenbreite = 160
-        hbv.Holzbalken.Balkenhoehe = 240
-        hbv.Schubfuge.VerbinderSpalte.Verbinderreihen = 2
-        Dim f As String = Path.GetTempFileName()
-
-        Dim dxf As New DxfExport
-        dxf.ExportVerbinderQuerschnitt(hbv, f)
-        Dim bp As Double = hbv.BetonPlatte.EffPlattenbreite
-        Dim datei = Lesen(f)
-        Assert.True(datei.Ext(0) <= 0 AndAlso datei.Ext(2) >= bp AndAlso datei.Ext(1) < 0 AndAlso datei.Ext(3) >= 380)
-        Assert.Equal({0.0, 260, bp, 380}, datei.Hatches("BETON").Single)
-        Assert.Equal({0.0, 240, bp, 260}, datei.Hatches("SCHALUNG").Single)
-        Assert.Equal({bp / 2 - 80, 0, bp / 2 + 80, 240}, datei.Hatches("HOLZ").Single)
-        Assert.Equal(4, datei.Hatches("VERBINDER").Count)
-
-        hbv.Holzbalken.IsDippelbaum = True
-        hbv.Holzbalken.RadiusDippelbaum = 50
-        hbv.Schalungsdicke = 0
-        hbv.Holzbalken.Balkenbreite = 120
-        dxf.ExportVerbinderQuerschnitt(hbv, f)
-        datei = Lesen(f)
-        ' Nine logs from x = -40 in the 1000 mm strip; concrete reaches down to the corner arcs.
-        Assert.Equal({0.0, 190, 1000, 360}, datei.Hatches("BETON").Single)
-        Dim logs = datei.Hatches("HOLZ")
-        Assert.Equal(9, logs.Count)
-        Assert.Equal({0.0, 0, 80, 240}, logs(0))
-        Assert.Equal({200.0, 0, 320, 240}, logs(2))
-        Assert.Equal({920.0, 0, 1000, 240}, logs(8))
-        Assert.Equal(18, datei.Hatches("VERBINDER").Count)
+        Dim f As String = Path.Combine(Path.GetTempPath(), "hbv-" & Guid.NewGuid().ToString("N") & ".dxf")
+        Dim rechteck As DxfDatei = Nothing, dippel As DxfDatei = Nothing
+        Dim bp, h, d, r As Double
+        Dim fehler As String = Nothing
+        TestProgram.Run(
+            Sub(F0)
+                Dim hbv As HbvTraeger = F0.HbvTraeger
+                fehler = F0.Sprache.EM_SavingError
+                Dim export = Sub()
+                                 AusgabeTests.AnswerFileDialog(f)
+                                 GetType(ToolStrip).GetMethod("OnItemClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                     Invoke(F0.ContextMenuStrip_DXF, {New ToolStripItemClickedEventArgs(F0.export_dxf)})
+                             End Sub
+                bp = hbv.BetonPlatte.EffPlattenbreite : h = hbv.Holzbalken.Balkenhoehe : d = hbv.BetonPlatte.Plattendicke
+                r = Math.Min(hbv.Holzbalken.RadiusDippelbaum, hbv.Holzbalken.Balkenbreite / 2)
+                Assert.Equal({0.0, 120, 2}, {hbv.Schalungsdicke, hbv.Holzbalken.Balkenbreite, hbv.Schubfuge.VerbinderSpalte.Verbinderreihen})
+                export()
+                rechteck = Lesen(f)
+                Dim dicke = F0.Tbx_System_Schalungsdicke.Text
+                F0.RadioBtn_System_Dippelbaum.Checked = True
+                Try
+                    export()
+                    dippel = Lesen(f)
+                Finally
+                    F0.RadioBtn_System_Rechteckquerschnitt.Checked = True
+                    F0.Tbx_System_Schalungsdicke.Text = dicke
+                    hbv.Schalungsdicke = 0
+                End Try
+            End Sub)
         File.Delete(f)
+        Assert.DoesNotContain(fehler, String.Join("|", TestProgram.Dialogs))
+
+        Assert.True(rechteck.Ext(0) <= 0 AndAlso rechteck.Ext(2) >= bp AndAlso rechteck.Ext(1) < 0 AndAlso rechteck.Ext(3) >= h + d)
+        Assert.Equal({0.0, h, bp, h + d}, rechteck.Hatches("BETON").Single)
+        Assert.False(rechteck.Hatches.ContainsKey("SCHALUNG"))
+        Assert.Equal({bp / 2 - 60, 0, bp / 2 + 60, h}, rechteck.Hatches("HOLZ").Single)
+        Assert.Equal(4, rechteck.Hatches("VERBINDER").Count)
+
+        ' Nine logs 120 mm wide from x = -40 in the 1000 mm strip; concrete reaches down to the corner arcs.
+        Assert.Equal({0.0, h - r, 1000, h + d}, dippel.Hatches("BETON").Single)
+        Dim logs = dippel.Hatches("HOLZ")
+        Assert.Equal(9, logs.Count)
+        Assert.Equal({0.0, 0, 80, h}, logs(0))
+        Assert.Equal({200.0, 0, 320, h}, logs(2))
+        Assert.Equal({920.0, 0, 1000, h}, logs(8))
+        Assert.Equal(18, dippel.Hatches("VERBINDER").Count)
     End Sub
 
     Private Class DxfDatei
