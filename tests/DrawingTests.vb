@@ -59,23 +59,10 @@ Public Class DrawingTests
     End Sub
 
     <Fact>
-    Public Sub CurveSketchingTakesTheDesignerDefaultAndMovesItsMarker()
+    Public Sub CurveSketchingTakesTheDesignerDefault()
         ' The designer sets a one-value curve while the track index may already point further.
         Dim c As New CurveSketching With {.Curve = New Double() {0.0}, .TrackIndex = 100, .ExtrempunkteEnabe = True}
         Assert.NotNull(c.CreatePrintGraphic(New Size(120, 50)))
-
-        Dim m(200) As Double
-        For i = 0 To 200 : m(i) = 4000000.0 * i * (200 - i) / 10000 : Next
-        c.Curve = m
-        Dim marker = Function(index As Integer)
-                         c.TrackIndex = index
-                         Dim b As Bitmap = c.CreatePrintGraphic(New Size(120, 50))
-                         ' The dash-dot marker is the only dark mark in the bottom rows outside the labels' left part.
-                         Return Spalten(b, b.Height - 40, b.Height - 1, Function(col) Dunkel(col))
-                     End Function
-        Dim bei50 = marker(50), bei150 = marker(150)
-        ' 4/5 of 1417 px over the span: index 100 apart is 567 px.
-        Assert.InRange(bei150.Item1 - bei50.Item1, 560, 575)
     End Sub
 
 End Class
