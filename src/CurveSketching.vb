@@ -160,9 +160,14 @@ Public Class CurveSketching
             Dim unten As New RectangleF(0, 0, size.Width - 5, size.Height - 2)
             Dim sf As New StringFormat
             sf.LineAlignment = StringAlignment.Far
-            g.DrawString("max = " & (_curve(iMax) / UnitFactor).ToString("0.00") & Unit & ", x = " & (l / 1000 * If(n > 1, iMax / (n - 1), 0)).ToString("0.000") & " m", font, New SolidBrush(PolygonColor), unten, sf)
+            Dim maxText As String = "max = " & (_curve(iMax) / UnitFactor).ToString("0.00") & Unit & ", x = " & (l / 1000 * If(n > 1, iMax / (n - 1), 0)).ToString("0.000") & " m"
+            Dim minText As String = "min = " & (_curve(iMin) / UnitFactor).ToString("0.00") & Unit & ", x = " & (l / 1000 * If(n > 1, iMin / (n - 1), 0)).ToString("0.000") & " m"
+            ' Where the two do not fit side by side (narrow print pictures), max goes to the top right.
+            If g.MeasureString(maxText & minText, font).Width > unten.Width Then sf.LineAlignment = StringAlignment.Near : sf.Alignment = StringAlignment.Far
+            g.DrawString(maxText, font, New SolidBrush(PolygonColor), unten, sf)
+            sf.LineAlignment = StringAlignment.Far
             sf.Alignment = StringAlignment.Far
-            g.DrawString("min = " & (_curve(iMin) / UnitFactor).ToString("0.00") & Unit & ", x = " & (l / 1000 * If(n > 1, iMin / (n - 1), 0)).ToString("0.000") & " m", font, New SolidBrush(PolygonColor), unten, sf)
+            g.DrawString(minText, font, New SolidBrush(PolygonColor), unten, sf)
         End If
 
         ' The caption covers what lies under it, as the label of MomentenBox does.
