@@ -8,7 +8,6 @@ Partial Public Class MainForm
         ' The support positions are parsed as numbers, so the empty designer boxes start at "0".
         Tbx_System_Innenlager1.Text = "0"
         Tbx_System_Innenlager2.Text = "0"
-        HbvTraeger.Holzwichte = ParseDbl(Tbx_System_Holzwichte.Text)
     End Sub
 
     Private Sub NumericUpDownsInit()
