@@ -17,4 +17,19 @@ Partial Public Class MainForm
         PicBox_Belastung.Refresh()
     End Sub
 
+    ''' <summary>
+    ''' A category chosen in a row gives that row the ψ0, ψ1 and ψ2 of the category (the row of
+    ''' the norm's table numbered by the category code, as TabPage_Belastung_Enter reads it). They
+    ''' may be typed over afterwards.
+    ''' </summary>
+    Private Sub DataGridView_Belastung_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView_Belastung.CellValueChanged
+        If e.ColumnIndex <> 6 OrElse e.RowIndex < 0 Then Exit Sub
+        Dim zeile As DataGridViewRow = DataGridView_Belastung.Rows(e.RowIndex)
+        If zeile.Cells(6).Value Is Nothing Then Exit Sub
+        Dim kategorie As DataRow = Lastbeiwerte.Tables(Cbx_Belastung_Normauswahl.Text).Rows(CInt(zeile.Cells(6).Value.ToString.Substring(0, 2)))
+        zeile.Cells(7).Value = kategorie("psi0")
+        zeile.Cells(8).Value = kategorie("psi1")
+        zeile.Cells(9).Value = kategorie("psi2")
+    End Sub
+
 End Class

@@ -116,6 +116,24 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
+    ''' Runs the Enter code of a tab once per visit, when the tab control shows its page. Mono
+    ''' raises TabPage.Enter again while the focus moves inside the page, and the redirect of
+    ''' TabControl_Selecting raises SelectedIndexChanged twice for the same page.
+    ''' </summary>
+    Private BesuchteSeite As TabPage
+    Private Sub TabControl_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl.SelectedIndexChanged
+        If TabControl.SelectedTab Is BesuchteSeite Then Exit Sub
+        BesuchteSeite = TabControl.SelectedTab
+        If BesuchteSeite Is TabPage_Belastung Then TabPage_Belastung_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Biegezug Then ZustandI_Enter(sender, e) : Tabpage_Biegezug_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Verbinderanordnung Then TabPage_Verbinderanordnung_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Brandschutz Then TabPage_Brandschutz_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Tragfaehigkeit Then TabPage_Tragfaehigkeit_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Gebrauchstauglichkeit Then TabPage_Gebrauchstauglichkeit_Enter(sender, e)
+        If BesuchteSeite Is TabPage_Stahlbeton Then TabPage_Stahlbeton_Enter(sender, e)
+    End Sub
+
+    ''' <summary>
     ''' All system inputs are converted to mm here. Spans, beam spacing and support positions are
     ''' entered in m, while beam size, radius and slab thickness are entered in cm.
     ''' </summary>

@@ -13,7 +13,7 @@ Partial Public Class MainForm
 
 #Region "Kontrollkarte Belastung"
 
-    Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Belastung.Enter
+    Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Dim EDLcell As New DataGridViewComboBoxCell
         Dim initializing As Boolean
@@ -230,7 +230,7 @@ Partial Public Class MainForm
 
 #Region "Brandschutz"
 
-    Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Brandschutz.Enter
+    Private Sub TabPage_Brandschutz_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' The flag takes the inverse of the checkbox, so ticking it suppresses the hint on later
         ' visits.
@@ -262,10 +262,10 @@ Partial Public Class MainForm
 #Region "Kontrollkarte Verbinderauswahl"
 
     ''' <summary>
-    ''' Attached to TabPage_Biegezug.Enter together with Tabpage_Biegezug_Enter, so both run on the
-    ''' same tab entry.
+    ''' Runs with Tabpage_Biegezug_Enter, before it, when the tab control shows TabPage_Biegezug
+    ''' (TabControl_SelectedIndexChanged), so both run on the same tab entry.
     ''' </summary>
-    Private Sub ZustandI_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Biegezug.Enter
+    Private Sub ZustandI_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
         'Berechnung im ZustandI
         HbvTraeger.Berechnung()
@@ -302,7 +302,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub Tabpage_Biegezug_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Biegezug.Enter
+    Private Sub Tabpage_Biegezug_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
         ' Before initialization the reinforcement input is skipped, but AktualisiereVerbinder
         ' still runs.
@@ -512,7 +512,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPage_Verbinderanordnung.Enter
+    Private Sub TabPage_Verbinderanordnung_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
 
         NumUp01_ValueChanged(NumUp01, New System.EventArgs) 'nötig für Elemente bei Dippelbaum

@@ -12,7 +12,7 @@ Partial Public Class MainForm
     ''' Die Tragfähigkeitsboxen müssen hier refresht werden, weil diese durch die Reiter "Gebrauchstauglichkeit" und "Stahlbeton" für die anderen Nachweise überdeckt werden
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub TabPage_Tragfaehigkeit_Enter(sender As Object, e As EventArgs) Handles TabPage_Tragfaehigkeit.Enter
+    Private Sub TabPage_Tragfaehigkeit_Enter(sender As Object, e As EventArgs)
         ' die Tragfähigkeitsboxen refreshen
         SetTragfaehigkeitsBoxen()
 
@@ -27,7 +27,7 @@ Partial Public Class MainForm
     Private Sub TabPage_Verbinderanordnung_Leave(sender As Object, e As System.EventArgs) Handles TabPage_Verbinderanordnung.Leave
     End Sub
 
-    Private Sub TabPage_Gebrauchstauglichkeit_Enter(sender As Object, e As EventArgs) Handles TabPage_Gebrauchstauglichkeit.Enter
+    Private Sub TabPage_Gebrauchstauglichkeit_Enter(sender As Object, e As EventArgs)
         ' Inhalt aufräumen
         ComboBox_Durchbiegungsanteile.Items.Clear()
         ' Format "0" rounds to whole units, so 412.6 shows as 413.
@@ -109,7 +109,7 @@ Partial Public Class MainForm
 #Region "Stahlbeton"
     ' ====================================================== 
 
-    Private Sub TabPage_Stahlbeton_Enter(sender As Object, e As EventArgs) Handles TabPage_Stahlbeton.Enter
+    Private Sub TabPage_Stahlbeton_Enter(sender As Object, e As EventArgs)
         ' Stahlbetonplatte initialisieren
         Me.Lbl_Stb_Festigkeitsklasse.Text = Me.HbvTraeger.BetonPlatte.Festigkeitsklasse
         Me.Lbl_Stb_DruckfestigkeitBeton.Text = Me.HbvTraeger.BetonPlatte.fck.ToString

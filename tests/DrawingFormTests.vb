@@ -273,7 +273,7 @@ Public Class DrawingFormTests
                             f.HbvTraeger.Berechnung()
                             f.RadioButton_Tragfaehigkeit_too.Checked = True
                             f.RadioButton_Tragfaehigkeit_t0.Checked = True
-                            Ausloesen(f.TabPage_Gebrauchstauglichkeit, "OnEnter")
+                            GetType(MainForm).GetMethod("TabPage_Gebrauchstauglichkeit_Enter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
                             f.ComboBox_Durchbiegungsanteile.SelectedIndex = 0
                             Dim gzt = f.PrintElementeGZT.Count, ggt = f.PrintElementeGGT.Count
                             Ausloesen(f.Btn_Tragfaehigkeit_InDruckliste, "OnClick")

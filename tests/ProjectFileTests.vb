@@ -1,4 +1,4 @@
-''' <summary>Jobs of issue H: project files (Save/Open) and the load grid's delete button.</summary>
+''' <summary>Jobs of issues H and I: project files (Save/Open) and the load grid (delete button, categories).</summary>
 Public Class ProjectFileTests
     Implements IDisposable
 
@@ -118,6 +118,41 @@ Public Class ProjectFileTests
         Assert.Equal(4, CStr(s(0)).Split(";"c).Length)
         Assert.Equal({"1,Gleichlast", "2,Gleichlast", "3,Blocklast"}, From l In CStr(s(1)).Split(";"c) Select String.Join(",", l.Split(","c).Take(2)))
         Assert.Equal("1,2,3", s(2))
+    End Sub
+
+    <Fact>
+    Public Sub Category_GivesTheRowItsPsiForTheQuasiPermanentCombination()
+        Dim s = TestProgram.Run(Function(f)
+            f.TabControl.SelectedIndex = 1
+            Dim grid As DataGridView = f.DataGridView_Belastung
+            Dim zeile = grid.Rows(grid.Rows.Add(2, f.Sprache.String_Gleichlast, "3.00", "", "", f.Sprache.String_mittel, Nothing, Nothing, Nothing, Nothing, "Nutzlast"))
+            zeile.Cells(6).Value = f.Kategorie.Items(1)
+            Dim psi As String = String.Join(";", zeile.Cells(7).Value, zeile.Cells(8).Value, zeile.Cells(9).Value)
+            f.TabControl.SelectedIndex = 0
+            f.HbvTraeger.Berechnung()
+            Return New Object() {psi, 0.3F.ToString & "*LF2", f.HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Name}
+        End Function)
+
+        Assert.Equal("0.7;0.5;0.3", s(0))
+        Assert.Equal(s(1), s(2))
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRow_SelectedByTheUser_LeavesTheOtherRowsAsTyped()
+        Dim s = TestProgram.Run(Function(f)
+            f.TabControl.SelectedIndex = 1
+            Dim grid As DataGridView = f.DataGridView_Belastung
+            For Each betrag In {"2.00", "3.00", "4.00"}
+                grid.Rows.Add(Nothing, f.Sprache.String_Gleichlast, betrag, "", "", f.Sprache.String_mittel, f.Kategorie.Items(1), 0.7, 0.5, 0.3, "")
+            Next
+            grid.Focus()
+            grid.CurrentCell = grid.Rows(2).Cells(2)
+            f.btn_Belastung_ZeileLoeschen.Focus()
+            f.btn_Belastung_ZeileLoeschen.PerformClick()
+            Return String.Join(";", From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Skip 1 Select r.Cells(2).Value)
+        End Function)
+
+        Assert.Equal("2.00;4.00", s)
     End Sub
 
 End Class
