@@ -165,6 +165,8 @@ Partial Public Class MainForm
             PicBox_SystemQuerschnitt.Refresh()
             PicBox_System.Refresh()
         End If
+        ' The slab takes the new spacing, and the drawings show it.
+        If FlagInitialized Then TabPage_System_Leave(sender, e)
     End Sub
 
     Private Sub RadioButton_Tragfaehigkeit_t0_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton_Tragfaehigkeit_t0.CheckedChanged

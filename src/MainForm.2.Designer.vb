@@ -354,6 +354,7 @@ Partial Public Class MainForm
         '
         'Cbx_System_Festigkeitsklasse
         '
+        Cbx_System_Festigkeitsklasse.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Cbx_System_Festigkeitsklasse.FormattingEnabled = True
         Cbx_System_Festigkeitsklasse.Items.AddRange(New Object() {"C24", "C27", "C30", "C35", "C40", "C45", "C50"})
         Cbx_System_Festigkeitsklasse.Location = New System.Drawing.Point(164, 61)
@@ -374,6 +375,7 @@ Partial Public Class MainForm
         '
         'Cbx_System_Materialnorm
         '
+        Cbx_System_Materialnorm.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Cbx_System_Materialnorm.FormattingEnabled = True
         Cbx_System_Materialnorm.Location = New System.Drawing.Point(164, 34)
         Cbx_System_Materialnorm.Name = "Cbx_System_Materialnorm"

@@ -95,9 +95,9 @@ Partial Public Class MainForm
         '1. Wenn Pfeilknöpfe in einem Register gedrückt werden -> Sperre
         Dim senderTab As New TabControl
         senderTab = CType(sender, TabControl)
-        ' Choosing the first tab is always allowed and leaves TabControlIndex unchanged.
+        ' Choosing the first tab is always allowed and resets TabControlIndex.
         If senderTab.SelectedIndex = 0 Then
-            senderTab.SelectedIndex = 0
+            TabControlIndex = 0
         Else
             'Nicht weiter als ein einziges Register als das gerade offene anspringen 
             If senderTab.SelectedIndex > TabControlIndex Then
@@ -185,6 +185,9 @@ Partial Public Class MainForm
                 HbvTraeger.Holzbalken.IsDippelbaum = True
                 ' The radius is entered in cm and stored in mm. For sawn timber it is set to 0.
                 HbvTraeger.Holzbalken.RadiusDippelbaum = ParseDbl(Tbx_System_Radius.Text) * 10 'umrechnung cm -> mm
+                ' As RadioBtn_System_Dippelbaum_CheckedChanged does, the axis spacing follows the beam width.
+                HbvTraeger.BalkenAchsAbstand = CInt(HbvTraeger.Holzbalken.Balkenbreite)
+                Tbx_System_Achsabstand.Text = (HbvTraeger.Holzbalken.Balkenbreite / 1000).ToString("0.00")
             Case False
                 HbvTraeger.Holzbalken.MaterialNorm = Cbx_System_Materialnorm.Text
                 HbvTraeger.Holzbalken.Festigkeitsklasse = Cbx_System_Festigkeitsklasse.Text
@@ -348,6 +351,14 @@ Partial Public Class MainForm
 
         'Punkt(2) -> Eigenschaften des Betonquerschnitts
         HbvTraeger.BetonPlatte = _Platte
+        ' The new slab takes the bars of the Stahlbeton tab: Mono may paint that tab before its Enter.
+        _Platte.Betondeckung = CDbl(Cbx_Stb_Betondeckung.Text)
+        _Platte.Stabdurchmesser_laengs = CDbl(Cbx_Stb_StabdurchmesserLaengs.Text)
+        _Platte.Stababstand_laengs = ParseDbl(Tbx_Stb_StababstandLaengs.Text) * 10
+        _Platte.Stabdurchmesser_quer = CDbl(Cbx_Stb_StabdurchmesserQuer.Text)
+        _Platte.Stababstand_quer = ParseDbl(Tbx_Stb_StababstandQuer.Text) * 10
+        PicBox_System.Invalidate()
+        PicBox_SystemQuerschnitt.Invalidate()
 
         'Syteminformation -> Einfeldtäger oder Durchlaufträger
         If HbvTraeger.InnenLager1.Lager_Existiert = True Or HbvTraeger.InnenLager2.Lager_Existiert = True Then

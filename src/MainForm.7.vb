@@ -36,10 +36,10 @@ Partial Public Class MainForm
 
 
         ' Each term is shown separately with three decimals. For example, Plattendicke 120 gives
-        ' 26 * 120 / 1000 = 3.120, and Holzwichte 5 with Balkenflaeche 24000 and BalkenAchsAbstand
+        ' 25 * 120 / 1000 = 3.000, and Holzwichte 5 with Balkenflaeche 24000 and BalkenAchsAbstand
         ' 800 gives 0.150.
         Lbl_Belastung_Hinweis_LF1.Text = Sprache.Lbl_Belastung_Hinweis_LF1 & " = " _
-            & (26 * HbvTraeger.BetonPlatte.Plattendicke / 1000).ToString("0.000") & " + " _
+            & (25 * HbvTraeger.BetonPlatte.Plattendicke / 1000).ToString("0.000") & " + " _
             & (HbvTraeger.Schalungswichte * HbvTraeger.Schalungsdicke / 1000).ToString("0.000") & " + " _
             & (HbvTraeger.Holzwichte / 1000000 * HbvTraeger.Holzbalken.Balkenflaeche / (HbvTraeger.BalkenAchsAbstand / 1000)).ToString("0.000") & " kN/m²"
 

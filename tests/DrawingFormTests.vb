@@ -58,7 +58,7 @@ Public Class DrawingFormTests
     End Function
 
     ''' <summary>Steps the tabs one by one, as the program lets its users, firing Enter/Leave.</summary>
-    Private Shared Sub Tab(f As MainForm, index As Integer)
+    Friend Shared Sub Tab(f As MainForm, index As Integer)
         Do Until f.TabControl.SelectedIndex = index
             f.TabControl.SelectedIndex += Math.Sign(index - f.TabControl.SelectedIndex)
             Application.DoEvents()
@@ -76,9 +76,9 @@ Public Class DrawingFormTests
     End Sub
 
     ''' <summary>The picture with the log-beam section; switching back to the rectangle sets a
-    ''' 21 mm formwork, so the formwork the program had is put back.</summary>
+    ''' 21 mm formwork and with it the connector type, so the ones the program had are put back.</summary>
     Private Shared Function MitDippelbaum(f As MainForm, c As Control) As Bitmap
-        Dim dicke = f.Tbx_System_Schalungsdicke.Text, schalung = f.HbvTraeger.Schalungsdicke
+        Dim dicke = f.Tbx_System_Schalungsdicke.Text, schalung = f.HbvTraeger.Schalungsdicke, typ = f.Cbx_Verbinder_Verbindertyp.SelectedIndex
         f.RadioBtn_System_Dippelbaum.Checked = True
         Try
             Return Bild(c)
@@ -86,6 +86,7 @@ Public Class DrawingFormTests
             f.RadioBtn_System_Rechteckquerschnitt.Checked = True
             f.Tbx_System_Schalungsdicke.Text = dicke
             f.HbvTraeger.Schalungsdicke = schalung
+            f.Cbx_Verbinder_Verbindertyp.SelectedIndex = typ
         End Try
     End Function
 

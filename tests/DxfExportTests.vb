@@ -24,12 +24,12 @@ Public Class DxfExportTests
                                      Invoke(F0.ContextMenuStrip_DXF, {New ToolStripItemClickedEventArgs(F0.export_dxf)})
                              End Sub
                 bp = hbv.BetonPlatte.EffPlattenbreite : h = hbv.Holzbalken.Balkenhoehe : d = hbv.BetonPlatte.Plattendicke
-                r = Math.Min(hbv.Holzbalken.RadiusDippelbaum, hbv.Holzbalken.Balkenbreite / 2)
                 Assert.Equal({0.0, 120, 2}, {hbv.Schalungsdicke, hbv.Holzbalken.Balkenbreite, hbv.Schubfuge.VerbinderSpalte.Verbinderreihen})
                 export()
                 rechteck = Lesen(f)
-                Dim dicke = F0.Tbx_System_Schalungsdicke.Text
+                Dim dicke = F0.Tbx_System_Schalungsdicke.Text, typ = F0.Cbx_Verbinder_Verbindertyp.SelectedIndex
                 F0.RadioBtn_System_Dippelbaum.Checked = True
+                r = Math.Min(hbv.Holzbalken.RadiusDippelbaum, hbv.Holzbalken.Balkenbreite / 2)
                 Try
                     export()
                     dippel = Lesen(f)
@@ -37,6 +37,7 @@ Public Class DxfExportTests
                     F0.RadioBtn_System_Rechteckquerschnitt.Checked = True
                     F0.Tbx_System_Schalungsdicke.Text = dicke
                     hbv.Schalungsdicke = 0
+                    F0.Cbx_Verbinder_Verbindertyp.SelectedIndex = typ
                 End Try
             End Sub)
         File.Delete(f)
