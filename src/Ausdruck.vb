@@ -37,6 +37,8 @@ Public Class Ausdruck
                 Add(Plot, .print_Schubdeckung_BS, .Sprache.String_Schubdeckungslinie_BS)
             End If
             If .CheckBox_StbDrucken.Checked Then Add(Plot, .print_StahlbetonGrafik, .Sprache.TabPage_Stahlbeton)
+            If .CheckBox_SchwingungDrucken.Checked Then Add(Plot, .print_Schwingung, .Sprache.GroupBoxSchwingungsnachweis)
+            If .CheckBox_SchallschutzDrucken.Checked Then Add(Plot, .print_Schallschutz, .Sprache.String_Schallschutzprognose)
             Plot.Print()
         End With
     End Sub

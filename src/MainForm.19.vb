@@ -191,6 +191,8 @@ Partial Public Class MainForm
         PictureBox_SmileySchwingungEinzelkraft.Image = ImageList_Smileys.Images(If(okWF, 0, 1))
         PictureBox_SmileySchwingungImpuls.Image = ImageList_Smileys.Images(If(okV, 0, 1))
         Lbl_Schwingungen_NachweisOK.Visible = okW And okF And okWF And okV
+
+        print_Schwingung = Druckbild(GroupBoxSchwingungsnachweis, GroupBoxSchwingungsnachweis.Height)
     End Sub
 
 #End Region
@@ -206,10 +208,49 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Ln,w is read where it is used (Save, print); nothing is derived from it, so a change needs
-    ''' no further step.
+    ''' Keeps the sound part of the report in step with Ln,w (the handlers of the floor type and
+    ''' build-up call it too): the tab drawn onto its print picture.
     ''' </summary>
     Private Sub Tbx_Schall_Ln_w_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tbx_Schall_Ln_w.TextChanged
+        print_Schallschutz = Druckbild(TabPage_Schallschutz, GroupBox_SS_Eingabe.Bottom)
+    End Sub
+
+#End Region
+
+#Region "Druckbilder der Nachweise"
+
+    ''' <summary>
+    ''' Print picture of Box down to Hoehe as the tab shows it, scaled to Seitenbreite (at the
+    ''' bitmap's 96 dpi the controls' fonts come out as on the screen before the scaling).
+    ''' </summary>
+    Private Function Druckbild(ByVal Box As Control, ByVal Hoehe As Integer) As Bitmap
+        Dim Bild As New Bitmap(Seitenbreite, Hoehe * Seitenbreite \ Box.Width)
+        Dim G As Graphics = Graphics.FromImage(Bild)
+        G.ScaleTransform(CSng(Seitenbreite / Box.Width), CSng(Seitenbreite / Box.Width))
+        Abbilden(Box, G, Point.Empty)
+        Return Bild
+    End Function
+
+    ''' <summary>
+    ''' Draws the texts and pictures of the controls in Box (Ort = its place in the picture) where
+    ''' the tab shows them. Buttons stay out, and so do controls hidden on a shown tab (on a hidden
+    ''' tab every control reads as hidden).
+    ''' </summary>
+    Private Sub Abbilden(ByVal Box As Control, ByVal G As Graphics, ByVal Ort As Point)
+        For Each C As Control In Box.Controls
+            If TypeOf C Is ButtonBase OrElse (Box.Visible And Not C.Visible) Then Continue For
+            Dim R As New Rectangle(Ort.X + C.Left, Ort.Y + C.Top, C.Width, C.Height)
+            If TypeOf C Is PictureBox Then
+                ' Fitted into the box, as PictureBoxSizeMode.Zoom shows it.
+                Dim Bild As Image = CType(C, PictureBox).Image
+                If Bild Is Nothing Then Continue For
+                Dim f As Double = Min(R.Width / Bild.Width, R.Height / Bild.Height)
+                G.DrawImage(Bild, CSng(R.X + (R.Width - Bild.Width * f) / 2), CSng(R.Y + (R.Height - Bild.Height * f) / 2), CSng(Bild.Width * f), CSng(Bild.Height * f))
+            Else
+                G.DrawString(C.Text, C.Font, Brushes.Black, R.X, R.Y)
+                If TypeOf C Is GroupBox Then Abbilden(C, G, R.Location)
+            End If
+        Next
     End Sub
 
 #End Region

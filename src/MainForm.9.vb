@@ -431,10 +431,12 @@ Partial Public Class MainForm
         ' The selected index is used directly as the image index, so the image list must be in the
         ' same order as the combo items. An index of -1 would throw.
         PicBox_SS_Typ.Image = ImageList_Deckentypen.Images(ImageCmbDeckentypen.SelectedIndex)
+        Tbx_Schall_Ln_w_TextChanged(sender, e)
     End Sub
 
     Private Sub ImageCmbAufbauten_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ImageCmbAufbauten.SelectedIndexChanged
         PicBox_SS_Aufbau.Image = ImageList_Aufbau.Images(ImageCmbAufbauten.SelectedIndex)
+        Tbx_Schall_Ln_w_TextChanged(sender, e)
 
     End Sub
 #End Region

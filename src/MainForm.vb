@@ -498,6 +498,8 @@ Partial Public Class MainForm
     Public print_Schubdeckung_BS As Bitmap
     Private print_Bewehrung As Bitmap
     Public print_StahlbetonGrafik As Bitmap
+    Public print_Schwingung As Bitmap
+    Public print_Schallschutz As Bitmap
 
 #End Region
 

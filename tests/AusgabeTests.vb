@@ -19,12 +19,17 @@ Public Class AusgabeTests
     End Sub
 
     ' Report on the example the program starts with: the pictures of the visited tabs, the ULS
-    ' print list when its box is checked; header (page x of n) and footer (company text) on every page.
+    ' print list, the vibration check (run) and the impact-sound check each when its box is
+    ' checked; header (page x of n) and footer (company text) on every page.
     <Fact>
     Public Sub Report_HasTheChosenElementsAndHeaderAndFooterOnEveryPage()
         TestProgram.DialogAnswer = DialogResult.Cancel ' the print dialog: print nothing
-        Dim Plain As List(Of Bitmap) = Report(False)
-        Dim WithList As List(Of Bitmap) = Report(True)
+        Dim Plain As List(Of Bitmap) = Report(False, False, False)
+        Dim NoVibration As Integer = Ink(Report(True, False, True))
+        Dim NoSound As Integer = Ink(Report(True, True, False))
+        Dim WithList As List(Of Bitmap) = Report(True, True, True)
+        Assert.True(Ink(WithList) > NoVibration, "vibration")
+        Assert.True(Ink(WithList) > NoSound, "impact sound")
         Assert.True(Plain.Count >= 2, Plain.Count & " pages")
         Assert.True(WithList.Count > Plain.Count, WithList.Count & " pages")
         For Each Page As Bitmap In WithList
@@ -120,17 +125,21 @@ Public Class AusgabeTests
             End Sub)
     End Sub
 
-    ''' <summary>The report's pages (via its PDF), with or without the ULS print list.</summary>
-    Private Function Report(ByVal Gzt As Boolean) As List(Of Bitmap)
+    ''' <summary>The report's pages (via its PDF), with or without the ULS print list and the checks.</summary>
+    Private Function Report(ByVal Gzt As Boolean, ByVal Schwingung As Boolean, ByVal Schall As Boolean) As List(Of Bitmap)
         Dim Pdf As String = TempFile(".pdf")
         TestProgram.Run(
             Sub(F)
                 Show(F, F.TabPage_System)
                 Show(F, F.TabPage_Tragfaehigkeit)
                 If F.PrintElementeGZT.Count = 0 Then F.Btn_Tragfaehigkeit_InDruckliste.PerformClick()
+                Show(F, F.TabPage_Gebrauchstauglichkeit)
+                F.Btn_Schwingungsnachweis.PerformClick()
                 Show(F, F.TabPage_Ausgabe)
                 F.RichTextBox_Seitenkopf.Text = "Ingenieurbüro Muster"
                 F.CheckBox_Druck_DrucklisteGZT.Checked = Gzt
+                F.CheckBox_SchwingungDrucken.Checked = Schwingung
+                F.CheckBox_SchallschutzDrucken.Checked = Schall
                 Call New Ausdruck(F).PrintToPaper()
                 F.PrintSystem.ExportToPdf(Pdf)
             End Sub)
@@ -198,6 +207,11 @@ Public Class AusgabeTests
         Tool("pdftoppm", "-r 60 -png " & Pdf & " " & Pdf)
         Return Directory.GetFiles(Path.GetDirectoryName(Pdf), Path.GetFileName(Pdf) & "-*.png").OrderBy(Function(P) P).
             Select(Function(P) New Bitmap(P)).ToList()
+    End Function
+
+    ''' <summary>Dark pixels in the bodies of all pages.</summary>
+    Private Shared Function Ink(ByVal Pages As List(Of Bitmap)) As Integer
+        Return Pages.Sum(Function(P) Ink(P, 0.1, 0.9))
     End Function
 
     ''' <summary>Dark pixels between the fractions From and Till of the page height.</summary>
