@@ -54,6 +54,12 @@ Public Class Frm_UserMaterials
     ''*
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
+            ' Die Zeile in Bearbeitung wird übernommen; Zeilen ohne Klasse (etwa die leere neue Zeile,
+            ' die Monos Grid mit übernimmt) werden nicht gespeichert
+            BindingContext(DataGridView1.DataSource).EndCurrentEdit()
+            For Each row As DataRow In _dataset.Tables("Benutzerwerkstoffe").Select("ISNULL(Klasse, '') = ''")
+                row.Delete()
+            Next
             _dataset.WriteXml(_path)
             MsgBox(String_Speichern_Erfolgreich, MsgBoxStyle.Information)
         Catch

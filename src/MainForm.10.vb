@@ -398,10 +398,8 @@ Partial Public Class MainForm
             Grafik = Graphics.FromImage(Querschnitt_BS)
             print_Grafik = Graphics.FromImage(print_Querschnitt_BS)
 
-            ' Cbx_BS_Dauer must hold a number. CInt rounds decimal text and throws on non-numeric
-            ' text.
-            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, CInt(Cbx_BS_Dauer.Text))
-            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, CInt(Cbx_BS_Dauer.Text))
+            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwidestand)
+            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwidestand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
         Else
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
@@ -413,8 +411,8 @@ Partial Public Class MainForm
             Grafik = Graphics.FromImage(Querschnitt_BS)
             print_Grafik = Graphics.FromImage(print_Querschnitt_BS)
 
-            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, CInt(Cbx_BS_Dauer.Text))
-            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, CInt(Cbx_BS_Dauer.Text))
+            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwidestand)
+            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwidestand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
         End If
 

@@ -59,4 +59,33 @@ Public Class DialogTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UserMaterial_RowWithoutClassIsNeitherSavedNorListed()
+        Dim datei As String = Nothing, original As Byte() = Nothing
+        Try
+            Dim klasse = TestProgram.Run(Function(f)
+                datei = f.UserData_Dir & "\holzwerkstoffe.xml"
+                original = IO.File.ReadAllBytes(datei)
+                Using dlg As New Frm_UserMaterials(datei, "", "", f.Sprache)
+                    dlg.Show()
+                    ' As Mono's grid leaves it: an empty row committed, the filled-in row still open.
+                    Dim t As DataTable = dlg.DataGridView1.DataSource
+                    t.Rows.Add()
+                    Dim zeile = dlg.BindingContext(t)
+                    zeile.AddNew()
+                    CType(zeile.Current, DataRowView).Row.ItemArray = {"K-Test", "30", "18", "0.4", "23", "2.7", "4.0", "12000", "0.67", "SW"}
+                    dlg.Button1.PerformClick()
+                End Using
+                f.Cbx_System_Materialnorm.SelectedItem = f.Sprache.String_Benutzerwerkstoffe
+                f.Cbx_System_Festigkeitsklasse.SelectedItem = "K-Test"
+                Return f.HbvTraeger.Holzbalken.Festigkeitsklasse & "|" & f.HbvTraeger.Holzbalken.E_Mean_t0
+            End Function)
+            Assert.Equal("K-Test|12000", klasse)
+            Assert.DoesNotContain("<Benutzerwerkstoffe />", IO.File.ReadAllText(datei))
+        Finally
+            If original IsNot Nothing Then IO.File.WriteAllBytes(datei, original)
+            TestProgram.Run(Sub(f) f.Cbx_System_Materialnorm.SelectedIndex = 1)
+        End Try
+    End Sub
+
 End Class

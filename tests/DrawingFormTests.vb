@@ -188,6 +188,20 @@ Public Class DrawingFormTests
     End Sub
 
     <Fact>
+    Public Sub Brandschutz_DurationThatIsNoNumberKeepsTheDrawnDuration()
+        TestProgram.Run(Sub(f)
+                            f.Cbx_BS_Dauer.SelectedIndex = 1
+                            Dim sechzig = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
+                            ' The check refuses the text with its message and keeps 60 minutes.
+                            f.Cbx_BS_Dauer.Text = "x"
+                            Ausloesen(f.Cbx_BS_Dauer, "OnValidating", New ComponentModel.CancelEventArgs)
+                            Dim danach = Bild(f.PictureBox_BS_ideellerRestquerschnitt)
+                            f.Cbx_BS_Dauer.SelectedIndex = 0
+                            Assert.Equal(0, Unterschied(sechzig, danach))
+                        End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Stahlbeton_LegendShowsTheBarDiameter()
         TestProgram.Run(Sub(f)
                             Dim schwarz As Func(Of Color, Boolean) = Function(c) c.A > 0 AndAlso c.R < 30 AndAlso c.G < 30 AndAlso c.B < 30

@@ -54,6 +54,19 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub LanguageSwitch_UserMaterialsEntryLoadsItsClasses()
+        Dim klassen = TestProgram.Run(Function(f)
+                                          f.PolishToolStripMenuItem.PerformClick()
+                                          f.Cbx_System_Materialnorm.SelectedItem = f.Sprache.String_Benutzerwerkstoffe
+                                          Dim k = f.Cbx_System_Festigkeitsklasse.Items.Cast(Of String).ToList()
+                                          f.Cbx_System_Materialnorm.SelectedIndex = 1
+                                          f.DeutschToolStripMenuItem.PerformClick()
+                                          Return k
+                                      End Function)
+        Assert.Equal({"C24 *"}, klassen)
+    End Sub
+
+    <Fact>
     Public Sub NormMenu_RestartsWithTheNormsTables()
         Dim norms = {({"DIN 1052:2008", "DIN 1052:2008", "DIN 1045-1:2008", "DIN 1055-100"}, CType(Function(f As MainForm) f.DIN10522008ToolStripMenuItem, Func(Of MainForm, ToolStripMenuItem))),
                      ({"SIA 265:2012", "SIA 265:2012", "SIA262:2003", "SIA 260"}, Function(f As MainForm) f.SIA2652003ToolStripMenuItem),
