@@ -191,8 +191,8 @@ Public Class AusgabeTests
 
     Private Shared Function Tool(ByVal Name As String, ByVal Args As String) As String
         Using P As Process = Process.Start(New ProcessStartInfo(Name, Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Assert.True(P.WaitForExit(60000), Name & " did not end")
             Dim Output As String = P.StandardOutput.ReadToEnd()
-            P.WaitForExit()
             Assert.Equal(0, P.ExitCode)
             Return Output
         End Using

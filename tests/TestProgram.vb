@@ -82,7 +82,8 @@ Public Module TestProgram
     Private Sub Start()
         SyncLock StartLock
             If ui IsNot Nothing AndAlso closing Then
-                ui.Join()
+                ' A program that never ends would hold up the whole run here without a word.
+                If Not ui.Join(TimeSpan.FromMinutes(1)) Then Throw New TimeoutException("the program did not end")
                 ui = Nothing
             End If
             If ui IsNot Nothing Then Return
