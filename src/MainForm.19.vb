@@ -225,9 +225,10 @@ Partial Public Class MainForm
     ''' </summary>
     Private Function Druckbild(ByVal Box As Control, ByVal Hoehe As Integer) As Bitmap
         Dim Bild As New Bitmap(Seitenbreite, Hoehe * Seitenbreite \ Box.Width)
-        Dim G As Graphics = Graphics.FromImage(Bild)
-        G.ScaleTransform(CSng(Seitenbreite / Box.Width), CSng(Seitenbreite / Box.Width))
-        Abbilden(Box, G, Point.Empty)
+        Using G As Graphics = Graphics.FromImage(Bild)
+            G.ScaleTransform(CSng(Seitenbreite / Box.Width), CSng(Seitenbreite / Box.Width))
+            Abbilden(Box, G, Point.Empty)
+        End Using
         Return Bild
     End Function
 
