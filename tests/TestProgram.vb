@@ -54,10 +54,6 @@ Public Module TestProgram
                                            Catch ex As Exception
                                                err = ex
                                            End Try
-                                           ' Mono's finalizer thread once freed a font twice (GdipDeleteFont) while
-                                           ' this thread drew: the garbage of the body is finalized while it waits.
-                                           GC.Collect()
-                                           GC.WaitForPendingFinalizers()
                                            done.Set()
                                        End Sub))
         Dim waited As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
