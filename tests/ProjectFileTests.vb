@@ -1,4 +1,4 @@
-''' <summary>Jobs of issues H and I: project files (Save/Open) and the load grid (delete button, categories).</summary>
+''' <summary>Jobs of issues H, I and M: project files (Save/Open) and the load grid (delete button, categories).</summary>
 Public Class ProjectFileTests
     Implements IDisposable
 
@@ -153,6 +153,26 @@ Public Class ProjectFileTests
         End Function)
 
         Assert.Equal("2.00;4.00", s)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteRow_TheLastLoad_TabThenMovesOnARowThatExists()
+        Dim s = TestProgram.Run(Function(f)
+            f.TabControl.SelectedIndex = 1
+            Dim grid As DataGridView = f.DataGridView_Belastung
+            For Each betrag In {"2.00", "3.00", "4.00"}
+                grid.Rows.Add(Nothing, f.Sprache.String_Gleichlast, betrag, "", "", f.Sprache.String_mittel, f.Kategorie.Items(1), 0.7, 0.5, 0.3, "")
+            Next
+            grid.Focus()
+            grid.CurrentCell = grid.Rows(3).Cells(0)
+            f.btn_Belastung_ZeileLoeschen.PerformClick()
+            grid.Focus()
+            ' The Tab key as the grid takes it from the message loop.
+            GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, New Object() {Keys.Tab})
+            Return String.Join(";", grid.CurrentCellAddress.Y, String.Join(",", From r As DataGridViewRow In grid.Rows Where Not r.IsNewRow Skip 1 Select r.Cells(2).Value))
+        End Function)
+
+        Assert.Equal("3;2.00,3.00", s)
     End Sub
 
 End Class
