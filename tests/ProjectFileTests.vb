@@ -23,6 +23,18 @@ Public Class ProjectFileTests
         f.TabControl.SelectedIndex = 0
     End Sub
 
+    ''' <summary>Three uniform loads (2, 3 and 4 kN/m²) typed below the self-weight row; the
+    ''' load grid has the focus.</summary>
+    Private Shared Function DreiGleichlasten(f As MainForm) As DataGridView
+        f.TabControl.SelectedIndex = 1
+        Dim grid As DataGridView = f.DataGridView_Belastung
+        For Each betrag In {"2.00", "3.00", "4.00"}
+            grid.Rows.Add(Nothing, f.Sprache.String_Gleichlast, betrag, "", "", f.Sprache.String_mittel, f.Kategorie.Items(1), 0.7, 0.5, 0.3, "")
+        Next
+        grid.Focus()
+        Return grid
+    End Function
+
     Private Shared Function Lasten(f As MainForm) As String
         Return String.Join(";", From lf In f.HbvTraeger.Lastfaelle Select String.Join(",", lf.LastfallNummer, lf.Lastart, lf.Betrag, lf.Position, lf.Laenge, lf.KLED, lf.Lastkategorie, lf.psi0, lf.Herkunft))
     End Function
@@ -140,12 +152,7 @@ Public Class ProjectFileTests
     <Fact>
     Public Sub DeleteRow_SelectedByTheUser_LeavesTheOtherRowsAsTyped()
         Dim s = TestProgram.Run(Function(f)
-            f.TabControl.SelectedIndex = 1
-            Dim grid As DataGridView = f.DataGridView_Belastung
-            For Each betrag In {"2.00", "3.00", "4.00"}
-                grid.Rows.Add(Nothing, f.Sprache.String_Gleichlast, betrag, "", "", f.Sprache.String_mittel, f.Kategorie.Items(1), 0.7, 0.5, 0.3, "")
-            Next
-            grid.Focus()
+            Dim grid As DataGridView = DreiGleichlasten(f)
             grid.CurrentCell = grid.Rows(2).Cells(2)
             f.btn_Belastung_ZeileLoeschen.Focus()
             f.btn_Belastung_ZeileLoeschen.PerformClick()
@@ -158,12 +165,7 @@ Public Class ProjectFileTests
     <Fact>
     Public Sub DeleteRow_TheLastLoad_TabThenMovesOnARowThatExists()
         Dim s = TestProgram.Run(Function(f)
-            f.TabControl.SelectedIndex = 1
-            Dim grid As DataGridView = f.DataGridView_Belastung
-            For Each betrag In {"2.00", "3.00", "4.00"}
-                grid.Rows.Add(Nothing, f.Sprache.String_Gleichlast, betrag, "", "", f.Sprache.String_mittel, f.Kategorie.Items(1), 0.7, 0.5, 0.3, "")
-            Next
-            grid.Focus()
+            Dim grid As DataGridView = DreiGleichlasten(f)
             grid.CurrentCell = grid.Rows(3).Cells(0)
             f.btn_Belastung_ZeileLoeschen.PerformClick()
             grid.Focus()
