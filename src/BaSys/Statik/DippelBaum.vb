@@ -124,10 +124,14 @@ Public Class DippelBaum
 
     Public ReadOnly Property Smax() As Double
         Get
-            ' First moment of the whole area about the bottom edge, equal to Flaeche_Gesamt *
-            ' Schwerpunkt_z.
-            Return Flaeche_Halbkreis_z * Schwerpunkt_Halbkreis_z + Flaeche_Unterrechteck_z * Schwerpunkt_Unterrechteck_z +
-            Flaeche_Zwischenrechteck_z * Schwerpunkt_Zwischenrechteck_z
+            ' First moment about the centroidal axis of the area on one side of it: the part below
+            ' if the axis lies in the lower rectangle, otherwise the part above.
+            Dim zs As Double = Schwerpunkt_z
+            If zs <= _hoehe_Unterechteck Then Return _breite_Unterechteck * zs ^ 2 / 2
+            Dim t As Double = zs - _hoehe_Unterechteck
+            Dim w As Double = System.Math.Sqrt(_radius ^ 2 - t ^ 2)
+            Return _breite_Zwischenrechteck * (_gesamthoehe - zs) ^ 2 / 2 + 2 * w ^ 3 / 3 -
+            t * (System.Math.PI * _radius ^ 2 / 2 - t * w - _radius ^ 2 * System.Math.Asin(t / _radius))
         End Get
     End Property
 
