@@ -218,7 +218,9 @@ Public Class Betonplatte
         _fctk_0_05 = 1.5
         _fctk_0_95 = 2.9
         ' These defaults are typed in here and do not come from a Werkstoffdaten table.
-        ' _alpha_Betonart and _gamma_m are left unset on this path.
+        ' _alpha_Betonart and _gamma_m take the values shared by all four standards.
+        _alpha_Betonart = 0.85
+        _gamma_m = 1.5
         _Ecm = 28800
         _fyk = 500
         ' Stored as a negative value. The other constructor does not set it.
@@ -356,8 +358,8 @@ Public Class Betonplatte
     End Property
     Public ReadOnly Property fcd() As Double
         Get
-            ' Example for C20/25: 20 * 0.85 / 1.5 ≈ 11.33. _gamma_m is set only by the
-            ' parameterized constructor.
+            ' Example for C20/25: 20 * 0.85 / 1.5 ≈ 11.33. _gamma_m is set by both
+            ' constructors.
             fcd = (_fck * _alpha_Betonart) / _gamma_m
         End Get
     End Property
