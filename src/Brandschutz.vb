@@ -68,13 +68,18 @@ Public Class Brandschutz
         ' 2·d). For h = 200, b = 100, d = 24 this is (352 + 52)/1000 = 0.404 m.
         ur = (((Hbv.Holzbalken.Balkenhoehe - _Abbrandtiefe) * 2 + Hbv.Holzbalken.Balkenbreite - 2 * _Abbrandtiefe)) / 1000
         ' Residual area in m², here 176 × 52 / 10^6 = 0.009152 m². Needs b > 2·d, otherwise Ar
-        ' is zero or negative and ur/Ar has no meaning.
+        ' is zero or negative, the beam has burnt through and the factors below are set to 0.
         Ar = (Hbv.Holzbalken.Balkenhoehe - _Abbrandtiefe) * (Hbv.Holzbalken.Balkenbreite - 2 * _Abbrandtiefe) / 1000000
 
         'Einflussbeiwerte auf die Festigkeiten und Steifigkeiten
         kmod_fi_m = 1 - 16 / 3600 * ur / Ar
         kmod_fi_c = 1 - 0.008 * ur / Ar
         kmod_fi_t = 1 - 1 / 333 * ur / Ar
+        If Ar <= 0 Then
+            kmod_fi_m = 0
+            kmod_fi_c = 0
+            kmod_fi_t = 0
+        End If
 
         'Nachzuweisende Festigkeiten [N/mm2]
         fd_m_d_fi = kmod_fi_m * k_fi * Hbv.Holzbalken.Sigma_Bk
@@ -116,6 +121,11 @@ Public Class Brandschutz
         kmod_fi_m = 1 - 0.005 * ur / Ar
         kmod_fi_c = 1 - 0.008 * ur / Ar
         kmod_fi_t = 1 - 1 / 330.0 * ur / Ar
+        If Ar <= 0 Then
+            kmod_fi_m = 0
+            kmod_fi_c = 0
+            kmod_fi_t = 0
+        End If
 
         'Nachzuweisende Festigkeiten [N/mm2]
         fd_m_d_fi = kmod_fi_m * k_fi * Hbv.Holzbalken.Sigma_Bk

@@ -88,6 +88,13 @@ Public Class ChecksTests
                 Aufruf(f, "Cbx_BS_Dauer_Validating", f.Cbx_BS_Dauer, New ComponentModel.CancelEventArgs)
                 Assert.Contains(f.Sprache.EM_NotNumeric, String.Join(vbLf, TestProgram.Dialogs))
                 Assert.Equal(60, hbv.Feuerwidestand)
+
+                ' 90 minutes char the 120 mm beam through (2 · 0.8 · 90 > 120): no strength is left
+                ' and the shear check fails.
+                f.Cbx_BS_Dauer.Text = "90"
+                Klick(f.Btn_BS_Nachweis_fuehren)
+                Assert.Equal("0.00", f.Lbl_BS_fm_d_fi.Text)
+                Assert.True(f.EtaPanel_BS_Schubspannung.Value > 100)
                 f.Cbx_BS_Dauer.Text = "30"
             End Sub)
     End Sub
