@@ -30,7 +30,7 @@ Public Class Deflection
             ReDim f(MaxIndex), x(MaxIndex)
             For i As Integer = 0 To MaxIndex
                 f(i) = Value(i)
-                x(i) = i * (l / MaxIndex)
+                x(i) = If(MaxIndex > 0, i * (l / MaxIndex), 0)
             Next
         End Set
     End Property
@@ -79,6 +79,7 @@ Public Class Deflection
         Dim e As Graphics = Graphics.FromImage(prevbmp)
 
         ' Replaces the image behind Grafik with an empty one of control size until the next paint.
+        If bmp IsNot Nothing Then bmp.Dispose()
         bmp = New Bitmap(Me.Width, Me.Height)
         e.Clear(Color.White)
         e.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -180,12 +181,23 @@ Public Class Deflection
             e.DrawString(Label, drawFont, PolygonBrush, sizef, strformat)
 
         End If
+        e.Dispose()
+        drawFont.Dispose()
+        strformat.Dispose()
+        Labelbrush.Dispose()
+        LabelbrushBlue.Dispose()
+        PolygonBrush.Dispose()
+        Polygonhatch.Dispose()
+        Labelpen.Dispose()
+        LabelpenBlau.Dispose()
+        PolygonPen.Dispose()
         Return prevbmp
     End Function
     Private Sub Deflection_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         Try
 
             ' The finished drawing stays in bmp, which Grafik returns.
+            If bmp IsNot Nothing Then bmp.Dispose()
             bmp = New Bitmap(Me.Width, Me.Height)
             Captionlabel.Text = caption
             Dim g As Graphics = Graphics.FromImage(bmp)
@@ -278,6 +290,15 @@ Public Class Deflection
                 ' The image reaches the screen only when the maximum is positive.
                 e.Graphics.DrawImage(bmp, 0, 0)
             End If
+            g.Dispose()
+            strformat.Dispose()
+            Labelbrush.Dispose()
+            LabelbrushBlue.Dispose()
+            PolygonBrush.Dispose()
+            Polygonhatch.Dispose()
+            Labelpen.Dispose()
+            LabelpenBlau.Dispose()
+            PolygonPen.Dispose()
         Catch ex As Exception
 
         End Try
