@@ -16,11 +16,17 @@ Public Class EtaPanel
             If IsNumeric(value) Then
                 Try
                     ' CInt rounds half to even, so 99.5 and 100.5 both give 100. A value outside
-                    ' the Integer range throws and is stored as 0. Setting the value does not
-                    ' repaint the bar.
+                    ' the Integer range throws and is stored as the nearest Integer limit. Setting
+                    ' the value does not repaint the bar.
                     wert = CInt(value)
                 Catch
-                    wert = 0
+                    If value > 0 Then
+                        wert = Integer.MaxValue
+                    ElseIf value < 0 Then
+                        wert = Integer.MinValue
+                    Else
+                        wert = 0
+                    End If
                 End Try
             End If
         End Set
@@ -43,7 +49,7 @@ Public Class EtaPanel
         Dim redPen As Pen = New Pen(Color.Black)
         Dim h As Integer = PictureBox1.Height
         ' Bar width is the percentage of the box width. 50 at a width of 232 gives 116 pixels.
-        Dim w As Integer = CInt(wert * PictureBox1.Width / 100)
+        Dim w As Integer = CInt(Max(Min(wert, 100), 0) * PictureBox1.Width / 100)
         ' Erstell ein Font 
 
         Dim drawFont As Font = Me.Font
@@ -66,6 +72,10 @@ Public Class EtaPanel
         End If
         g.FillRectangle(Balkenfarbe, 0, 0, w, h)
         g.DrawString(Inftext, drawFont, blackBrush, CInt(PictureBox1.Width / 2), 3, drawFormat)
+        Balkenfarbe.Dispose()
+        drawFormat.Dispose()
+        redPen.Dispose()
+        blackBrush.Dispose()
 
     End Sub
 #End Region
