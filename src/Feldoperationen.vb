@@ -60,10 +60,10 @@ Public Class Feldoperationen
             x(i) = feld(i)
         Next
 
-        Maximum = x(0)
+        Maximum = System.Math.Abs(x(0))
         For i = 1 To n
             If (System.Math.Abs(x(i)) > Maximum) Then
-                Maximum = x(i)
+                Maximum = System.Math.Abs(x(i))
             End If
         Next
 
@@ -84,10 +84,10 @@ Public Class Feldoperationen
             x(i) = feld(i)
         Next
 
-        Maximum = x(0)
+        Maximum = System.Math.Abs(x(0))
         For i = 1 To n
             If (System.Math.Abs(x(i)) > Maximum) Then
-                Maximum = x(i)
+                Maximum = System.Math.Abs(x(i))
             End If
         Next
 
