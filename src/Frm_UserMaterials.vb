@@ -35,6 +35,8 @@ Public Class Frm_UserMaterials
             _dataset.ReadXml(_path)
         Catch
             MsgBox(EM_LoadingFileFailed, MsgBoxStyle.Exclamation)
+            ' An existing file that could not be read must not be overwritten by the save button.
+            Button1.Enabled = Not IO.File.Exists(_path)
         End Try
         ' Nothing when the read failed or the file has no such table; the grid then stays empty.
         DataGridView1.DataSource = _dataset.Tables("Benutzerwerkstoffe")
