@@ -310,6 +310,9 @@ Public Class QuerschnittBSDraw
                     x = x + 2 * CInt(HBV.Holzbalken.Balkenbreite / 2.0 * scale)
                     .DrawLine(pnDickRot, x, y, x + CInt(scale * 200), y)
                 End If
+
+                br.Dispose() : brSchwarz.Dispose() : brGray.Dispose() : brBraun.Dispose() : brRed.Dispose()
+                pn.Dispose() : pnDickRot.Dispose() : nFont.Dispose() : fmt.Dispose()
             End With
         End If
     End Sub
