@@ -99,11 +99,11 @@ Namespace Grafix
                 Next
 
                 'Weißes Fenster für überständige Träger einzeichnen
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
                 ' These masks cover the parts of the outer logs that lie outside the strip, and
                 ' everything below it.
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 'Platte nochmals zeichnen, um Dippel-Ecken abzudecken
                 G.DrawRectangle(RahmenStift, New Rectangle(MPPos.X, MPPos.Y, CInt(Skal * 1000), CInt(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
@@ -126,9 +126,9 @@ Namespace Grafix
                 Next
 
                 'Weißes Fenster für überständige Träger einzeichnen
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 'Platte nochmals zeichnen, um Dippel-Ecken abzudecken
                 G.DrawRectangle(RahmenStift, New Rectangle(MPPos.X, MPPos.Y, CInt(Skal * 1000), CInt(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
@@ -158,6 +158,14 @@ Namespace Grafix
                             MaszLinie.Place.Rechts, _
                             30, _
                             Color.Black)
+
+            PlattenFarbe.Dispose()
+            SchriftFarbe.Dispose()
+            HintergrundFarbe.Dispose()
+            BalkenFarbe.Dispose()
+            RahmenStift.Dispose()
+            RahmenStiftDick.Dispose()
+            SchriftA.Dispose()
 
         End Sub
 
