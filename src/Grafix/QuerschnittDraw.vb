@@ -113,6 +113,14 @@ Namespace Grafix
             ' After stepping to the beam's right edge, the beam height is dimensioned on that
             ' side.
             MaszLinie.show(g, Font, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y + Scale * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
+
+            HolzFill.Dispose()
+            BetonFill.Dispose()
+            BetonTextFill.Dispose()
+            HolzTextFill.Dispose()
+            BetonBorder.Dispose()
+            PenHolzBold.Dispose()
+            Font.Dispose()
         End Sub
 
     End Class
