@@ -162,6 +162,9 @@ Namespace Grafix
             ' call.
             _gfx.ResetTransform()
 
+            PenAussen.Dispose()
+            BrushInnen.Dispose()
+
         End Sub
 
     End Class
