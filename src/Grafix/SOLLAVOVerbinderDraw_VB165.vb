@@ -148,6 +148,8 @@ Public Class SOLLAVOVerbinderDraw_VB165
 
         ' Reset states
         _gfx.ResetTransform()
+        BrushColor.Dispose()
+        PenColor.Dispose()
 
 
     End Sub
