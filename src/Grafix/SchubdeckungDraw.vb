@@ -145,18 +145,19 @@ Namespace Grafix
                 ' width.
                 rectLocation.X = correctxPosition + CInt(width / 2.0#) - 12
                 rectLocation.Y = TargetPicSize.Height - (TargetPicSize.Height / 8)
+                Dim fontEinteilung As Font = New Font("Arial", 12, FontStyle.Bold)
                 Select Case Hbv.OptBereiche
                     Case 1
                         ' The label is the segment length in model units. Example: span 6000 with
                         ' 5 segments shows "1200".
                         masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + CInt(width), correctyPosition, (width / factorZeichnung).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                        grfx.DrawString(einteilung(0), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                        grfx.DrawString(einteilung(0), fontEinteilung, Brushes.Black, rectLocation)
                         correctxPosition += CInt(width)
                         rectLocation.X += CInt(width)
                     Case 2
                         For i = 0 To 1
                             masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + CInt(width), correctyPosition, (width / factorZeichnung).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                            grfx.DrawString(einteilung(i), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                            grfx.DrawString(einteilung(i), fontEinteilung, Brushes.Black, rectLocation)
                             correctxPosition += CInt(width)
                             rectLocation.X += CInt(width)
                         Next
@@ -165,34 +166,34 @@ Namespace Grafix
                         width = factorZeichnung * Hbv.Stuetzweite / 10
 
                         masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + 2 * CInt(width), correctyPosition, (2 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                        grfx.DrawString(einteilung(0), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                        grfx.DrawString(einteilung(0), fontEinteilung, Brushes.Black, rectLocation)
                         correctxPosition += 2 * CInt(width)
                         rectLocation.X += 2 * CInt(width)
 
                         masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + 3 * CInt(width), correctyPosition, (3 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                        grfx.DrawString(einteilung(1), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                        grfx.DrawString(einteilung(1), fontEinteilung, Brushes.Black, rectLocation)
                         correctxPosition += 3 * CInt(width)
                         rectLocation.X += 3 * CInt(width)
 
                         masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + 3 * CInt(width), correctyPosition, (3 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                        grfx.DrawString(einteilung(2), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                        grfx.DrawString(einteilung(2), fontEinteilung, Brushes.Black, rectLocation)
                         correctxPosition += 3 * CInt(width)
                         rectLocation.X += 3 * CInt(width)
 
                         masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + 2 * CInt(width), correctyPosition, (2 * Hbv.Stuetzweite / 10).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                        grfx.DrawString(einteilung(3), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                        grfx.DrawString(einteilung(3), fontEinteilung, Brushes.Black, rectLocation)
                     Case 5
                         'einteilung
                         For i = 0 To 4
                             masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + CInt(width), correctyPosition, (width / factorZeichnung).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                            grfx.DrawString(einteilung(i), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                            grfx.DrawString(einteilung(i), fontEinteilung, Brushes.Black, rectLocation)
                             correctxPosition += CInt(width)
                             rectLocation.X += CInt(width)
                         Next
                     Case Else
                         For i = 0 To 9
                             masszahl.show(grfx, fontMasszahlen, correctxPosition, correctyPosition, correctxPosition + CInt(width), correctyPosition, (width / factorZeichnung).ToString("0"), MaszLinie.Place.Unten, 30, Color.Black)
-                            grfx.DrawString(einteilung(i), New Font("Arial", 12, FontStyle.Bold), Brushes.Black, rectLocation)
+                            grfx.DrawString(einteilung(i), fontEinteilung, Brushes.Black, rectLocation)
                             correctxPosition += CInt(width)
                             rectLocation.X += CInt(width)
                         Next
@@ -371,8 +372,21 @@ Namespace Grafix
                 For j = 0 To 9
                     rectMasszahl.X = correctxPosition + (j * width)
                     rectMasszahl.Y = punktGndMax(j * hilfe + CInt(hilfe * 0.5)).Y - projection.MeasureString("Test", fontMasszahlen).Height - 2
-                    grfx.DrawString(gelGndSchubdeckungslinie(j * hilfe + CInt(hilfe * 0.5)).ToString("0.0"), fontMasszahlen, New SolidBrush(Color.Green), rectMasszahl, sf)
+                    grfx.DrawString(gelGndSchubdeckungslinie(j * hilfe + CInt(hilfe * 0.5)).ToString("0.0"), fontMasszahlen, Brushes.Green, rectMasszahl, sf)
                 Next
+
+                fontEinteilung.Dispose()
+                brushBetonHintergrund.Dispose()
+                brushSchwarz.Dispose()
+                brushZustand.Dispose()
+                brushText.Dispose()
+                brushSchalungHintergrund.Dispose()
+                brushHolzbalken.Dispose()
+                penSchwarz.Dispose()
+                penSchubfuge.Dispose()
+                hatchSchubabstützung.Dispose()
+                fontMasszahlen.Dispose()
+                sf.Dispose()
 
             Catch
 
