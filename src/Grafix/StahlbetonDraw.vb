@@ -47,7 +47,7 @@ Public Class StahlbetonDraw
         Graph.DrawLine(stift2, CSng(TargetPicSize.Width / 2 - scale * Hbv.BetonPlatte.EffPlattenbreite / 2), mittey, CSng(TargetPicSize.Width / 2 + scale * Hbv.BetonPlatte.EffPlattenbreite / 2), mittey)
 
 		'Anzahl der Stäbe in Plattenlängsrichtung
-		Dim anz As Integer = CInt(Math.Floor(Hbv.BetonPlatte.EffPlattenbreite / Hbv.BetonPlatte.Stababstand_laengs))
+		anz = CInt(Math.Floor(Hbv.BetonPlatte.EffPlattenbreite / Hbv.BetonPlatte.Stababstand_laengs))
 
 		' An exact fit would put the outer bars on the slab edges, so one interval is dropped.
 		' Width 1000 at spacing 150 gives anz 6, i.e. 7 bars over 900. Width 900 gives anz 5, i.e.
@@ -93,6 +93,11 @@ Public Class StahlbetonDraw
 		Graph.FillRectangle(vordbrush, CSng(TargetPicSize.Width / 2 - scale * Hbv.BetonPlatte.EffPlattenbreite / 2), CSng(TargetPicSize.Height / 2 + scale * (Hbv.BetonPlatte.Plattendicke / 2 - Hbv.BetonPlatte.Betondeckung - Hbv.BetonPlatte.Stabdurchmesser_laengs - Hbv.BetonPlatte.Stabdurchmesser_quer)), CSng(scale * Hbv.BetonPlatte.EffPlattenbreite), CSng(scale * Hbv.BetonPlatte.Stabdurchmesser_quer))
 
 
+		hintbrush.Dispose()
+		vordbrush.Dispose()
+		stift.Dispose()
+		stift2.Dispose()
+		cfont.Dispose()
 	End Sub
 
 End Class
