@@ -70,6 +70,14 @@ Public Class StbQuerschnittDraw
 		Graph.DrawRectangle(stift, Hargin, Vargin, CInt(scale * HBV.Holzbalken.Balkenbreite), CInt(scale * HBV.Holzbalken.Balkenhoehe))
 		Graph.FillRectangle(brush_holz, Hargin + 1, Vargin + 1, CInt(scale * HBV.Holzbalken.Balkenbreite) - 1, CInt(scale * HBV.Holzbalken.Balkenhoehe) - 1)
 
+		brush_holz.Dispose()
+		brush_beton.Dispose()
+		brush_grau.Dispose()
+		schbrush.Dispose()
+		stift.Dispose()
+		Dicke.Dispose()
+		cfont.Dispose()
+
 	End Sub
 
 End Class
