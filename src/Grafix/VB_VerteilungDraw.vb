@@ -248,10 +248,10 @@ Public Class VB_VerteilungDraw
                     Select Case sc.Typ
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_rechts
                             verbindung.Draw(Graphics, placePoint, faktor, 1, 45, Color.Black)
-                            verbindung.Draw(Graphics, placePoint, faktor, 1, -45, Color.Black)
+                            verbindung.Draw(Graphics, placePoint, faktor, 1, 0, Color.Black)
                         Case Enums.Einschraubwinkel.SOLLAVO_135_45
                             verbindung.Draw(Graphics, placePoint, faktor, 1, 45, Color.Black)
-                            verbindung.Draw(Graphics, placePoint, faktor, 1, 0, Color.Black)
+                            verbindung.Draw(Graphics, placePoint, faktor, 1, -45, Color.Black)
                         Case Enums.Einschraubwinkel.SOLLAVO_90_45_links
                             verbindung.Draw(Graphics, placePoint, faktor, 1, -45, Color.Black)
                             verbindung.Draw(Graphics, placePoint, faktor, 1, 0, Color.Black)
@@ -336,6 +336,13 @@ Public Class VB_VerteilungDraw
             Next
 
 
+            brushplatte.Dispose()
+            brushholz.Dispose()
+            brushBeschriftung.Dispose()
+            pen1.Dispose()
+            pen11.Dispose()
+            strf.Dispose()
+            fontBeschriftungGross.Dispose()
         End With
     End Sub
 End Class
