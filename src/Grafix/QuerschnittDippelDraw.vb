@@ -10,7 +10,7 @@ Namespace Grafix
         ''' <summary>
         ''' Draws the cross-section of a 1000 mm wide strip into G, with all input lengths in mm. It
         ''' writes back into HBV: a zero Stuetzweite becomes 1, and a RadiusDippelbaum not smaller
-        ''' than Balkenbreite is replaced by Balkenbreite.
+        ''' than Balkenbreite is replaced by half of it.
         ''' </summary>
         Public Sub Draw(ByVal HBV As HbvTraeger, ByVal TargetPicSize As System.Drawing.Size, ByVal Graphics As System.Drawing.Graphics)
             Dim G As Graphics = Graphics
@@ -110,7 +110,7 @@ Namespace Grafix
             Else
 
                 ' From here on the caller's object keeps this value for any later drawing.
-                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite / 2.0
 
 
                 Xmin = Xmin - CInt(Skal * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))

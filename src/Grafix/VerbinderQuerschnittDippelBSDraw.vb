@@ -100,16 +100,16 @@ Public Class VerbinderQuerschnittDippelBSDraw
                     VerbinderDrawer.Draw(Graphics, DippelPunkt, CSng(scale), 1, 0, Color.Black)
                 Next
                 'obere und untere schraffierung
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, Ursprung.X, TargetPicSize.Height))
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(Ursprung.X + scale * 1000.0) + 1, 0, TargetPicSize.Width - CSng(Ursprung.X + scale * 1000.0), TargetPicSize.Height))
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(0, Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, Ursprung.X, TargetPicSize.Height))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(Ursprung.X + scale * 1000.0) + 1, 0, TargetPicSize.Width - CSng(Ursprung.X + scale * 1000.0), TargetPicSize.Height))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 ' The masks overlap the strip border, so the outline is drawn again on top.
                 .DrawRectangle(p, New Rectangle(Ursprung.X, Ursprung.Y, CInt(scale * 1000.0), CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
             Else
-                ' The radius is clamped to the beam width and written back into HBV, so the
+                ' The radius is clamped to half the beam width and written back into HBV, so the
                 ' Brandschutz built below sees the clamped value.
-                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite / 2.0
                 xKoord = xKoord - CInt(scale * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
                 For i As Integer = 1 To CInt(Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite)) Step +1
                     'Obere zwei Radien
@@ -139,16 +139,16 @@ Public Class VerbinderQuerschnittDippelBSDraw
                 Next
 
                 'obere und untere schraffierung
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, Ursprung.X, TargetPicSize.Height))
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(Ursprung.X + scale * 1000.0) + 1, 0, TargetPicSize.Width - CSng(Ursprung.X + scale * 1000.0), TargetPicSize.Height))
-                .FillRectangle(New Drawing.SolidBrush(Color.WhiteSmoke), New RectangleF(0, Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, Ursprung.X, TargetPicSize.Height))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(Ursprung.X + scale * 1000.0) + 1, 0, TargetPicSize.Width - CSng(Ursprung.X + scale * 1000.0), TargetPicSize.Height))
+                .FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - Ursprung.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 .DrawRectangle(p, New Rectangle(Ursprung.X, Ursprung.Y, CInt(scale * 1000.0), CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
             End If
             'Brandschutzschicht berechnen
             Dim brandtiefe As New Brandschutz(HBV)
             'Brandbereich
-            .FillRectangle(New Drawing.SolidBrush(Color.Red), New Drawing.RectangleF(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandtiefe.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * brandtiefe.Abbrandtiefe)))
+            .FillRectangle(Brushes.Red, New Drawing.RectangleF(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandtiefe.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * brandtiefe.Abbrandtiefe)))
             .DrawRectangle(Pens.Black, New Rectangle(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandtiefe.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * (brandtiefe.Abbrandtiefe))))
             'vektor zeichenpunkt balkendruck
             xKoord = Ursprung.X - CInt(scale * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
@@ -237,6 +237,13 @@ Public Class VerbinderQuerschnittDippelBSDraw
                 .DrawLine(pd, xKoord, yKoord, xKoord + CInt(scale * 200.0), yKoord)
             End If
 
+            DippelbaumFarbe.Dispose()
+            StahlbetonFarbe.Dispose()
+            SchalungFarbe.Dispose()
+            BlindBodenFarbe.Dispose()
+            p.Dispose()
+            pd.Dispose()
+            Font.Dispose()
         End With
     End Sub
 

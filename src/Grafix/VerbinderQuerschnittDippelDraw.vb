@@ -102,9 +102,9 @@ Public Class VerbinderQuerschnittDippelDraw
                 .DrawRectangle(PenLinien, New Rectangle(QuerschnittsOrigin.X, QuerschnittsOrigin.Y, scale * 1000, scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
 
             Else
-                ' The radius is capped at the beam width and stored back on HBV, so the caller's
-                ' object keeps the changed value.
-                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+                ' The radius is capped at half the beam width and stored back on HBV, so the
+                ' caller's object keeps the changed value.
+                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite / 2.0
                 PosX -= CInt(scale * 0.5 * (Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
                 For i As Integer = 1 To Ceiling(1000 / HBV.Holzbalken.Balkenbreite)
                     'Holzbalken kreisbögen in der form eines Dippelbaums (links/rechts)
