@@ -299,6 +299,15 @@ Namespace Grafix
                 BetonLeft.X += 2 * CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale)
                 g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X + CInt(Scale * 200), BetonLeft.Y)
             End If
+
+            TextFormat.Dispose()
+            HolzFill.Dispose()
+            BetonFill.Dispose()
+            BetonTextFill.Dispose()
+            HolzTextFill.Dispose()
+            BetonBorder.Dispose()
+            PenHolzBold.Dispose()
+            Font.Dispose()
         End Sub
 
     End Class
