@@ -215,11 +215,21 @@ Public Class GurtkraftBox
 
             L2 = bmp.Height - 30
 
-            DrawStr = "max = " + _maxwert.ToString("0.000") + " kN, x = " + _maxstelle.ToString("0.000") + " m"
+            DrawStr = "max = " + _maxwert.ToString("0.000") + " kN, x = " + (_maxstelle / 1000.0#).ToString("0.000") + " m"
             g.DrawString(DrawStr, f, pol, RText, format)
 
             e.Graphics.DrawImage(bmp, 0, 0)
         End If
+        g.Dispose()
+        blackBrush.Dispose()
+        blueBrush.Dispose()
+        pol.Dispose()
+        blackPen.Dispose()
+        bluePen.Dispose()
+        polbrush.Dispose()
+        polpen.Dispose()
+        tl.Dispose()
+        format.Dispose()
     End Sub
     Public Function CreatePrintGraphic(ByVal TargetPicSize As Size) As Bitmap
         Dim rval As Bitmap
@@ -320,10 +330,20 @@ Public Class GurtkraftBox
 
             L2 = TargetPicSize.Height - 120
 
-            DrawStr = "max = " + _maxwert.ToString("0.000") + " kN, x = " + _maxstelle.ToString("0.000") + " m"
+            DrawStr = "max = " + _maxwert.ToString("0.000") + " kN, x = " + (_maxstelle / 1000.0#).ToString("0.000") + " m"
             g.DrawString(DrawStr, f, pol, RText, format)
 
         End If
+        g.Dispose()
+        f.Dispose()
+        blackBrush.Dispose()
+        blueBrush.Dispose()
+        pol.Dispose()
+        blackPen.Dispose()
+        bluePen.Dispose()
+        polbrush.Dispose()
+        polpen.Dispose()
+        format.Dispose()
         Return rval
     End Function
 
