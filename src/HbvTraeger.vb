@@ -92,8 +92,8 @@ Public Class HbvTraeger
   Private _Feuerwiderstand As Int32
 
   Sub New(ByVal Holzbalken As Holzbalken, ByVal Platte As Betonplatte, ByVal Stuetzweite As Int32)
-    _Stuetzweite = 6000
-    _StuetzweiteF1 = 6000
+    _Stuetzweite = Stuetzweite
+    _StuetzweiteF1 = Stuetzweite
     _StuetzweiteF2 = 0
     _StuetzweiteF3 = 0
     Me.BalkenAchsAbstand = 1000
@@ -105,7 +105,7 @@ Public Class HbvTraeger
     _InnenLager1.Lager_Existiert = False
     _InnenLager2.Lager_Existiert = False
     _Schubfuge = New Schubfuge(Me)
-    ' Derived from the span set just above: 6000 / 200 = 30 mm. It keeps this value when
+    ' Derived from the span set just above, e.g. 6000 / 200 = 30 mm. It keeps this value when
     ' Stuetzweite changes later.
     Me._DelX = Me.Stuetzweite / 200
     _KombiNorm = Enums.Ueberlagerungsnorm.DIN1055_100
@@ -852,7 +852,7 @@ Public Class HbvTraeger
   'Beschleundigung
   ReadOnly Property Beschleunigung(ByVal Deckenbreite_m As Double, ByVal Daempfungsmasz As Double) As Double
     Get
-      Return 56 / QuasistaendingeMasse / Me.Deckenbreite_m / (Stuetzweite / 1000) / 0.912 / Daempfungsmasz
+      Return 56 / QuasistaendingeMasse / Deckenbreite_m / (Stuetzweite / 1000) / 0.912 / Daempfungsmasz
     End Get
   End Property
 
