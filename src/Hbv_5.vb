@@ -100,7 +100,9 @@ Public Class ResultPlotHBV5
         PI.Rect = New RectangleF(0, 0, GG.ClientPageSize.Width, GG.MeasureString(PageInfo.Number.ToString()).Height)
         PI.Sides = BorderSide.Top
         PI.BackColor = Color.Transparent
-        GG.DrawBrick(PI)
+        If _showpagenumbers Then
+            GG.DrawBrick(PI)
+        End If
 
         ' ####################################
         ' #  BLOCKSATZ
