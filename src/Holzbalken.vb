@@ -513,7 +513,7 @@ Public Class Holzbalken
         End Get
     End Property
     ''' <summary>
-    ''' Reads this beam's own matrix for the current service class. Only classes 1 and 2 are looked
+    ''' Reads this beam's own matrix for the current service class. Classes 1 to 3 are looked
     ''' up; for any other class, or an unlisted KLED, the result is 0.
     ''' </summary>
     Public ReadOnly Property kmod(ByVal KLED As KLED) As Single
@@ -545,6 +545,19 @@ Public Class Holzbalken
                             val = _KmodMatrix.kmod_Nkl2_kurz
                         Case Enums.KLED.sehr_kurz
                             val = _KmodMatrix.kmod_Nkl2_sehrkurz
+                    End Select
+                Case 3
+                    Select Case KLED
+                        Case Enums.KLED.staendig
+                            val = _KmodMatrix.kmod_Nkl3_staendig
+                        Case Enums.KLED.lang
+                            val = _KmodMatrix.kmod_Nkl3_lang
+                        Case Enums.KLED.mittel
+                            val = _KmodMatrix.kmod_Nkl3_mittel
+                        Case Enums.KLED.kurz
+                            val = _KmodMatrix.kmod_Nkl3_kurz
+                        Case Enums.KLED.sehr_kurz
+                            val = _KmodMatrix.kmod_Nkl3_sehrkurz
                     End Select
             End Select
             Return val
@@ -662,7 +675,7 @@ Public Class KmodMatrix
 
 
     ''' <summary>
-    ''' Default property. Only Nkl 1 and 2 are read, so service class 3, or an unlisted Kled,
+    ''' Default property. Nkl 1 to 3 are read; any other service class, or an unlisted Kled,
     ''' returns 0.
     ''' </summary>
     Default Public ReadOnly Property Kmod(ByVal Norm As Bemessungsnormen, ByVal Nkl As Int32, ByVal Kled As KLED) As Single
@@ -694,6 +707,19 @@ Public Class KmodMatrix
                             ret = kmod_Nkl2_kurz
                         Case Enums.KLED.sehr_kurz
                             ret = kmod_Nkl2_sehrkurz
+                    End Select
+                Case 3
+                    Select Case Kled
+                        Case Enums.KLED.staendig
+                            ret = kmod_Nkl3_staendig
+                        Case Enums.KLED.lang
+                            ret = kmod_Nkl3_lang
+                        Case Enums.KLED.mittel
+                            ret = kmod_Nkl3_mittel
+                        Case Enums.KLED.kurz
+                            ret = kmod_Nkl3_kurz
+                        Case Enums.KLED.sehr_kurz
+                            ret = kmod_Nkl3_sehrkurz
                     End Select
             End Select
             Return ret
