@@ -25,7 +25,7 @@ Partial Public Class MainForm
         PrintElementeGZT.Add(NewElement)
 
         NewElement = New PrintingImage(CurveMomentBet.CreatePrintGraphic(New Size(120, 50)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Beton + " (" + Name3 + ")" +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Beton + " (" + Name3 + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[kNm]"
         PrintElementeGZT.Add(NewElement)
 
@@ -266,6 +266,8 @@ Partial Public Class MainForm
         Zeichner.Draw(HbvTraeger, Laengsschnitt.Size, Grafik, String_Abspriessung)
         Zeichner.Draw(HbvTraeger, print_Laengsschnitt.Size, print_Grafik, String_Abspriessung)
         e.Graphics.DrawImage(Laengsschnitt, 0, 0)
+        Grafik.Dispose()
+        print_Grafik.Dispose()
     End Sub
 
     Private Sub PicBox_Belastung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Belastung.Paint
@@ -303,6 +305,9 @@ Partial Public Class MainForm
         Zeichner.Draw(HbvTraeger, plot_VB_Anordnung.Size, plot_Grafik, Sprache)
 
         e.Graphics.DrawImage(VB_Anordnung, 0, 0)
+        Grafik.Dispose()
+        print_Grafik.Dispose()
+        plot_Grafik.Dispose()
         ' The count is read only after all three Draw calls, so it is the value StaticDraw left
         ' after the plot-size drawing.
         Lbl_Verbinder_aktuelleAnzahl.Text = Zeichner.VerbinderStueckzahl.ToString("0")
@@ -356,6 +361,8 @@ Partial Public Class MainForm
         Zeichner.Draw(HbvTraeger, VB_Schubdeckung.Size, Grafik)
         Zeichner.Draw(HbvTraeger, print_VB_Schubdeckung.Size, print_Grafik)
         e.Graphics.DrawImage(VB_Schubdeckung, 0, 0)
+        Grafik.Dispose()
+        print_Grafik.Dispose()
     End Sub
 
     Private Sub PictureBox_Verbinder_Queschnitt_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_Verbinder_Queschnitt.Paint
