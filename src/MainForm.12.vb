@@ -362,7 +362,7 @@ Partial Public Class MainForm
                     ' pass, so they end up showing the last row's values.
                     For i As Integer = 0 To Rechenpunkte
                         Me.HbvTraeger.BetonPlatte.VorhZsStuetzbewehrung(i) = Single.Parse(ds.Tables("reinforcement").Rows(i).Item("zso"), myCI)
-                        Lbl_Stb_Zs1.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("zsu"))).ToString("0.0")
+                        Lbl_Stb_Zs1.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("zsu"), myCI)).ToString("0.0")
                         Me.HbvTraeger.BetonPlatte.ErfStuetzBew(i) = Single.Parse(ds.Tables("reinforcement").Rows(i).Item("erfAso"), myCI)
                         ' Reinforcement areas are divided by 100 for display. Example: 250 becomes
                         ' "2.5". Positions such as As1von are divided by 1000.
