@@ -324,9 +324,9 @@ Partial Public Class MainForm
         F = Nx - Ms1
         W0 = -F / (d * E_c * b)
         x0 = -2 * W0 * ey
-        ' This is the smaller root of xw^2 + 2*W0*xw + x0 = 0. When W0^2 < x0 the ^ 0.5 of a
-        ' negative Double yields NaN, and that NaN runs through every later result. There is
-        ' no guard here, unlike in Get_Steifigkeit.
+        ' This is the smaller root of xw^2 + 2*W0*xw + x0 = 0. When W0^2 < x0 there is no
+        ' real root, and the function returns 0 for every Typ, as Get_Steifigkeit does.
+        If W0 ^ 2 - x0 < 0 Then Exit Function
         xw = -W0 - ((W0 ^ 2 - x0) ^ 0.5)
         Iw = xw * E_c
         ' An xw of zero makes this division, and phie2_1 below, infinite.
