@@ -24,13 +24,16 @@ Partial Public Class MainForm
 
             Configs.ReadXml(UserData_Dir & "\config.xml")
 
-        Catch
+        Catch ex As Exception
 
-            MsgBox(Sprache.EM_Config, MsgBoxStyle.Exclamation)
+            ' Sprache is loaded only after config.xml, so the message names the failed read.
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            ' Closing the form would save the settings that were not read, so the program ends here.
+            End
         End Try
 
-        ' These reads need table Defaultdaten with at least one row. The catch above only reports
-        ' a failed read and does not stop execution here.
+        ' These reads need table Defaultdaten with at least one row. The catch above reports
+        ' a failed read and ends the program.
         Flag_ZeigeVerbinderOptiDlg = CBool(Configs.Tables("Defaultdaten").Rows(0)("VerbinderOptiHinweis"))
         Flag_ZeigeBrandschutzHinweisDlg = CBool(Configs.Tables("Defaultdaten").Rows(0)("BrandschutzHinweis"))
 
@@ -386,14 +389,16 @@ Partial Public Class MainForm
         Cbx_System_FestigkeitsklasseBeton.Items.Clear()
 
         ' Betondaten in Objekte laden
-        For Each r As DataRow In Betonwerkstoffe.Tables(XMLdataname).Rows
-            ' Combobox fuellen     
-            Cbx_System_FestigkeitsklasseBeton.Items.Add(CType(r(0), String))
+        If Betonwerkstoffe.Tables.Contains(XMLdataname) Then
+            For Each r As DataRow In Betonwerkstoffe.Tables(XMLdataname).Rows
+                ' Combobox fuellen     
+                Cbx_System_FestigkeitsklasseBeton.Items.Add(CType(r(0), String))
 
-        Next
+            Next
 
-        ' The chosen table needs at least one row; an empty table makes this assignment throw.
-        Cbx_System_FestigkeitsklasseBeton.SelectedIndex = 0
+            ' The chosen table needs at least one row; an empty table makes this assignment throw.
+            Cbx_System_FestigkeitsklasseBeton.SelectedIndex = 0
+        End If
 
 
     End Sub
