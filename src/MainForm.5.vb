@@ -129,12 +129,12 @@ Partial Public Class MainForm
                                                                               k, k2, e_sia, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             ' This overrides the category passed to the constructor. A null cell
-                            ' gives 0. Otherwise the two-character conversion runs again with no
-                            ' Try around it.
+                            ' gives 0. Otherwise the category read above, with its fallback to 0,
+                            ' is used.
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
@@ -174,7 +174,7 @@ Partial Public Class MainForm
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
@@ -214,7 +214,7 @@ Partial Public Class MainForm
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
@@ -265,7 +265,7 @@ Partial Public Class MainForm
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
@@ -300,7 +300,7 @@ Partial Public Class MainForm
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
@@ -336,7 +336,7 @@ Partial Public Class MainForm
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
                             Else
-                                ein_Lastfall.Lastkategorie = CInt(DataGridView_Belastung.Rows(Zeile).Cells(6).Value.ToString.Substring(0, 2))
+                                ein_Lastfall.Lastkategorie = Lastkat
                             End If
 
                             HbvTraeger.Lastfaelle.Add(ein_Lastfall)
