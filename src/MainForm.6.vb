@@ -182,6 +182,10 @@ Partial Public Class MainForm
 
 
         ' CSng and CDbl throw on empty or non-numeric text.
+        If Not IsNumeric(Tbx_System_Stuetzweite.Text) OrElse Not IsNumeric(Tbx_System_Achsabstand.Text) Then
+            MsgBox(Sprache.EM_NotNumeric, 64)
+            Exit Sub
+        End If
         HbvTraeger.Stuetzweite = CSng(Tbx_System_Stuetzweite.Text) * 1000
         HbvTraeger.Schalungsdicke = ParseDbl(Tbx_System_Schalungsdicke.Text)
         HbvTraeger.Schalungswichte = CDbl(Tbx_System_Schalungswichte.Text)
@@ -327,24 +331,12 @@ Partial Public Class MainForm
             Teilfelder(1) = HbvTraeger.InnenLager1.LagerPosition 'mm
             Teilfelder(2) = Teilfelder(0) - Teilfelder(1) 'mm
             Teilfelder(3) = 0
-        Else
-            Teilfelder(1) = 0
-            Teilfelder(2) = 0
-            Teilfelder(3) = 0
-        End If
-
-        If HbvTraeger.InnenLager2.Lager_Existiert And Not HbvTraeger.InnenLager1.Lager_Existiert Then
+        ElseIf HbvTraeger.InnenLager2.Lager_Existiert And Not HbvTraeger.InnenLager1.Lager_Existiert Then
             'rechtes Innenlager definiert
             Teilfelder(1) = HbvTraeger.InnenLager2.LagerPosition 'mm
             Teilfelder(2) = Teilfelder(0) - Teilfelder(1) 'mm
             Teilfelder(3) = 0
-        Else
-            Teilfelder(1) = 0
-            Teilfelder(2) = 0
-            Teilfelder(3) = 0
-        End If
-
-        If HbvTraeger.InnenLager1.Lager_Existiert And HbvTraeger.InnenLager2.Lager_Existiert Then
+        ElseIf HbvTraeger.InnenLager1.Lager_Existiert And HbvTraeger.InnenLager2.Lager_Existiert Then
             'linkes und rechte Innenlager definiert
             Teilfelder(1) = HbvTraeger.InnenLager1.LagerPosition 'mm
             Teilfelder(2) = HbvTraeger.InnenLager2.LagerPosition - HbvTraeger.InnenLager1.LagerPosition 'mm
@@ -355,9 +347,10 @@ Partial Public Class MainForm
             Teilfelder(3) = 0
         End If
         ' After the ascending sort, Teilfelder(3) holds the largest entry, and that entry is
-        ' passed to Betonplatte. Teilfelder(0) is the full span, so it ends up there while the
-        ' support positions lie inside the span. For example, a 10 m span with supports at 3 m and
-        ' 7 m gives 10000, 3000, 4000, 3000, which sorts to 3000, 3000, 4000, 10000.
+        ' passed to Betonplatte. With inner supports Teilfelder(0), the full span, is cleared
+        ' first, so only the partial spans compete. For example, a 10 m span with supports at 3 m
+        ' and 7 m gives 0, 3000, 4000, 3000, which sorts to 0, 3000, 3000, 4000.
+        If HbvTraeger.InnenLager1.Lager_Existiert Or HbvTraeger.InnenLager2.Lager_Existiert Then Teilfelder(0) = 0
         Array.Sort(Teilfelder)
 
         ' For example, a 12 cm slab gives DEQU = 120 mm.

@@ -437,25 +437,15 @@ Partial Public Class MainForm
             ' at 2500, the fields are 2500 and 4000.
             LagerArray(2) = LagerArray(0) - LagerArray(1)
             LagerArray(3) = 0
-        Else
-            LagerArray(1) = 0
-            LagerArray(2) = 0
-            LagerArray(3) = 0
-        End If
 
-        ' nur Innenlager 2
-        If Me.HbvTraeger.InnenLager2.Lager_Existiert And Not Me.HbvTraeger.InnenLager1.Lager_Existiert Then
+            ' nur Innenlager 2
+        ElseIf Me.HbvTraeger.InnenLager2.Lager_Existiert And Not Me.HbvTraeger.InnenLager1.Lager_Existiert Then
             LagerArray(1) = Me.HbvTraeger.InnenLager2.LagerPosition
             LagerArray(2) = LagerArray(0) - LagerArray(1)
             LagerArray(3) = 0
-        Else
-            LagerArray(1) = 0
-            LagerArray(2) = 0
-            LagerArray(3) = 0
-        End If
 
-        ' Innenlager1 u. Innenlager2
-        If Me.HbvTraeger.InnenLager1.Lager_Existiert And Me.HbvTraeger.InnenLager2.Lager_Existiert Then
+            ' Innenlager1 u. Innenlager2
+        ElseIf Me.HbvTraeger.InnenLager1.Lager_Existiert And Me.HbvTraeger.InnenLager2.Lager_Existiert Then
             LagerArray(1) = Me.HbvTraeger.InnenLager1.LagerPosition
             LagerArray(2) = Me.HbvTraeger.InnenLager2.LagerPosition - Me.HbvTraeger.InnenLager1.LagerPosition
             LagerArray(3) = LagerArray(0) - Me.HbvTraeger.InnenLager2.LagerPosition
@@ -465,7 +455,9 @@ Partial Public Class MainForm
             LagerArray(3) = 0
         End If
 
-        ' sortieren vom kleinsten Feld zum Größten (wichtig, wegen der Stb-Platte)
+        ' sortieren vom kleinsten Feld zum Größten (wichtig, wegen der Stb-Platte); mit Innenlagern
+        ' zählt die Gesamtlänge nicht mit
+        If Me.HbvTraeger.InnenLager1.Lager_Existiert Or Me.HbvTraeger.InnenLager2.Lager_Existiert Then LagerArray(0) = 0
         Array.Sort(LagerArray)
 
         ' Stahlbetonplatte neu definieren
@@ -473,8 +465,8 @@ Partial Public Class MainForm
         ' The thickness is scaled by 10, so an entry of 8 is passed as 80.
         realDecDickBetonplAbschn1 = Parsing.ParseDbl(Tbx_System_Plattendicke.Text) * 10
         ' After the ascending sort, index 3 holds the largest of the four values, and that length
-        ' is given to the slab. Example: 6500, 2500, 4000, 0 sorts to 0, 2500, 4000, 6500, so the
-        ' slab gets 6500.
+        ' is given to the slab. Example: a support at 2500 of 6500 gives 0, 2500, 4000, 0, which
+        ' sorts to 0, 0, 2500, 4000, so the slab gets 4000.
         Me.HbvTraeger.BetonPlatte = New Betonplatte(BetonKlasse, Betonwerkstoffe, Me.StbNorm, realDecDickBetonplAbschn1, Me.HbvTraeger.BalkenAchsAbstand, LagerArray(3))
 
         ' die Schubdeckung ist ab nun ungültig, deshalb gelb markieren

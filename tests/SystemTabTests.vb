@@ -50,6 +50,27 @@ Public Class SystemTabTests
     End Sub
 
     <Fact>
+    Public Sub InnerSupport_SlabTakesTheLargerPartialSpan()
+        Dim breite = TestProgram.Run(Function(f)
+                                         f.Tbx_System_Innenlager1.Text = "3"
+                                         f.CheckBox_System_Innenlager1.Checked = True
+                                         DrawingFormTests.Tab(f, 1)
+                                         Dim b = {f.HbvTraeger.BetonPlatte.EffPlattenbreite, 0.0}
+                                         DrawingFormTests.Tab(f, 0)
+                                         ' Another concrete class builds the slab anew.
+                                         f.Cbx_System_FestigkeitsklasseBeton.SelectedIndex = 1
+                                         b(1) = f.HbvTraeger.BetonPlatte.EffPlattenbreite
+                                         f.Cbx_System_FestigkeitsklasseBeton.SelectedIndex = 0
+                                         f.CheckBox_System_Innenlager1.Checked = False
+                                         DrawingFormTests.Tab(f, 1)
+                                         DrawingFormTests.Tab(f, 0)
+                                         Return b
+                                     End Function)
+        ' Spans of 3 m either side of the support: a quarter of 3 m, 750 mm, is below the 1 m spacing.
+        Assert.Equal({750.0, 750.0}, breite)
+    End Sub
+
+    <Fact>
     Public Sub Belastung_SelfWeightHintAddsUpToTheRow()
         Dim s = TestProgram.Run(Function(f)
                                     DrawingFormTests.Tab(f, 1)
