@@ -56,10 +56,12 @@ Partial Public Class MainForm
                 Lbl_Durchbiegungsnachweis_Feld1.Text = "w,Q,inst,rare"
                 Lbl_Durchbiegungsnachweis_Feld2.Text = "w,fin,rare - w,G,inst"
                 Lbl_Durchbiegungsnachweis_Feld3.Text = "w,fin,perm + w0"
+                Lbl_Durchbiegungsnachweis_Feld3.Visible = True
 
                 EtaPanel_Durchbiegungsnachweis1.Enabled = True
                 EtaPanel_Durchbiegungsnachweis2.Enabled = True
                 EtaPanel_Durchbiegungsnachweis3.Enabled = True
+                EtaPanel_Durchbiegungsnachweis3.Visible = True
 
             Case Enums.Bemessungsnormen.SIA_265
                 ComboBox_Durchbiegungsanteile.Items.Add("w,G,inst")
@@ -291,11 +293,12 @@ Partial Public Class MainForm
         ' Holzwerkstofftabellen einlesen oder neu laden
         Holzwerkstoffe = New DataSet
         Try
-            ' When loading fails, only the message is shown. The empty DataSet has no table named
-            ' input, so the loop below then fails on Nothing.
+            ' When loading fails, the message is shown and the handler returns without filling
+            ' the strength classes.
             Holzwerkstoffe.ReadXml(UserData_Dir & "\holzwerkstoffe.xml")
         Catch ex As Exception
             MsgBox(EM_ErrorWhileLoadingHolzdatas, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         For Each row As DataRow In Holzwerkstoffe.Tables(input).Rows
@@ -344,6 +347,7 @@ Partial Public Class MainForm
             Holzwerkstoffe.ReadXml(UserData_Dir & "\holzwerkstoffe.xml")
         Catch ex As Exception
             MsgBox(EM_ErrorWhileLoadingHolzdatas, MsgBoxStyle.Exclamation)
+            Exit Sub
         End Try
 
         ' Wert übergeben
