@@ -101,8 +101,7 @@ Public Class MomentenBox
     End Property
 
     ''' <summary>
-    ''' Signed minimum, e.g. -3 for {-3, 1, 5}. Paint reads the MaxWertStuetz field this leaves
-    ''' behind.
+    ''' Signed minimum, e.g. -3 for {-3, 1, 5}. Paint calls this for its scale.
     ''' </summary>
     ReadOnly Property MaximalWertStuetz() As Double
         Get
@@ -142,6 +141,14 @@ Public Class MomentenBox
             Return MaxStelle
         End Get
     End Property
+
+    Private Function StelleBetragsMaximum() As Double
+        Dim k As Integer = 0
+        For i As Integer = 1 To m.GetUpperBound(0)
+            If Abs(m(i)) > Abs(m(k)) Then k = i
+        Next
+        Return x(k) / 1000  ' [m]
+    End Function
 
     ''' <summary>
     ''' Checked point in 200ths of the span: 0 is the left end, 100 midspan, 200 the right end.
@@ -208,10 +215,10 @@ Public Class MomentenBox
             '/*************************************
             'Diagrammmaßstab für x und y Achsen
             Dim Span_maßstab As Double = (bmp.Width * 4 / 5) / Stuetzweite                '[pix]/[m]
-            ' MaxWertStuetz is the field left by the last MaximalWertStuetz call, which comes
-            ' later in this method, so the first paint uses 0. Example: height 150, max 5, min -3
-            ' gives 50 / 8 = 6.25 px per kNm.
-            Dim Mom_maßstab As Double = (bmp.Height * 1) / 3 / (MaximalWertFeld + Abs(MaxWertStuetz))
+            ' Uses the current maximum and minimum. Example: height 150, max 5, min -3
+            ' gives 50 / 8 = 6.25 px per kNm. All moments zero give a scale of 0.
+            Dim Mom_Bereich As Double = MaximalWertFeld + Abs(MaximalWertStuetz)
+            Dim Mom_maßstab As Double = If(Mom_Bereich > 0, (bmp.Height * 1) / 3 / Mom_Bereich, 0.0)
             ' Centres the span, which takes 4/5 of the width: width 584 gives Rand_x 58.
             Dim Rand_x As Integer = bmp.Width() / 2 - Span_maßstab * Stuetzweite / 2
             'momentanerPosition
@@ -268,19 +275,29 @@ Public Class MomentenBox
 
             'Ausgabe der Maxima
             Rand_y = bmp.Height - 40
-            ' This call also refreshes MaxWertStuetz for the next paint's scale.
+            ' This call also refreshes MaxWertStuetz.
             ZeichenKette = "min = " & (MaximalWertStuetz()).ToString("0.000") & " kNm"
             g.DrawString(ZeichenKette, Schriftart, Schriftfarbe_Polygon, w, s)
             ' The min text stays bottom-right. The max text goes bottom-left because LineAlignment
             ' is still Far.
             s.Alignment = StringAlignment.Near
-            ' MaxStelle is only updated by MaximalStelle or CreatePrintGraphic, so this shows the
-            ' value from the last of those calls.
+            ' The position is that of the largest absolute moment shown here.
             ZeichenKette = "max = " & (MaximalWertFeld()).ToString("0.000") & " kNm, x = " & _
-                                MaxStelle.ToString("0.000") & " m"
+                                StelleBetragsMaximum().ToString("0.000") & " m"
             g.DrawString(ZeichenKette, Schriftart, Schriftfarbe_Polygon, w, s)
 
             e.Graphics.DrawImage(bmp, 0, 0)
+
+            g.Dispose()
+            Schriftfarbe.Dispose()
+            Schriftfarbe_hellblau.Dispose()
+            Schriftfarbe_Polygon.Dispose()
+            Stift.Dispose()
+            Hilflinie.Dispose()
+            Schraffur.Dispose()
+            Stift_Polygon.Dispose()
+            NachweisPunkt.Dispose()
+            s.Dispose()
 
         Catch
 
@@ -404,10 +421,21 @@ Public Class MomentenBox
             Rand_y = TargetPicSize.Height - 120
             ZeichenKette = "max = " & _
                                 MaxWertFeld.ToString("0.000") & " kNm, x = " & _
-                                MaxStelle.ToString("0.000") & " m"
+                                StelleBetragsMaximum().ToString("0.000") & " m"
             g.DrawString(ZeichenKette, Schriftart, Schriftfarbe_Polygon, w, s)
 
         End If
+
+        g.Dispose()
+        Schriftart.Dispose()
+        Schriftfarbe.Dispose()
+        Schriftfarbe_hellblau.Dispose()
+        Schriftfarbe_Polygon.Dispose()
+        Stift.Dispose()
+        Hilflinie.Dispose()
+        Schraffur.Dispose()
+        Stift_Polygon.Dispose()
+        s.Dispose()
 
         Return Target
 
