@@ -107,6 +107,7 @@ Public Class Querkraftbox
         Dim g As Graphics
         ' A new bitmap is drawn on each paint and then copied to the control, so Grafik returns
         ' the last painted picture. It is Nothing before the first paint.
+        If bmp IsNot Nothing Then bmp.Dispose()
         bmp = New Bitmap(PicBx.Width, PicBx.Height)
         LblBezeichnung.Text = Me.caption
         g = Graphics.FromImage(bmp)
@@ -227,7 +228,7 @@ Public Class Querkraftbox
 
             g.DrawLine(schwarzerStift, NullPunkt, startX - 3, x1, y1 + 3)
             g.DrawLine(schwarzerStift, NullPunkt - 2, y1, NullPunkt + 2, y1)
-            g.DrawString("-" & CDbl(System.Math.Ceiling(CDbl(MaxOrt))).ToString("0.0"), fnt, schwarzerPinsel, CSng(NullPunkt - 20), CSng(y1 - 5))
+            g.DrawString((-CDbl(System.Math.Ceiling(CDbl(MaxOrt)))).ToString("0.0"), fnt, schwarzerPinsel, CSng(NullPunkt - 20), CSng(y1 - 5))
 
             y1 = CInt(PicBx.Height / 2) - CInt(System.Math.Ceiling(CDbl(MaxWert) * CDbl(MaxOrt))) - 3
             x1 = NullPunkt + CInt(Strecke * Me.l)
@@ -249,6 +250,16 @@ Public Class Querkraftbox
             g.DrawString(max1, fnt, pr, RechteckMasse, ysf)
             e.Graphics.DrawImage(Me.bmp, 0, 0)
         End If
+        np.Dispose()
+        ysf.Dispose()
+        wr.Dispose()
+        Kreuzschraff.Dispose()
+        blauerStift.Dispose()
+        schwarzerStift.Dispose()
+        pr.Dispose()
+        blauerPinsel.Dispose()
+        schwarzerPinsel.Dispose()
+        g.Dispose()
     End Sub
 
     Public Function CreatePrintGraphic(ByVal TargetPicSize As System.Drawing.Size) As System.Drawing.Bitmap
@@ -361,7 +372,7 @@ Public Class Querkraftbox
 
             g.DrawLine(schwarzerStift, NullPunkt, startX - 15, x1, y1 + 15)
             g.DrawLine(schwarzerStift, NullPunkt - 15, y1, NullPunkt + 15, y1)
-            g.DrawString("-" & CDbl(System.Math.Ceiling(CDbl(MaxOrt))).ToString("0.0"), fnt, schwarzerPinsel, CSng(NullPunkt - 20), CSng(y1 - 5))
+            g.DrawString((-CDbl(System.Math.Ceiling(CDbl(MaxOrt)))).ToString("0.0"), fnt, schwarzerPinsel, CSng(NullPunkt - 20), CSng(y1 - 5))
             y1 = CInt(TargetPicSize.Height / 2) - CInt(System.Math.Ceiling(CDbl(MaxWert) * CDbl(MaxOrt))) - 3
             x1 = NullPunkt + CInt(Strecke * Me.l)
             g.DrawLine(schwarzerStift, x1, startX - 15, x1, y1)
@@ -378,6 +389,17 @@ Public Class Querkraftbox
 
             g.DrawString(max1, fnt, pr, RechteckMasse, ysf)
         End If
+
+        ysf.Dispose()
+        fnt.Dispose()
+        wr.Dispose()
+        Kreuzschraff.Dispose()
+        blauerStift.Dispose()
+        schwarzerStift.Dispose()
+        pr.Dispose()
+        blauerPinsel.Dispose()
+        schwarzerPinsel.Dispose()
+        g.Dispose()
 
         Return bmp
 
