@@ -676,7 +676,7 @@ Public Class SollavoVerbinderPaar
             'Beim aufruf soll für ts ein Wert angegeben werden.
             'GZ und Zeitpunkt um in der Formel einsetzen zu kö bei aufruf
             _Winkel = Einschraubwinkel
-            ' This is the only place _ts is refreshed from the beam.
+            ' _ts is refreshed from the beam here and in CharakteristischeTragfähigkeit.
             ' CharakteristischeTragfähigkeit reads the same field.
             _ts = _hbv.Schalungsdicke
 
@@ -739,14 +739,15 @@ Public Class SollavoVerbinderPaar
 
 
     ''' <summary>
-    ''' Uses _Winkel and _ts as they were last set. _ts changes only when Verschiebungsmodul is
-    ''' read, so set Einschraubwinkel and read a slip modulus first. Example for VB_100 at ts
+    ''' Uses _Winkel as it was last set and refreshes _ts from the beam on every read, so set
+    ''' Einschraubwinkel first. Example for VB_100 at ts
     ''' 35: 135/45 gives min(18100, 18100) = 18100, and 90/45 gives min(12800, 13700) = 12800.
     ''' </summary>
     Public ReadOnly Property CharakteristischeTragfähigkeit() As Double
 
 
         Get
+            _ts = _hbv.Schalungsdicke
             Select Case _Verbindertyp
 
                 Case Enums.Verbindertyp.SOLLAVO_VB_100
@@ -891,10 +892,10 @@ Public Class VerbinderSpalte
 
             'Ersterwert ist der Punkt, bei dem die erste VB Reihe rechts von
             'der Abbrandlinie ist.
-            ersterwert = VBNummer + 24
+            ersterwert = VBNummer + Abbrandtiefe
             'Letzterwert ist der Punkt, bei dem die letzte VB Reihe rechts von
             'der Abbrandlinie ist
-            letzterwert = VBNummer + (_Balkenbreite - 24)
+            letzterwert = VBNummer + (_Balkenbreite - Abbrandtiefe)
 
             ' Only the first position is rounded by CInt. Later rows step by the unrounded
             ' Randabstand + 20.
@@ -922,8 +923,8 @@ Public Class VerbinderSpalte
             'werden.
 
             For j As Integer = 0 To (VBs.Count - 1) Step 2
-                ' A pair passes only if both screws lie within 24 of the edges, i.e. inside
-                ' [24, Balkenbreite - 24]. Example: width 170 with 3 rows puts pairs at 30–50,
+                ' A pair passes only if both screws lie inside [Abbrandtiefe, Balkenbreite -
+                ' Abbrandtiefe]. Example: width 170 with 3 rows and depth 24 puts pairs at 30–50,
                 ' 75–95 and 120–140, all of which pass.
                 Dim p1 As System.Drawing.PointF = VBs.Item(j)
                 Dim p2 As System.Drawing.PointF = VBs.Item(j + 1)
