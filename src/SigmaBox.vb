@@ -268,6 +268,7 @@ Partial Public Class Sigmabox
                 g.DrawString(sig(3).ToString("0.00"), Me.Font, brushs, plg(2).X - 35, plg(2).Y)
             End If
             e.Graphics.DrawImage(bmp, 0, 0)
+            g.Dispose() : brush.Dispose() : graybr.Dispose() : wdbr.Dispose() : brushs.Dispose() : pens.Dispose() : brushb.Dispose() : penb.Dispose() : brushsv.Dispose() : brushbv.Dispose() : pen.Dispose() : penbackg.Dispose() : penaxis.Dispose() : strf.Dispose()
         Catch
         End Try
     End Sub
@@ -297,7 +298,7 @@ Partial Public Class Sigmabox
         Dim brushsv As Brush = New HatchBrush(HatchStyle.Vertical, PolColH, Color.Transparent)
         Dim brushbv As Brush = New HatchBrush(HatchStyle.Vertical, PolColB, Color.Transparent)
         Dim pen As New Pen(Color.Black)
-        Dim penbackg As New Pen(PicBx.BackColor)
+        Dim penbackg As New Pen(Color.White)
         Dim sig(3), b, h As Double
         Dim plg(4) As Drawing.Point
 
@@ -388,6 +389,7 @@ Partial Public Class Sigmabox
             g.DrawString(sig(2).ToString("0.00"), font, brushs, plg(1).X, plg(1).Y - 5)
             g.DrawString(sig(3).ToString("0.00"), font, brushs, plg(2).X - 35, plg(2).Y)
         End If
+        g.Dispose() : brush.Dispose() : graybr.Dispose() : wdbr.Dispose() : brushs.Dispose() : pens.Dispose() : brushb.Dispose() : penb.Dispose() : brushsv.Dispose() : brushbv.Dispose() : pen.Dispose() : penbackg.Dispose() : penaxis.Dispose() : font.Dispose() : strf.Dispose()
         Return prGraph
     End Function
 End Class
