@@ -150,6 +150,7 @@ Public Class StaticSystemDraw
 			Array.Clear(LagerP, 0, LagerP.Length)
 			' AddLines on the old open path would also join B1's last point to B2's first with an
 			' extra line.
+			Ersatzstab.Dispose()
 			Ersatzstab = New System.Drawing.Drawing2D.GraphicsPath 'neuer Graphics Path notwendig, da sonst Exx
 			LagerP(0).X = Hargin + CInt(scale * HBV.InnenLager2.LagerPosition)
 			LagerP(0).Y = Vargin + K1_Lager
@@ -175,19 +176,39 @@ Public Class StaticSystemDraw
 
 		If HBV.AbspriessungVorhanden = True Then
 
+			Using rotStift As New Pen(Color.Red, 6)
 			For i As Integer = 0 To 1
-				GraphWS.DrawLine(New Pen(Color.Red, 6), merkx + CInt(i * Abspriessung), merky, merkx + CInt(i * Abspriessung - 8), merky + 12)
-                GraphWS.DrawLine(New Pen(Color.Red, 6), merkx + CInt(i * Abspriessung), merky, merkx + CInt(i * Abspriessung + 8), merky + 12)
+				GraphWS.DrawLine(rotStift, merkx + CInt(i * Abspriessung), merky, merkx + CInt(i * Abspriessung - 8), merky + 12)
+                GraphWS.DrawLine(rotStift, merkx + CInt(i * Abspriessung), merky, merkx + CInt(i * Abspriessung + 8), merky + 12)
 
             Next
+			End Using
 
 			' The text goes to the top-left corner, 5 pixels down.
 			merkx = 0
 			merky = 0
-			GraphWS.DrawString(String_Abspriessung, New System.Drawing.Font("Arial", 10, FontStyle.Bold), Brushes.Red, merkx, CInt(merky + 5))
+			Using fontAbspriessung As New System.Drawing.Font("Arial", 10, FontStyle.Bold)
+				GraphWS.DrawString(String_Abspriessung, fontAbspriessung, Brushes.Red, merkx, CInt(merky + 5))
+			End Using
 
 		End If
 
+
+		brush_holz.Dispose()
+		brush_beton.Dispose()
+		brush_grau.Dispose()
+		brushrot.Dispose()
+		brushblau.Dispose()
+		stift.Dispose()
+		PenSch.Dispose()
+		virgin.Dispose()
+		Balkonergaenzung.Dispose()
+		spsmoothpen.Dispose()
+		cfont.Dispose()
+		p1_head.Dispose()
+		p1_Lager.Dispose()
+		Lager.Dispose()
+		Ersatzstab.Dispose()
 
 	End Sub
 
