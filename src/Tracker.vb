@@ -3,6 +3,7 @@ Public Class Tracker
 
   Private stuetzweite As Double
   Private rp As Integer
+  Private imScroll As Boolean
   Public Sub New()
     MyBase.new()
 
@@ -68,12 +69,14 @@ Public Class Tracker
 
   Private Sub HBVTracker_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles HBVTracker.Scroll
     ' Span / points * index, divided by 1000 for metres: 4000 / 200 * 50 / 1000 = 1.00.
+    imScroll = True
     Tbx_Position.Text = (stuetzweite / rp * HBVTracker.Value / 1000).ToString("0.00")
+    imScroll = False
     RaiseEvent PositionChanged(Me, New EventArgs)
   End Sub
 
   Private Sub Tbx_Position_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Tbx_Position.TextChanged
-    If IsNumeric(Tbx_Position.Text) = True Then
+    If Not imScroll AndAlso IsNumeric(Tbx_Position.Text) = True Then
       ' Inverse of the scroll formula: 1.00 m with span 4000 and 200 points gives 200 / (4000 / 1
       ' / 1000) = 50. Text "0" gives index 0.
       Dim punkt As Integer = CInt(rp / (stuetzweite / CDbl(Tbx_Position.Text) / 1000))
