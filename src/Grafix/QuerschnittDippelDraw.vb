@@ -10,7 +10,7 @@ Namespace Grafix
         ''' <summary>
         ''' Draws the cross-section of a 1000 mm wide strip into G, with all input lengths in mm. It
         ''' writes back into HBV: a zero Stuetzweite becomes 1, and a RadiusDippelbaum not smaller
-        ''' than Balkenbreite is replaced by Balkenbreite.
+        ''' than Balkenbreite is replaced by half of it.
         ''' </summary>
         Public Sub Draw(ByVal HBV As HbvTraeger, ByVal TargetPicSize As System.Drawing.Size, ByVal Graphics As System.Drawing.Graphics)
             Dim G As Graphics = Graphics
@@ -99,18 +99,18 @@ Namespace Grafix
                 Next
 
                 'Weißes Fenster für überständige Träger einzeichnen
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
                 ' These masks cover the parts of the outer logs that lie outside the strip, and
                 ' everything below it.
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 'Platte nochmals zeichnen, um Dippel-Ecken abzudecken
                 G.DrawRectangle(RahmenStift, New Rectangle(MPPos.X, MPPos.Y, CInt(Skal * 1000), CInt(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
             Else
 
                 ' From here on the caller's object keeps this value for any later drawing.
-                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite
+                HBV.Holzbalken.RadiusDippelbaum = HBV.Holzbalken.Balkenbreite / 2.0
 
 
                 Xmin = Xmin - CInt(Skal * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
@@ -126,9 +126,9 @@ Namespace Grafix
                 Next
 
                 'Weißes Fenster für überständige Träger einzeichnen
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
-                G.FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, 0, MPPos.X, TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(CSng(MPPos.X + Skal * 1000) + 1, 0, TargetPicSize.Width - CSng(MPPos.X + Skal * 1000), TargetPicSize.Height))
+                G.FillRectangle(Brushes.WhiteSmoke, New RectangleF(0, MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, TargetPicSize.Height - MPPos.Y + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
 
                 'Platte nochmals zeichnen, um Dippel-Ecken abzudecken
                 G.DrawRectangle(RahmenStift, New Rectangle(MPPos.X, MPPos.Y, CInt(Skal * 1000), CInt(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
@@ -158,6 +158,14 @@ Namespace Grafix
                             MaszLinie.Place.Rechts, _
                             30, _
                             Color.Black)
+
+            PlattenFarbe.Dispose()
+            SchriftFarbe.Dispose()
+            HintergrundFarbe.Dispose()
+            BalkenFarbe.Dispose()
+            RahmenStift.Dispose()
+            RahmenStiftDick.Dispose()
+            SchriftA.Dispose()
 
         End Sub
 
