@@ -1,4 +1,4 @@
-''' <summary>Jobs of issue H: the small dialogs and the user materials editor.</summary>
+''' <summary>The small dialogs and the user materials editor.</summary>
 Public Class DialogTests
 
     <Fact>

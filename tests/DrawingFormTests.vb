@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Jobs of issue D through the running program: each picture is drawn, is not blank and
+''' <summary>Pictures of the running program: each one is drawn, is not blank and
 ''' shows what its input says. Pictures are taken by letting the control paint into a bitmap.</summary>
 Public Class DrawingFormTests
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs of issues H, I and M: project files (Save/Open) and the load grid (delete button, categories).</summary>
+''' <summary>Project files (Save/Open) and the load grid (delete button, categories).</summary>
 Public Class ProjectFileTests
     Implements IDisposable
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs of issue B: start, language menu, norm menu, New, Quit, licence check.</summary>
+''' <summary>Start, language menu, norm menu, New, Quit, licence check.</summary>
 Public Class StartupTests
 
     ' TestProgram sets the working directory to src/ when it starts the program.

@@ -1,5 +1,6 @@
-''' <summary>Jobs of issue J through the running program: the tab rule, the slab's bars for the
-''' Stahlbeton tab, the log-beam spacing and the self-weight hint.</summary>
+''' <summary>The System tab in the running program: the tab rule, the slab's bars for the
+''' Stahlbeton tab, the slab's span with an inner support, the log-beam spacing and the
+''' self-weight hint.</summary>
 Public Class SystemTabTests
 
     <Fact>
