@@ -15,8 +15,8 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Rebuilds HbvTraeger.Lastfaelle from the load grid, one load case per row whose type cell
     ''' matches a known load type. Column layout: 1 type, 2 magnitude, 3 distance (point load) or
-    ''' block length, 4 block distance, 5 duration class, 6 category, 7 and 8 into k and k2, 9 into
-    ''' e_sia, 10 free text. Both norm branches below read the same cells, so a column change must
+    ''' block length, 4 block distance, 5 duration class, 6 category, 7 to 9 into psi0 to psi2, 10
+    ''' free text. Both norm branches below read the same cells, so a column change must
     ''' be made in both.
     ''' </summary>
     Private Sub AktualisiereLastfaelle()
@@ -25,8 +25,8 @@ Partial Public Class MainForm
         ' half built.
         If Flag_LF_Aktualisierung_unterdruecken Then Exit Sub
 
-        Dim k As Single      'Kreisfrequenz ((bei Blocklast: untere Grenzfreq))
-        Dim k2 As Single     'Kreisfrequenz2 ( bei Blocklast: obere Grenzfreq)
+        Dim psi0 As Single      'Kombinationsbeiwert psi0
+        Dim psi1 As Single      'Kombinationsbeiwert psi1
 
         'Variablen für Lastfall-Konstruktor, die für diesen jedoch noch nicht relevant sind (muessen von allen Types gefüllt werden)
         Dim anfTeilLast_vorhanden As Boolean
@@ -43,9 +43,7 @@ Partial Public Class MainForm
         'Zählvariable
         Dim ct_Lastfall As Integer
 
-        'Exklusiv seit SIA 265:2012: Die verschiedenen Einwirkungsklassen
-
-        Dim e_sia As Single
+        Dim psi2 As Single      'Kombinationsbeiwert psi2
         Dim str_Belastung_DGV_Row_2_Text As String
 
         'Datenumbau 2
@@ -116,9 +114,9 @@ Partial Public Class MainForm
                             ' Numbering follows grid rows, not list position. Skipped rows leave
                             ' gaps, for example rows 0 and 2 give cases 1 and 3.
                             ct_Lastfall = Zeile + 1
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
                             str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
 
@@ -126,7 +124,7 @@ Partial Public Class MainForm
                                                                               ma,
                                                                               anfTeilLast_vorhanden,
                                                                               dynLast_Bemessungsverfahren, Lastkat,
-                                                                              k, k2, e_sia, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                              psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             ' This overrides the category passed to the constructor. A null cell
                             ' gives 0. Otherwise the category read above, with its fallback to 0,
@@ -159,9 +157,9 @@ Partial Public Class MainForm
 
                             ct_Lastfall = Zeile + 1
 
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
                             str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
@@ -169,7 +167,7 @@ Partial Public Class MainForm
                                                                           P, ab,
                                                                           anfTeilLast_vorhanden,
                                                                           dynLast_Bemessungsverfahren, Lastkat,
-                                                                          k, k2, e_sia, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                          psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -200,15 +198,15 @@ Partial Public Class MainForm
 
                             ct_Lastfall = Zeile + 1
 
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
                             str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ein_Lastfall = New Blocklast(ct_Lastfall, ma, bl, ab,
                                                                         anfTeilLast_vorhanden, dynLast_Bemessungsverfahren, Lastkat,
-                                                                        k, k2, e_sia, str_Belastung_DGV_Row_2_Text,
+                                                                        psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text,
                                                                         HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
@@ -250,9 +248,9 @@ Partial Public Class MainForm
                             End Try
 
                             ct_Lastfall = Zeile + 1
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
                             str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
 
@@ -260,7 +258,7 @@ Partial Public Class MainForm
                                                                               ma,
                                                                               anfTeilLast_vorhanden,
                                                                               dynLast_Bemessungsverfahren, Lastkat,
-                                                                              k, k2, e_sia, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                              psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -287,15 +285,15 @@ Partial Public Class MainForm
 
                             ct_Lastfall = Zeile + 1
 
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
                             ein_Lastfall = New Einzellast(ct_Lastfall,
                                                                           P, ab,
                                                                           anfTeilLast_vorhanden,
                                                                           dynLast_Bemessungsverfahren, Lastkat,
-                                                                          k, k2, e_sia, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                          psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -324,13 +322,13 @@ Partial Public Class MainForm
 
                             ct_Lastfall = Zeile + 1
 
-                            k = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
-                            k2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
-                            e_sia = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
+                            psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
+                            psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
+                            psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
                             ein_Lastfall = New Blocklast(ct_Lastfall, ma, bl, ab,
                                                                         anfTeilLast_vorhanden, dynLast_Bemessungsverfahren, Lastkat,
-                                                                        k, k2, e_sia, str_Belastung_DGV_Row_2_Text,
+                                                                        psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text,
                                                                         HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
