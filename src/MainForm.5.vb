@@ -29,13 +29,13 @@ Partial Public Class MainForm
         Dim psi1 As Single      'Kombinationsbeiwert psi1
 
         'Variablen für Lastfall-Konstruktor, die für diesen jedoch noch nicht relevant sind (muessen von allen Types gefüllt werden)
-        Dim anfTeilLast_vorhanden As Boolean
-        Dim dynLast_Bemessungsverfahren As Enums.KLED
+        Dim lastMontage As Boolean
+        Dim lastKled As Enums.KLED
         Dim Lastkat As Integer          'Lastkategorie
 
         'Typabhängige Variablen
         Dim ein_Lastfall As Lastfall        'Ein Lastfall, dessen Wert zu einer Last der entsprechenden Art wird.
-        Dim ma As Single                'Masse
+        Dim lastBetrag As Single        'Betrag der Strecken- oder Blocklast
         Dim P As Single                 'Einzellast 
         Dim ab As Integer               'Abstand
         Dim bl As Integer               'Blocklänge
@@ -44,7 +44,7 @@ Partial Public Class MainForm
         Dim ct_Lastfall As Integer
 
         Dim psi2 As Single      'Kombinationsbeiwert psi2
-        Dim str_Belastung_DGV_Row_2_Text As String
+        Dim lastHerkunft As String
 
         'Datenumbau 2
         'Leute, drei Jahre und permanente fixes später, immer noch nicht genug. Falls man die Werte
@@ -87,19 +87,19 @@ Partial Public Class MainForm
                     Select Case CStr(DataGridView_Belastung.Rows(Zeile).Cells(1).Value)
 
                         Case Sprache.String_Gleichlast      'Lastart Gleichlast
-                            ma = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
+                            lastBetrag = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
 
                             ' Only a uniform load in grid row 0 gets True. If row 0 holds another
                             ' type, no load case gets True.
                             If Zeile = 0 Then ' Falls es der erste Lastfall ist, muss dieser "constant" sein.
-                                anfTeilLast_vorhanden = True
+                                lastMontage = True
                             Else
-                                anfTeilLast_vorhanden = False
+                                lastMontage = False
                             End If
 
                             'Eurocode und SIA fall, da hier die Zahlen zur Kategorie führen, also Datin immer leider erst ff typabhängiger Kastung. 
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 ' The category is the first two characters of cell 6, so "11 ..."
                                 ' gives 11. An empty cell, a shorter text or non-digits fall back
@@ -109,7 +109,7 @@ Partial Public Class MainForm
                                 Lastkat = 0
                             End Try
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ' Numbering follows grid rows, not list position. Skipped rows leave
                             ' gaps, for example rows 0 and 2 give cases 1 and 3.
@@ -117,14 +117,13 @@ Partial Public Class MainForm
                             psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
                             psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
                             psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
 
                             ein_Lastfall = New Gleichlast(ct_Lastfall,
-                                                                              ma,
-                                                                              anfTeilLast_vorhanden,
-                                                                              dynLast_Bemessungsverfahren, Lastkat,
-                                                                              psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                              lastBetrag,
+                                                                              lastMontage,
+                                                                              lastKled, Lastkat,
+                                                                              psi0, psi1, psi2, lastHerkunft, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             ' This overrides the category passed to the constructor. A null cell
                             ' gives 0. Otherwise the category read above, with its fallback to 0,
@@ -144,16 +143,16 @@ Partial Public Class MainForm
                             P = 1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
                             ab = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(3).Value))
 
-                            anfTeilLast_vorhanden = False
+                            lastMontage = False
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 Lastkat = CInt(Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(6).Value).Substring(0, 2))
                             Catch
                                 Lastkat = 0
                             End Try
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ct_Lastfall = Zeile + 1
 
@@ -161,13 +160,12 @@ Partial Public Class MainForm
                             psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
                             psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ein_Lastfall = New Einzellast(ct_Lastfall,
                                                                           P, ab,
-                                                                          anfTeilLast_vorhanden,
-                                                                          dynLast_Bemessungsverfahren, Lastkat,
-                                                                          psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                          lastMontage,
+                                                                          lastKled, Lastkat,
+                                                                          psi0, psi1, psi2, lastHerkunft, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -179,22 +177,22 @@ Partial Public Class MainForm
 
 
                         Case Sprache.String_Blocklast              'Lastart Blocklast
-                            ma = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
+                            lastBetrag = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
                             ' Blocks read their length from cell 3 and their distance from cell 4.
                             ' Point loads read their distance from cell 3.
                             bl = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(3).Value))
                             ab = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(4).Value))
 
-                            anfTeilLast_vorhanden = False
+                            lastMontage = False
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 Lastkat = CInt(Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(6).Value).Substring(0, 2))
                             Catch
                                 Lastkat = 0
                             End Try
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ct_Lastfall = Zeile + 1
 
@@ -202,11 +200,10 @@ Partial Public Class MainForm
                             psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
                             psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
-                            ein_Lastfall = New Blocklast(ct_Lastfall, ma, bl, ab,
-                                                                        anfTeilLast_vorhanden, dynLast_Bemessungsverfahren, Lastkat,
-                                                                        psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text,
+                            ein_Lastfall = New Blocklast(ct_Lastfall, lastBetrag, bl, ab,
+                                                                        lastMontage, lastKled, Lastkat,
+                                                                        psi0, psi1, psi2, lastHerkunft,
                                                                         HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
@@ -230,17 +227,17 @@ Partial Public Class MainForm
                     Select Case CStr(DataGridView_Belastung.Rows(Zeile).Cells(1).Value)
 
                         Case Sprache.String_Gleichlast      'Lastart Gleichlast
-                            ma = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
+                            lastBetrag = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
 
                             If Zeile = 0 Then ' Falls es der erste Lastfall ist, muss dieser "constant" sein.
-                                anfTeilLast_vorhanden = True
+                                lastMontage = True
                             Else
-                                anfTeilLast_vorhanden = False
+                                lastMontage = False
                             End If
 
                             'Eurocode und SIA fall, da hier die Zahlen zur Kategorie führen, also Datin immer leider erst ff typabhängiger Kastung. 
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 Lastkat = CInt(Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(6).Value).Substring(0, 2))
                             Catch
@@ -251,14 +248,14 @@ Partial Public Class MainForm
                             psi0 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(7).Value)
                             psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
                             psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
 
                             ein_Lastfall = New Gleichlast(ct_Lastfall,
-                                                                              ma,
-                                                                              anfTeilLast_vorhanden,
-                                                                              dynLast_Bemessungsverfahren, Lastkat,
-                                                                              psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                              lastBetrag,
+                                                                              lastMontage,
+                                                                              lastKled, Lastkat,
+                                                                              psi0, psi1, psi2, lastHerkunft, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -272,16 +269,16 @@ Partial Public Class MainForm
                             P = 1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
                             ab = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(3).Value))
 
-                            anfTeilLast_vorhanden = False
+                            lastMontage = False
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 Lastkat = CInt(Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(6).Value).Substring(0, 2))
                             Catch
                                 Lastkat = 0
                             End Try
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ct_Lastfall = Zeile + 1
 
@@ -291,9 +288,9 @@ Partial Public Class MainForm
 
                             ein_Lastfall = New Einzellast(ct_Lastfall,
                                                                           P, ab,
-                                                                          anfTeilLast_vorhanden,
-                                                                          dynLast_Bemessungsverfahren, Lastkat,
-                                                                          psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
+                                                                          lastMontage,
+                                                                          lastKled, Lastkat,
+                                                                          psi0, psi1, psi2, lastHerkunft, HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
                                 ein_Lastfall.Lastkategorie = 0
@@ -305,20 +302,20 @@ Partial Public Class MainForm
 
 
                         Case Sprache.String_Blocklast              'Lastart Blocklast
-                            ma = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
+                            lastBetrag = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(2).Value)
                             bl = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(3).Value))
                             ab = CInt(1000 * Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(4).Value))
 
-                            anfTeilLast_vorhanden = False
+                            lastMontage = False
 
-                            dynLast_Bemessungsverfahren = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
+                            lastKled = Parsing.CastKled(CType(DataGridView_Belastung.Rows(Zeile).Cells(5).Value, String), Sprache.String_staendig, Sprache.String_lang, Sprache.String_mittel, Sprache.String_kurz, Sprache.String_sehr_kurz, Sprache.String_VeraenderlicheLast)
                             Try
                                 Lastkat = CInt(Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(6).Value).Substring(0, 2))
                             Catch
                                 Lastkat = 0
                             End Try
 
-                            str_Belastung_DGV_Row_2_Text = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
+                            lastHerkunft = Parsing.ParseStr(DataGridView_Belastung.Rows(Zeile).Cells(10).Value)
 
                             ct_Lastfall = Zeile + 1
 
@@ -326,9 +323,9 @@ Partial Public Class MainForm
                             psi1 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(8).Value)
                             psi2 = Parsing.ParseSng(DataGridView_Belastung.Rows(Zeile).Cells(9).Value)
 
-                            ein_Lastfall = New Blocklast(ct_Lastfall, ma, bl, ab,
-                                                                        anfTeilLast_vorhanden, dynLast_Bemessungsverfahren, Lastkat,
-                                                                        psi0, psi1, psi2, str_Belastung_DGV_Row_2_Text,
+                            ein_Lastfall = New Blocklast(ct_Lastfall, lastBetrag, bl, ab,
+                                                                        lastMontage, lastKled, Lastkat,
+                                                                        psi0, psi1, psi2, lastHerkunft,
                                                                         HbvTraeger.Stuetzweite, HbvTraeger.BalkenAchsAbstand)
 
                             If DataGridView_Belastung.Rows(Zeile).Cells(6).Value Is Nothing Then
