@@ -18,8 +18,8 @@ Partial Public Class MainForm
         ' Numeric fields are formatted with this culture, so they are written with a point
         ' whatever the user's locale: 5.25, never 5,25. Text taken straight from controls, the
         ' date and the NumUp values do not go through it and keep the current format.
-        Dim cultEng As New System.Globalization.CultureInfo("")
-        cultEng.NumberFormat.NumberDecimalSeparator = "."
+        Dim ciInvariant As New System.Globalization.CultureInfo("")
+        ciInvariant.NumberFormat.NumberDecimalSeparator = "."
 
 
         ' Table and column names become the XML element names, with "Hbv5Data" as the root.
@@ -100,20 +100,20 @@ Partial Public Class MainForm
             ' Values are matched to columns by position, so this list must keep the column order
             ' above. An array longer than the column count throws; a shorter one leaves the
             ' remaining columns null. Booleans are written as True or False.
-            .Add({Me.HbvTraeger.Stuetzweite.ToString(cultEng), _
-                Me.HbvTraeger.Schalungsdicke.ToString(cultEng), _
-                Me.HbvTraeger.BalkenAchsAbstand.ToString(cultEng), _
-                Me.HbvTraeger.Schalungswichte.ToString(cultEng), _
-                Me.HbvTraeger.InnenLager1.Lager_Existiert.ToString(cultEng), _
-                Me.HbvTraeger.InnenLager1.LagerPosition.ToString(cultEng), _
-                Me.HbvTraeger.InnenLager2.Lager_Existiert.ToString(cultEng), _
-                Me.HbvTraeger.InnenLager2.LagerPosition.ToString(cultEng), _
-                Me.HbvTraeger.AbspriessungVorhanden.ToString(cultEng), _
-                Me.HbvTraeger.Holzbalken.IsDippelbaum.ToString(cultEng), _
-                Me.HbvTraeger.Holzbalken.Balkenbreite.ToString(cultEng), _
-                Me.HbvTraeger.Holzbalken.Balkenhoehe.ToString(cultEng), _
-                Me.HbvTraeger.Holzbalken.RadiusDippelbaum.ToString(cultEng), _
-                Me.HbvTraeger.BetonPlatte.Plattendicke.ToString(cultEng), _
+            .Add({Me.HbvTraeger.Stuetzweite.ToString(ciInvariant), _
+                Me.HbvTraeger.Schalungsdicke.ToString(ciInvariant), _
+                Me.HbvTraeger.BalkenAchsAbstand.ToString(ciInvariant), _
+                Me.HbvTraeger.Schalungswichte.ToString(ciInvariant), _
+                Me.HbvTraeger.InnenLager1.Lager_Existiert.ToString(ciInvariant), _
+                Me.HbvTraeger.InnenLager1.LagerPosition.ToString(ciInvariant), _
+                Me.HbvTraeger.InnenLager2.Lager_Existiert.ToString(ciInvariant), _
+                Me.HbvTraeger.InnenLager2.LagerPosition.ToString(ciInvariant), _
+                Me.HbvTraeger.AbspriessungVorhanden.ToString(ciInvariant), _
+                Me.HbvTraeger.Holzbalken.IsDippelbaum.ToString(ciInvariant), _
+                Me.HbvTraeger.Holzbalken.Balkenbreite.ToString(ciInvariant), _
+                Me.HbvTraeger.Holzbalken.Balkenhoehe.ToString(ciInvariant), _
+                Me.HbvTraeger.Holzbalken.RadiusDippelbaum.ToString(ciInvariant), _
+                Me.HbvTraeger.BetonPlatte.Plattendicke.ToString(ciInvariant), _
                 Lbl_Durchbiegungsbegrenzung_Rare1.Text, _
                 Lbl_Durchbiegungsbegrenzung_Rare2.Text, _
                 Lbl_Durchbiegungsbegrenzung_Perm.Text, _
@@ -212,19 +212,19 @@ Partial Public Class MainForm
             Select Case lfall.Lastart
                 Case Lastart.Gleichlast
                     typ = "1"
-                    Betrag = lfall.Betrag.ToString(cultEng)
+                    Betrag = lfall.Betrag.ToString(ciInvariant)
                     lastPosition = ""
                     lastLaenge = ""
                 Case Lastart.Einzellast
                     typ = "2"
-                    Betrag = lfall.Betrag.ToString(cultEng)
-                    lastPosition = lfall.Position.ToString(cultEng)
+                    Betrag = lfall.Betrag.ToString(ciInvariant)
+                    lastPosition = lfall.Position.ToString(ciInvariant)
                     lastLaenge = ""
                 Case Else
                     typ = "3"
-                    Betrag = lfall.Betrag.ToString(cultEng)
-                    lastPosition = lfall.Position.ToString(cultEng)
-                    lastLaenge = lfall.Laenge.ToString(cultEng)
+                    Betrag = lfall.Betrag.ToString(ciInvariant)
+                    lastPosition = lfall.Position.ToString(ciInvariant)
+                    lastLaenge = lfall.Laenge.ToString(ciInvariant)
             End Select
 
             montage = lfall.Montagelastfall.ToString
@@ -245,9 +245,9 @@ Partial Public Class MainForm
             End Select
 
             kategorie = lfall.Lastkategorie.ToString
-            psi0 = lfall.psi0.ToString(cultEng)
-            psi1 = lfall.psi1.ToString(cultEng)
-            psi2 = lfall.psi2.ToString(cultEng)
+            psi0 = lfall.psi0.ToString(ciInvariant)
+            psi1 = lfall.psi1.ToString(ciInvariant)
+            psi2 = lfall.psi2.ToString(ciInvariant)
             lastHerkunft = lfall.Herkunft
 
             With ds.Tables("loadingcase").Rows
@@ -352,26 +352,26 @@ Partial Public Class MainForm
                 ' numbers: 1.5 in As1von is written as 1500, 2.5 in an As field as 250, and a
                 ' spacing of 15 as 150. String.ToString with a provider returns the same text, so
                 ' zsu and tbx_zso hold the label and box text exactly as displayed.
-                .Add({Me.HbvTraeger.BetonPlatte.VorhZsStuetzbewehrung(i).ToString(cultEng) _
-                    , Lbl_Stb_Zs1.Text.ToString(cultEng) _
-                    , Me.HbvTraeger.BetonPlatte.ErfStuetzBew(i).ToString(cultEng) _
-                    , (CType(Tbx_ErfAs.Text, Double) * 100).ToString(cultEng) _
-                    , Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i).ToString(cultEng) _
-                    , (CType(Tbx_Stb_vorhLaengsbewehrung.Text, Double) * 100).ToString(cultEng) _
-                    , (CType(Tbx_Stb_ErfQuerbewehrung.Text, Double) * 100).ToString(cultEng) _
-                    , (CType(Tbx_Stb_vorhQuerbewehrung.Text, Double) * 100).ToString(cultEng) _
-                    , (CType(Tbx_Stb_DurchmesserLaengsbewehrung.Text, Double) * 1).ToString(cultEng) _
-                    , (CType(Cbx_Stb_StabdurchmesserQuer.Text, Double) * 1).ToString(cultEng) _
-                    , (CType(Tbx_Stb_StababstandLaengs.Text, Double) * 10).ToString(cultEng) _
-                    , (CType(Tbx_Stb_StababstandQuer.Text, Double) * 10).ToString(cultEng) _
-                    , (CType(Tbx_Stuetzbewehrung_As1.Text, Double) * 100).ToString(cultEng) _
-                    , (CType(Tbx_Stuetzbewehrung_As1von.Text, Double) * 1000).ToString(cultEng) _
-                    , (CType(Tbx_Stuetzbewehrung_As1bis.Text, Double) * 1000).ToString(cultEng) _
+                .Add({Me.HbvTraeger.BetonPlatte.VorhZsStuetzbewehrung(i).ToString(ciInvariant) _
+                    , Lbl_Stb_Zs1.Text.ToString(ciInvariant) _
+                    , Me.HbvTraeger.BetonPlatte.ErfStuetzBew(i).ToString(ciInvariant) _
+                    , (CType(Tbx_ErfAs.Text, Double) * 100).ToString(ciInvariant) _
+                    , Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_vorhLaengsbewehrung.Text, Double) * 100).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_ErfQuerbewehrung.Text, Double) * 100).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_vorhQuerbewehrung.Text, Double) * 100).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_DurchmesserLaengsbewehrung.Text, Double) * 1).ToString(ciInvariant) _
+                    , (CType(Cbx_Stb_StabdurchmesserQuer.Text, Double) * 1).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_StababstandLaengs.Text, Double) * 10).ToString(ciInvariant) _
+                    , (CType(Tbx_Stb_StababstandQuer.Text, Double) * 10).ToString(ciInvariant) _
+                    , (CType(Tbx_Stuetzbewehrung_As1.Text, Double) * 100).ToString(ciInvariant) _
+                    , (CType(Tbx_Stuetzbewehrung_As1von.Text, Double) * 1000).ToString(ciInvariant) _
+                    , (CType(Tbx_Stuetzbewehrung_As1bis.Text, Double) * 1000).ToString(ciInvariant) _
                     , Me.CheckBox_StuetzbewehrungGestaffelt.Checked.ToString _
-                    , (CType(Tbx_Stuetzbewehrung_As2.Text, Double) * 100).ToString(cultEng) _
-                    , (CType(Tbx_Stuetzbewehrung_As2von.Text, Double) * 1000).ToString(cultEng) _
-                    , (CType(Tbx_Stuetzbewehrung_As2bis.Text, Double) * 1000).ToString(cultEng) _
-                    , Me.Tbx_zs1.Text.ToString(cultEng)})
+                    , (CType(Tbx_Stuetzbewehrung_As2.Text, Double) * 100).ToString(ciInvariant) _
+                    , (CType(Tbx_Stuetzbewehrung_As2von.Text, Double) * 1000).ToString(ciInvariant) _
+                    , (CType(Tbx_Stuetzbewehrung_As2bis.Text, Double) * 1000).ToString(ciInvariant) _
+                    , Me.Tbx_zs1.Text.ToString(ciInvariant)})
             End With
         Next i
 

@@ -323,8 +323,8 @@ Partial Public Class MainForm
         Holzwerkstoffe = New DataSet
 
         ' Dezimaltrennzeichen ist Punkt
-        Dim ciEnglish As CultureInfo = New CultureInfo("")
-        ciEnglish.NumberFormat.NumberDecimalSeparator = "."
+        Dim ciInvariant As CultureInfo = New CultureInfo("")
+        ciInvariant.NumberFormat.NumberDecimalSeparator = "."
 
         Dim cbx As ComboBox = CType(sender, ComboBox)
 
@@ -354,19 +354,19 @@ Partial Public Class MainForm
         ' Festigkeitsklasse
         Me.HbvTraeger.Holzbalken.Festigkeitsklasse = CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(0))
         ' Biegefestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(1)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(1)), ciInvariant)
         ' Zugfestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(2)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(2)), ciInvariant)
         'Querzugfestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(3)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(3)), ciInvariant)
         ' Druckfestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(4)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(4)), ciInvariant)
         ' Querdruckfestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(5)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(5)), ciInvariant)
         ' Schubfestigkeit
-        Me.HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(6)), ciEnglish)
+        Me.HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(6)), ciInvariant)
         ' E-Modul t0 (momentaner E-Modul)
-        Me.HbvTraeger.Holzbalken.E_Mean_t0 = CInt(Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(7)), ciEnglish))
+        Me.HbvTraeger.Holzbalken.E_Mean_t0 = CInt(Double.Parse(CStr(Holzwerkstoffe.Tables(input).Rows(cbx.SelectedIndex).Item(7)), ciInvariant))
 
         Dim material = Holzwerkstoffe.Tables(input).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("Material").ToString
         ' Any other or empty code in the Material column is treated as SW.
