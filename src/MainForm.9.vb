@@ -12,22 +12,19 @@ Partial Public Class MainForm
 
         ' Each array has 201 entries (indices 0 to 200), so every loop below assumes Rechenpunkte
         ' is at most 200; a larger value throws IndexOutOfRangeException.
-        Dim Durchbinds_G_t0(200) As Double
-        Dim Durchbinds_Q_inst_rare_t0(200) As Double
-        Dim Durchbinds_Q_inst_perm_t0(200) As Double
-        Dim Durchbinds_g_too(200) As Double
-        Dim Durchbinds_q_inst_perm_too(200) As Double
-        Dim Durchbinds_q_inst_rare_too(200) As Double
-        Dim Durchbindungen_inst(200) As Double
-        Dim Durchbindungen_fin_rare(200) As Double
-        Dim Durchbindungen_net_fin(200) As Double
-        Dim Durchbindungen_net_fin_perm(200) As Double
-        Dim Durchbinds_ds0_inst(200) As Double
-        Dim Durchbinds_ds0_net_fin(200) As Double
+        Dim w_G_inst(200) As Double
+        Dim w_Q_inst_rare(200) As Double
+        Dim w_Q_inst_perm(200) As Double
+        Dim w_G_fin(200) As Double
+        Dim w_Q_fin_perm(200) As Double
+        Dim w_Q_fin_rare(200) As Double
+        Dim w_inst_rare(200) As Double
+        Dim w_fin_rare(200) As Double
+        Dim w_fin_perm(200) As Double
+        Dim w_net_fin_perm(200) As Double
+        Dim w_fin_rare_minus_G_inst(200) As Double
 
-        Dim w_w0(200) As Double
-        Dim durchb_nur_ikv(200) As Double
-        Dim durchb_net_fin_perm(200) As Double
+        Dim w_fin_perm_plus_w0(200) As Double
 
         Dim eta_relativ_rare1(200) As Double
         Dim eta_relativ_rare2(200) As Double
@@ -54,7 +51,7 @@ Partial Public Class MainForm
                     ' loop continues, so a missing combination plots as zero deflection instead of
                     ' stopping the evaluation.
                     Try
-                        Durchbinds_G_t0(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_G_inst(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
                     Catch ex As Exception
 
                     End Try
@@ -62,22 +59,22 @@ Partial Public Class MainForm
                     ' All five reads share one Try. Values read before a failing line keep their
                     ' numbers, and the ones after it stay 0 for this point.
                     Try
-                        Durchbinds_Q_inst_rare_t0(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
-                        Durchbinds_Q_inst_perm_t0(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_Q_inst_rare(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_Q_inst_perm(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
 
-                        Durchbinds_g_too(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
-                        Durchbinds_q_inst_perm_too(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
-                        Durchbinds_q_inst_rare_too(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_G_fin(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_fin_perm(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_fin_rare(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_too(i).Verformung
                     Catch ex As Exception
 
                     End Try
 
-                    Durchbindungen_fin_rare(i) = Durchbinds_g_too(i) + Durchbinds_q_inst_rare_too(i)
-                    Durchbindungen_net_fin(i) = Durchbinds_g_too(i) + Durchbinds_q_inst_perm_too(i)
+                    w_fin_rare(i) = w_G_fin(i) + w_Q_fin_rare(i)
+                    w_fin_perm(i) = w_G_fin(i) + w_Q_fin_perm(i)
                     ' The additional deflection is the final rare value minus the instantaneous
                     ' dead-load part, e.g. 12 + 8 - 7 = 13.
-                    Durchbinds_ds0_net_fin(i) = Durchbindungen_fin_rare(i) - Durchbinds_G_t0(i)
-                    durchb_net_fin_perm(i) = Durchbindungen_net_fin(i)
+                    w_fin_rare_minus_G_inst(i) = w_fin_rare(i) - w_G_inst(i)
+                    w_fin_perm_plus_w0(i) = w_fin_perm(i)
 
                     ' Integer division is not used, so i / 2 is rounded on assignment. Points 0 to
                     ' 200 map to 0 to 100, and a value above the bar's Maximum throws.
@@ -85,12 +82,12 @@ Partial Public Class MainForm
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbinds_Q_inst_rare_t0(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    eta_relativ_rare1(i) = 100 * w_Q_inst_rare(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
                     ' Every eta line has the form 100 * w / (HbvTraeger.FeldStuetzweite(point) / n),
                     ' where n is the ratio typed into the matching limit combo box. For example,
                     ' 6000 / 300 gives 20, and w = 15 then gives eta = 75.
-                    eta_relativ_rare2(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare2.Text))
-                    eta_relativ_perm(i) = 100 * durchb_net_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare2(i) = 100 * w_fin_rare_minus_G_inst(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare2.Text))
+                    eta_relativ_perm(i) = 100 * w_fin_perm_plus_w0(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -107,30 +104,30 @@ Partial Public Class MainForm
                 Select Case cbx.SelectedIndex
                     Case 0
                         Durchbiegung.caption = "w,G,inst"
-                        Durchbiegung.Durchbiegung = Durchbinds_G_t0
+                        Durchbiegung.Durchbiegung = w_G_inst
                     Case 1
                         Durchbiegung.caption = "w,Q,inst,rare"
-                        Durchbiegung.Durchbiegung = Durchbinds_Q_inst_rare_t0
+                        Durchbiegung.Durchbiegung = w_Q_inst_rare
                     Case 2
                         Durchbiegung.caption = "w,Q,inst,perm"
-                        Durchbiegung.Durchbiegung = Durchbinds_Q_inst_perm_t0
+                        Durchbiegung.Durchbiegung = w_Q_inst_perm
                     Case 3
                         Durchbiegung.caption = "w,G,fin"
-                        Durchbiegung.Durchbiegung = Durchbinds_g_too
+                        Durchbiegung.Durchbiegung = w_G_fin
                     Case 4
                         Durchbiegung.caption = "w,Q,fin,rare"
-                        Durchbiegung.Durchbiegung = Durchbinds_q_inst_rare_too
+                        Durchbiegung.Durchbiegung = w_Q_fin_rare
                     Case 5
                         Durchbiegung.caption = "w,Q,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbinds_q_inst_perm_too
+                        Durchbiegung.Durchbiegung = w_Q_fin_perm
 
                     Case 6
                         Durchbiegung.caption = "w,fin,rare - w,G,inst"
-                        Durchbiegung.Durchbiegung = Durchbinds_ds0_net_fin
+                        Durchbiegung.Durchbiegung = w_fin_rare_minus_G_inst
 
                     Case 7
                         Durchbiegung.caption = "w,fin,perm - w0"
-                        Durchbiegung.Durchbiegung = durchb_net_fin_perm
+                        Durchbiegung.Durchbiegung = w_fin_perm_plus_w0
                 End Select
             Case Enums.Bemessungsnormen.SIA_265
                 For i = 0 To Rechenpunkte
@@ -140,32 +137,32 @@ Partial Public Class MainForm
                     Spooler.Show()
 
                     Try
-                        Durchbinds_G_t0(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
-                        Durchbinds_g_too(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_G_inst(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_G_fin(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
                     Catch ex As Exception
 
                     End Try
 
 
                     Try
-                        Durchbinds_Q_inst_perm_t0(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
-                        Durchbinds_q_inst_perm_too(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
-                        Durchbinds_Q_inst_rare_t0(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
-                        Durchbinds_q_inst_rare_too(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_inst_perm(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_Q_fin_perm(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_inst_rare(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_Q_fin_rare(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_too(i).Verformung
                     Catch ex As Exception
 
                     End Try
 
 
-                    Durchbindungen_net_fin(i) = Durchbinds_g_too(i) + Durchbinds_q_inst_perm_too(i)
-                    Durchbindungen_fin_rare(i) = Durchbinds_g_too(i) + Durchbinds_q_inst_rare_too(i)
-                    Durchbinds_ds0_net_fin(i) = Durchbindungen_fin_rare(i) - Durchbinds_G_t0(i)
+                    w_fin_perm(i) = w_G_fin(i) + w_Q_fin_perm(i)
+                    w_fin_rare(i) = w_G_fin(i) + w_Q_fin_rare(i)
+                    w_fin_rare_minus_G_inst(i) = w_fin_rare(i) - w_G_inst(i)
                     Spooler.ProgressBar.Value = i / 2
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbinds_ds0_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare1(i) = 100 * w_fin_rare_minus_G_inst(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    eta_relativ_rare2(i) = 100 * w_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -179,36 +176,36 @@ Partial Public Class MainForm
                 Select Case cbx.SelectedIndex
                     Case 0
                         Durchbiegung.caption = "w,G,inst"
-                        Durchbiegung.Durchbiegung = Durchbinds_G_t0
+                        Durchbiegung.Durchbiegung = w_G_inst
 
                     Case 1
                         Durchbiegung.caption = "w,G,fin"
-                        Durchbiegung.Durchbiegung = Durchbinds_g_too
+                        Durchbiegung.Durchbiegung = w_G_fin
 
                     Case 2
                         Durchbiegung.caption = "w,Q,inst,rare"
-                        Durchbiegung.Durchbiegung = Durchbinds_Q_inst_rare_t0
+                        Durchbiegung.Durchbiegung = w_Q_inst_rare
 
 
                     Case 3
                         Durchbiegung.caption = "w,Q,fin,rare"
-                        Durchbiegung.Durchbiegung = Durchbinds_q_inst_rare_too
+                        Durchbiegung.Durchbiegung = w_Q_fin_rare
 
                     Case 4
                         Durchbiegung.caption = "w,Q,inst,perm"
-                        Durchbiegung.Durchbiegung = Durchbinds_Q_inst_perm_t0
+                        Durchbiegung.Durchbiegung = w_Q_inst_perm
 
                     Case 5
                         Durchbiegung.caption = "w,Q,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbinds_q_inst_perm_too
+                        Durchbiegung.Durchbiegung = w_Q_fin_perm
 
                     Case 6
                         Durchbiegung.caption = "w,fin,rare - w,G,inst"
-                        Durchbiegung.Durchbiegung = Durchbinds_ds0_net_fin
+                        Durchbiegung.Durchbiegung = w_fin_rare_minus_G_inst
 
                     Case 7
                         Durchbiegung.caption = "w,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbindungen_net_fin
+                        Durchbiegung.Durchbiegung = w_fin_perm
 
                 End Select
 
@@ -221,31 +218,31 @@ Partial Public Class MainForm
                     Spooler.Show()
 
                     Try
-                        Durchbinds_G_t0(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_G_inst(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
                     Catch ex As Exception
 
                     End Try
 
 
                     Try
-                        Durchbinds_Q_inst_rare_t0(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
-                        Durchbinds_g_too(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
-                        Durchbinds_q_inst_perm_too(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_inst_rare(i) = HbvTraeger.LFK_GGT_rare.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
+                        w_G_fin(i) = HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_too(i).Verformung
+                        w_Q_fin_perm(i) = HbvTraeger.LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_too(i).Verformung
                     Catch ex As Exception
 
                     End Try
 
 
                     ' The instantaneous total is dead load plus rare live load, both at t0.
-                    Durchbindungen_inst(i) = Durchbinds_G_t0(i) + Durchbinds_Q_inst_rare_t0(i)
-                    Durchbindungen_net_fin(i) = Durchbinds_g_too(i) + Durchbinds_q_inst_perm_too(i)
-                    Durchbindungen_net_fin_perm(i) = Durchbindungen_net_fin(i)
+                    w_inst_rare(i) = w_G_inst(i) + w_Q_inst_rare(i)
+                    w_fin_perm(i) = w_G_fin(i) + w_Q_fin_perm(i)
+                    w_net_fin_perm(i) = w_fin_perm(i)
                     Spooler.ProgressBar.Value = i / 2
 
                     ' Eta Berechnungen Durchbiegung für Abmaß
 
-                    eta_relativ_rare1(i) = 100 * Durchbindungen_inst(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
-                    eta_relativ_rare2(i) = 100 * Durchbindungen_net_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
+                    eta_relativ_rare1(i) = 100 * w_inst_rare(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungRare1.Text))
+                    eta_relativ_rare2(i) = 100 * w_net_fin_perm(i) / (HbvTraeger.FeldStuetzweite(HbvTraeger.LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Rechenpunkt) / Parsing.ParseDbl(ComboBox_DurchbiegungsbegrenzungPerm.Text))
 
                 Next
 
@@ -259,33 +256,33 @@ Partial Public Class MainForm
                 Select Case cbx.SelectedIndex
                     Case 0
                         Durchbiegung.caption = "w,G,inst"
-                        Durchbiegung.Durchbiegung = Durchbinds_G_t0
+                        Durchbiegung.Durchbiegung = w_G_inst
 
                     Case 1
                         Durchbiegung.caption = "w,Q,inst,rare"
-                        Durchbiegung.Durchbiegung = Durchbinds_Q_inst_rare_t0
+                        Durchbiegung.Durchbiegung = w_Q_inst_rare
 
                     Case 2
                         Durchbiegung.caption = "w,G,fin"
-                        Durchbiegung.Durchbiegung = Durchbinds_g_too
+                        Durchbiegung.Durchbiegung = w_G_fin
 
 
                     Case 3
                         Durchbiegung.caption = "w,Q,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbinds_q_inst_perm_too
+                        Durchbiegung.Durchbiegung = w_Q_fin_perm
 
                     Case 4
                         Durchbiegung.caption = "w,inst,rare"
-                        Durchbiegung.Durchbiegung = Durchbindungen_inst
+                        Durchbiegung.Durchbiegung = w_inst_rare
 
 
                     Case 5
                         Durchbiegung.caption = "w,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbindungen_net_fin
+                        Durchbiegung.Durchbiegung = w_fin_perm
 
                     Case 6
                         Durchbiegung.caption = "w,net,fin,perm"
-                        Durchbiegung.Durchbiegung = Durchbindungen_net_fin_perm
+                        Durchbiegung.Durchbiegung = w_net_fin_perm
 
                 End Select
 
