@@ -8,7 +8,7 @@ Partial Public Class MainForm
 
     Private Sub Btn_Tragfaehigkeit_InDruckliste_Click(sender As Object, e As EventArgs) Handles Btn_Tragfaehigkeit_InDruckliste.Click
         Dim NamePunkt As String = Sprache.String_Bemessungswerte_der
-        Dim Name3 As String = Lbl_Tragfaehigkeit_maxLFK_Moment.Text
+        Dim LFKName As String = Lbl_Tragfaehigkeit_maxLFK_Moment.Text
         Dim NameZeitpunkt As String
         ' The spaces around the time label are part of the text and separate it from the
         ' neighbouring words in the list entry and the hints.
@@ -18,29 +18,29 @@ Partial Public Class MainForm
         End If
         ' One list entry stands for five images added to PrintElementeGZT below, so the list and
         ' the collection do not grow one to one.
-        ListViewPrintGZT.Items.Add(Sprache.String_Ergebnisse_für + " " + Name3 + NameZeitpunkt)
+        ListViewPrintGZT.Items.Add(Sprache.String_Ergebnisse_für + " " + LFKName + NameZeitpunkt)
         Dim NewElement As PrintingImage = New PrintingImage(CurveNormBet.CreatePrintGraphic(New Size(120, 50)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_Gurtkräfte + " (" + Name3 + ")" + vbNewLine +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_Gurtkräfte + " (" + LFKName + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[kN]"
         PrintElementeGZT.Add(NewElement)
 
         NewElement = New PrintingImage(CurveMomentBet.CreatePrintGraphic(New Size(120, 50)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Beton + " (" + Name3 + ")" + vbNewLine +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Beton + " (" + LFKName + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[kNm]"
         PrintElementeGZT.Add(NewElement)
 
         NewElement = New PrintingImage(CurveMomentHolz.CreatePrintGraphic(New Size(120, 50)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Holz + " (" + Name3 + ")" + vbNewLine +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_Biegemomente_im_Holz + " (" + LFKName + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[kNm]"
         PrintElementeGZT.Add(NewElement)
 
         NewElement = New PrintingImage(CurveQuerkraftHolz.CreatePrintGraphic(New Size(120, 50)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_Querkräfte_im_Holz + " (" + Name3 + ")" + vbNewLine +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_Querkräfte_im_Holz + " (" + LFKName + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[kN]"
         PrintElementeGZT.Add(NewElement)
 
         NewElement = New PrintingImage(CurveBiegesteifigkeitBeton.CreatePrintGraphic(New Size(100, 100)))
-        NewElement.Hint = NamePunkt + " " + Sprache.String_BiegesteifigkeitBeton + " (" + Name3 + ")" + vbNewLine +
+        NewElement.Hint = NamePunkt + " " + Sprache.String_BiegesteifigkeitBeton + " (" + LFKName + ")" + vbNewLine +
                           Sprache.String_zum_Zeitpunkt + NameZeitpunkt + " " + "[Nmm²]"
         PrintElementeGZT.Add(NewElement)
     End Sub

@@ -132,7 +132,7 @@ Partial Public Class MainForm
 
                 ' The load case list is cleared just below, so loaded cases replace the current
                 ' ones instead of being appended.
-                Dim AnzahlFehler As Integer = 0
+                Dim kategorieIndex As Integer = 0
 
                 ' ------- Lastfälle ----------------------
                 Me.HbvTraeger.Lastfaelle.Clear()
@@ -162,10 +162,10 @@ Partial Public Class MainForm
                             End Select
                             ' This is reset for every load case, so the counted index never
                             ' carries over from the previous row.
-                            AnzahlFehler = 0
-                            ' 1. lastbeiwerte auf AnzahlFehler und 2. Beiwerte einlesen
+                            kategorieIndex = 0
+                            ' 1. lastbeiwerte auf kategorieIndex und 2. Beiwerte einlesen
                             Dim drow As DataRow
-                            ' AnzahlFehler counts the rows passed before the first row whose name
+                            ' kategorieIndex counts the rows passed before the first row whose name
                             ' in any of the five languages equals the stored category, so it ends
                             ' up as that row's index. Example: a match in the third row gives 2.
                             ' With no match it equals the row count of "Eurocode 0".
@@ -177,7 +177,7 @@ Partial Public Class MainForm
                                     Or drow.Item("polish").ToString = dr.Item("kategorie").ToString Then
                                     Exit For
                                 Else
-                                    AnzahlFehler += 1
+                                    kategorieIndex += 1
                                 End If
                             Next
 
@@ -190,7 +190,7 @@ Partial Public Class MainForm
                                                         Single.Parse(dr.Item("betrag"), myCI), _
                                                         CBool(dr.Item("montagezustand")), _
                                                         kled, _
-                                                        AnzahlFehler, _
+                                                        kategorieIndex, _
                                                         Single.Parse(dr.Item("psi0"), myCI), _
                                                         Single.Parse(dr.Item("psi1"), myCI), _
                                                         Single.Parse(dr.Item("psi2"), myCI), _
@@ -202,7 +202,7 @@ Partial Public Class MainForm
                                        CInt(dr.Item("position")), _
                                        CBool(dr.Item("montagezustand")), _
                                        kled, _
-                                       AnzahlFehler, _
+                                       kategorieIndex, _
                                        Single.Parse(dr.Item("psi0"), myCI), _
                                        Single.Parse(dr.Item("psi1"), myCI), _
                                        Single.Parse(dr.Item("psi2"), myCI), _
@@ -215,7 +215,7 @@ Partial Public Class MainForm
                                        CInt(dr.Item("laenge")), _
                                        CBool(dr.Item("montagezustand")), _
                                        kled, _
-                                       AnzahlFehler, _
+                                       kategorieIndex, _
                                        Single.Parse(dr.Item("psi0"), myCI), _
                                        Single.Parse(dr.Item("psi1"), myCI), _
                                        Single.Parse(dr.Item("psi2"), myCI), _

@@ -56,7 +56,7 @@ Partial Public Class MainForm
         Dim ArrmomentBeton() As Double = New Double(200) {}
         Dim ArrmomentHolz() As Double = New Double(200) {}
         Dim ArrQuerkraftHolz() As Double = New Double(200) {}
-        Dim ArrIy() As Double = New Double(200) {}
+        Dim ArrEI() As Double = New Double(200) {}
 
         'Parameter des Diagrammes anpassen!
         CurveNormBet.CurveRange = HbvTraeger.Stuetzweite
@@ -100,7 +100,7 @@ Partial Public Class MainForm
                 ArrNormalkraftBeton(I) = Zustand(I).Normalkraft_Beton
                 ' Bending stiffness at each point is the effective Iy times the concrete modulus
                 ' of the same state.
-                ArrIy(I) = HbvTraeger.BetonPlatte.effIy_t0(I) * HbvTraeger.BetonPlatte.E_t0
+                ArrEI(I) = HbvTraeger.BetonPlatte.effIy_t0(I) * HbvTraeger.BetonPlatte.E_t0
 
             Next
             CurveNormBet.Curve = ArrNormalkraftBeton
@@ -108,7 +108,7 @@ Partial Public Class MainForm
             CurveMomentBet.Curve = ArrmomentBeton
             CurveMomentHolz.Curve = ArrmomentHolz
             CurveQuerkraftHolz.Curve = ArrQuerkraftHolz
-            CurveBiegesteifigkeitBeton.Curve = ArrIy
+            CurveBiegesteifigkeitBeton.Curve = ArrEI
 
             ' Utilisation ratios are scaled to percent, so 0.85 shows as 85.
             EtaPanel_Tragfaehigkeit_Randspannung.Value = HbvTraeger.EtaRandspannung_t0(TrackBar_Position.Value) * 100
@@ -125,14 +125,14 @@ Partial Public Class MainForm
                 ArrmomentBeton(I) = Zustand(I).Moment_Beton
                 ArrQuerkraftHolz(I) = Querkraft(I).Querkraft_Holz
                 ArrNormalkraftBeton(I) = Zustand(I).Normalkraft_Beton
-                ArrIy(I) = HbvTraeger.BetonPlatte.effIy_too(I) * HbvTraeger.BetonPlatte.E_too
+                ArrEI(I) = HbvTraeger.BetonPlatte.effIy_too(I) * HbvTraeger.BetonPlatte.E_too
             Next
             CurveNormBet.Curve = ArrNormalkraftBeton
             CurveNormHolz.Curve = ArrnormalkraftHolz
             CurveMomentBet.Curve = ArrmomentBeton
             CurveMomentHolz.Curve = ArrmomentHolz
             CurveQuerkraftHolz.Curve = ArrQuerkraftHolz
-            CurveBiegesteifigkeitBeton.Curve = ArrIy
+            CurveBiegesteifigkeitBeton.Curve = ArrEI
             EtaPanel_Tragfaehigkeit_Randspannung.Value = HbvTraeger.EtaRandspannung_too(TrackBar_Position.Value) * 100
             EtaPanel_Tragfaehigkeit_Randspannung.Refresh()
             EtaPanel_Tragfaehigkeit_Schubspannung.Value = HbvTraeger.EtaSchubspannung_too(TrackBar_Position.Value) * 100

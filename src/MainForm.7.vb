@@ -314,13 +314,13 @@ Partial Public Class MainForm
             Dim As2 As Single
             Dim As2Bis As Integer
             Dim As2Von As Integer
-            Dim XpisS As Double
+            Dim punktAbstand As Double
             Dim k As Integer
             Dim j As Integer
             ' Converts metre positions into calculation-point indices. With Stuetzweite 5000, the
             ' step is 25, and a "von" value of 2.5 gives 2500 / 25 = index 100. CInt rounds to the
             ' nearest index.
-            XpisS = HbvTraeger.Stuetzweite / 200
+            punktAbstand = HbvTraeger.Stuetzweite / 200
 
             ' Reset the arrays first because the fill loops below only ever raise a value. Without
             ' this, a larger area from an earlier entry would survive a reduced input. Indices run
@@ -351,28 +351,28 @@ Partial Public Class MainForm
 
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1von.Text) Then
-                As1Von = CInt(CDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000 / XpisS)
+                As1Von = CInt(CDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1bis.Text) Then
-                As1Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000 / XpisS)
+                As1Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As2von.Text) Then
-                As2Von = CInt(CDbl(Tbx_Stuetzbewehrung_As2von.Text) * 1000 / XpisS)
+                As2Von = CInt(CDbl(Tbx_Stuetzbewehrung_As2von.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As2bis.Text) Then
-                As2Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As2bis.Text) * 1000 / XpisS)
+                As2Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As2bis.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
@@ -429,12 +429,12 @@ Partial Public Class MainForm
             Dim As2 As Single
             Dim As2Bis As Integer
             Dim As2Von As Integer
-            Dim XpisS As Double
+            Dim punktAbstand As Double
             Dim j As Integer
             Dim k As Integer
             ' Unlike the Enter handler, this does not zero the arrays. A point set earlier keeps
             ' its value unless the new input for it is larger.
-            XpisS = HbvTraeger.Stuetzweite / 200
+            punktAbstand = HbvTraeger.Stuetzweite / 200
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) Then
                 As1 = Max(0, CSng(Tbx_Stuetzbewehrung_As1.Text))
@@ -452,28 +452,28 @@ Partial Public Class MainForm
 
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1von.Text) Then
-                As1Von = CInt(CDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000 / XpisS)
+                As1Von = CInt(CDbl(Tbx_Stuetzbewehrung_As1von.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1bis.Text) Then
-                As1Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000 / XpisS)
+                As1Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As1bis.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As2von.Text) Then
-                As2Von = CInt(CDbl(Tbx_Stuetzbewehrung_As2von.Text) * 1000 / XpisS)
+                As2Von = CInt(CDbl(Tbx_Stuetzbewehrung_As2von.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
             End If
 
             If IsNumeric(Tbx_Stuetzbewehrung_As2bis.Text) Then
-                As2Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As2bis.Text) * 1000 / XpisS)
+                As2Bis = CInt(CDbl(Tbx_Stuetzbewehrung_As2bis.Text) * 1000 / punktAbstand)
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
                 Exit Sub
