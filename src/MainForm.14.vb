@@ -9,10 +9,10 @@ Partial Public Class MainForm
 
 #Region "Main Initialization"
 
-    Private Sub SpracheAendern(ByVal Sprache As String)
+    Private Sub SpracheAendern(ByVal sprachCode As String)
         'Daten aus den Sprachdateien übergeben, der Eintrag Benutzerwerkstoffe der Materialnorm bekommt den neuen Text
         Dim benutzerwerkstoffe As Integer = Me.Cbx_System_Materialnorm.Items.IndexOf(Me.Sprache.String_Benutzerwerkstoffe)
-        Me.Sprache = New Sprachdaten(Sprache, UserData_Dir)
+        Me.Sprache = New Sprachdaten(sprachCode, UserData_Dir)
         If benutzerwerkstoffe >= 0 Then Me.Cbx_System_Materialnorm.Items(benutzerwerkstoffe) = Me.Sprache.String_Benutzerwerkstoffe
 
         Me.Text = Me.Sprache.String_Bemessungsprogramm & " " & Me.Sprache.Splash_Programmbezeichnung

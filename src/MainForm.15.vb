@@ -12,16 +12,16 @@ Partial Public Class MainForm
          Exit Sub
       End If
 
-      Dim Iy_t0(Rechenpunkte) As Double
-      Dim A_t0(Rechenpunkte) As Double
+      Dim EI_t0(Rechenpunkte) As Double
+      Dim EA_t0(Rechenpunkte) As Double
 
-      Dim Iy_t_ist(Rechenpunkte) As Double
+      Dim EI_t_ist(Rechenpunkte) As Double
       Dim EA_t_ist(Rechenpunkte) As Double
 
-      Dim Iy_too(Rechenpunkte) As Double
-      Dim A_too(Rechenpunkte) As Double
+      Dim EI_too(Rechenpunkte) As Double
+      Dim EA_too(Rechenpunkte) As Double
 
-      Dim Iy_too_ist(Rechenpunkte) As Double
+      Dim EI_too_ist(Rechenpunkte) As Double
       Dim EA_too_ist(Rechenpunkte) As Double
 
       Dim Delta_Iy_t(Rechenpunkte) As Double
@@ -30,8 +30,8 @@ Partial Public Class MainForm
       Dim zs As Double
 
       Dim n As Integer = 0
-      Dim Flag_FehlerBiegung As Boolean = False
-      Dim Flag_FehlerDehnung As Boolean = False
+      Dim konvergiert_t0 As Boolean = False
+      Dim konvergiert_too As Boolean = False
 
       Dim IterationCounter As New IterationCounter
       IterationCounter.Text = Sprache.String_Iterationen
@@ -39,16 +39,16 @@ Partial Public Class MainForm
       IterationCounter.StartPosition = FormStartPosition.CenterScreen
       IterationCounter.TopLevel = True
 
-      'Anfangswerte Iy_t0(i), A_t0(i) und Iy_too(i) und A_too(i) laden
+      'Anfangswerte EI_t0(i), EA_t0(i) und EI_too(i) und EA_too(i) laden
       For i As Integer = 0 To Rechenpunkte
 
          ' Start values are the uncracked slab with E included. For b = 1000 and h = 100, b·h³/12
          ' = 83,333,333.
-         Iy_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) ^ 3 / 12 * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0)
-         A_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0)
+         EI_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) ^ 3 / 12 * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0)
+         EA_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0)
 
-         Iy_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) ^ 3 / 12 * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too)
-         A_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too)
+         EI_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) ^ 3 / 12 * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too)
+         EA_too(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke) * HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too)
 
          ' Unlike the local arrays, the eff values hold pure geometry without E.
          HbvTraeger.BetonPlatte.effIy_t0(i) = HbvTraeger.BetonPlatte.EffPlattenbreite * (HbvTraeger.BetonPlatte.Plattendicke ^ 3) / 12
@@ -87,7 +87,7 @@ Partial Public Class MainForm
 
 
             'Steifigkeit am Ort i zum Zeitpunkt t0 berechnen
-            Iy_t_ist(i) = Get_Steifigkeit(HbvTraeger.BetonPlatte.EffPlattenbreite, _
+            EI_t_ist(i) = Get_Steifigkeit(HbvTraeger.BetonPlatte.EffPlattenbreite, _
                                            HbvTraeger.BetonPlatte.Plattendicke, _
                                               zs, _
                                               HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0), _
@@ -110,7 +110,7 @@ Partial Public Class MainForm
                                               HbvTraeger.BetonPlatte.fcd)
 
             'Steifigkeit am Ort i zum Zeitpunkt tend berechnen
-            Iy_too_ist(i) = Get_Steifigkeit(HbvTraeger.BetonPlatte.EffPlattenbreite, _
+            EI_too_ist(i) = Get_Steifigkeit(HbvTraeger.BetonPlatte.EffPlattenbreite, _
                                             HbvTraeger.BetonPlatte.Plattendicke, _
                                                zs, _
                                                HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too), _
@@ -134,7 +134,7 @@ Partial Public Class MainForm
 
             ' A zero stiffness at any point aborts the whole run. Flag_IterationDone stays False,
             ' so the button can be pressed again.
-            If Iy_t_ist(i) = 0 Or Iy_too_ist(i) = 0 Or EA_t_ist(i) = 0 Or EA_too_ist(i) = 0 Then
+            If EI_t_ist(i) = 0 Or EI_too_ist(i) = 0 Or EA_t_ist(i) = 0 Or EA_too_ist(i) = 0 Then
 
                ' Converts the point index to metres, assuming the span is given in millimetres.
                ' Example: i = 100 and span 6000 give x = 3.00 m.
@@ -149,19 +149,19 @@ Partial Public Class MainForm
 
             ' Zustand 2 (cracked) where Get_Steifigkeit took its cracked branch, i.e. the secant
             ' stiffness is below the uncracked E·I.
-            HbvTraeger.BetonPlatte.Zustand(i) = If(Iy_t_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy _
-                                                   Or Iy_too_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy, 2, 1)
+            HbvTraeger.BetonPlatte.Zustand(i) = If(EI_t_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.t0) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy _
+                                                   Or EI_too_ist(i) < HbvTraeger.BetonPlatte.E(Enums.Zeitpunkt.too) * HbvTraeger.BetonPlatte.PlattenTraegheit_Iy, 2, 1)
 
             'Delta Steifigkeit Plattenberechnung ÷ Steifigkeit ungerissen
-            Delta_Iy_t(i) = Iy_t_ist(i) / Iy_t0(i)
-            Delta_Iy_too(i) = Iy_too_ist(i) / Iy_too(i)
+            Delta_Iy_t(i) = EI_t_ist(i) / EI_t0(i)
+            Delta_Iy_too(i) = EI_too_ist(i) / EI_too(i)
 
             'Mittelung der Steifigkeiten (Verschmierung)
-            HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i) = (Iy_t_ist(i) + 7 * Iy_t0(i)) / 8
-            HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i) = (Iy_too_ist(i) + 7 * Iy_too(i)) / 8
+            HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i) = (EI_t_ist(i) + 7 * EI_t0(i)) / 8
+            HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i) = (EI_too_ist(i) + 7 * EI_too(i)) / 8
 
-            HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i) = (EA_t_ist(i) + 7 * A_t0(i)) / 8
-            HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i) = (EA_too_ist(i) + 7 * A_too(i)) / 8
+            HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i) = (EA_t_ist(i) + 7 * EA_t0(i)) / 8
+            HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i) = (EA_too_ist(i) + 7 * EA_too(i)) / 8
 
             ' Dividing by E of the same time point turns the smeared stiffness back into effective
             ' geometric values.
@@ -186,18 +186,18 @@ Partial Public Class MainForm
             If Delta_Iy_t(i) < 0.96 Or Delta_Iy_t(i) > 1.04 Then
                ' A point outside 0.96 to 1.04 ends the check with this flag False. The loop can
                ' only end early when every point passes both the t0 and the too test.
-               Flag_FehlerBiegung = False
+               konvergiert_t0 = False
                Exit For
             Else
-               Flag_FehlerBiegung = True
+               konvergiert_t0 = True
             End If
 
             'Test auf Biegesteifigkeit zum Zeitpunkt too
             If Delta_Iy_too(i) < 0.96 Or Delta_Iy_too(i) > 1.04 Then
-               Flag_FehlerDehnung = False
+               konvergiert_too = False
                Exit For
             Else
-               Flag_FehlerDehnung = True
+               konvergiert_too = True
             End If
 
          Next
@@ -205,14 +205,14 @@ Partial Public Class MainForm
          'Neue Startwerte herauslesen
          For i As Integer = 0 To Rechenpunkte
             ' The smeared results become the base for the next pass's ratios and smearing.
-            Iy_t0(i) = HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i)
-            Iy_too(i) = HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i)
+            EI_t0(i) = HbvTraeger.BetonPlatte.BiegeSteifigkeit_t0(i)
+            EI_too(i) = HbvTraeger.BetonPlatte.BiegeSteifigkeit_too(i)
 
-            A_t0(i) = HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i)
-            A_too(i) = HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i)
+            EA_t0(i) = HbvTraeger.BetonPlatte.DehnSteifigkeit_t0(i)
+            EA_too(i) = HbvTraeger.BetonPlatte.DehnSteifigkeit_too(i)
          Next
 
-      Loop Until Flag_FehlerBiegung = True And Flag_FehlerDehnung = True Or n > 30
+      Loop Until konvergiert_t0 = True And konvergiert_too = True Or n > 30
 
       IterationCounter.Dispose()
       ' Image 0 marks a finished iteration, and Tbx_zs1_TextChanged switches back to image 1.

@@ -226,38 +226,38 @@ Partial Public Class MainForm
         ' culture keeps the result independent of the Windows regional settings.
         ci.NumberFormat.NumberDecimalSeparator = "."
 
-        Dim MainForm_Mterialnorm As String = CType(Cbx_System_Materialnorm.SelectedItem, String)
+        Dim materialTabelle As String = CType(Cbx_System_Materialnorm.SelectedItem, String)
 
         ' The combo box shows a translated label for user-defined materials, but the table is
         ' always named "Benutzerwerkstoffe".
-        If MainForm_Mterialnorm = Sprache.String_Benutzerwerkstoffe Then MainForm_Mterialnorm = "Benutzerwerkstoffe"
+        If materialTabelle = Sprache.String_Benutzerwerkstoffe Then materialTabelle = "Benutzerwerkstoffe"
         ' The row is chosen by the position of the selected strength class, so the combo box items
         ' must be in the same order as the table rows. A SelectedIndex of -1 (nothing selected)
         ' throws here.
-        HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_m_k"), ci)
-        HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_0_k"), ci)
-        HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_90_k"), ci)
-        HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_0_k"), ci)
-        HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_90_k"), ci)
-        HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_v_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_m_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_0_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_90_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_0_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_90_k"), ci)
+        HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_v_k"), ci)
         'Achtung Balkenhöhe in [mm]!!!!!!!!!!!!!!!!!!
-        HbvTraeger.Holzbalken.kcr = Single.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("kcr"), ci)
+        HbvTraeger.Holzbalken.kcr = Single.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("kcr"), ci)
         'Berücksichtigung des Balkehöheneinflusses
-        If Strings.Left(MainForm_Mterialnorm, 5) = "Kerto" And HbvTraeger.Holzbalken.Balkenhoehe > 300 Then
+        If Strings.Left(materialTabelle, 5) = "Kerto" And HbvTraeger.Holzbalken.Balkenhoehe > 300 Then
             'cs_m_d
-            HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_m_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_Bk = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_m_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
             'sigma_t_d
-            HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_0_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
-            HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_90_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_t_0_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_0_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_t_90_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_t_90_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
             'sigma_c_d
-            HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_0_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
-            HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_90_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_c_0_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_0_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_c_90_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_c_90_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
             'tau_d
-            HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_v_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
+            HbvTraeger.Holzbalken.Sigma_v_k = Double.Parse(Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("f_v_k"), ci) * (300 / HbvTraeger.Holzbalken.Balkenhoehe) ^ 0.12
         End If
 
         ' An unknown value in the Material column falls back to softwood (SW).
-        Dim MainForm_Holzart As String = Holzwerkstoffe.Tables(MainForm_Mterialnorm).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("Material").ToString
+        Dim MainForm_Holzart As String = Holzwerkstoffe.Tables(materialTabelle).Rows(Cbx_System_Festigkeitsklasse.SelectedIndex)("Material").ToString
         Select Case MainForm_Holzart
             Case "SW"
                 HbvTraeger.Holzbalken.Holzart = Enums.HolzTyp.SW
@@ -280,7 +280,7 @@ Partial Public Class MainForm
 
         '############################################################################################################################################################################
         ' __PLATTE__ initialieren_____________________________Achtung hier in der TabPage_Beton_Leave__________________________
-        Dim Beton As Integer = Cbx_System_FestigkeitsklasseBeton.SelectedIndex
+        Dim betonIndex As Integer = Cbx_System_FestigkeitsklasseBeton.SelectedIndex
         '############################################################################################################################################################################
         'StbNorm -> EC2 für SIA setzen für Berechnung Brandschutznachweis
         Select Case Norm
@@ -304,7 +304,7 @@ Partial Public Class MainForm
         Dim Fkl As Enums.Beton
         ' The concrete combo box order must match this list. Any index outside 0 to 6 is treated
         ' as C20_25.
-        Select Case Beton
+        Select Case betonIndex
             Case 0
                 Fkl = Enums.Beton.C20_25
             Case 1

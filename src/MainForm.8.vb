@@ -428,50 +428,50 @@ Partial Public Class MainForm
         End Select
 
         ' ein Array bilden, das unterschiedliche Längen hat, jedes Element davon ist eine Spannweite!
-        Dim LagerArray As Double()
-        LagerArray = New Double(3) {}
+        Dim Teilfelder As Double()
+        Teilfelder = New Double(3) {}
         ' The span text is scaled by 1000 through a current-culture CDbl, so 6.5 becomes 6500.
         ' Non-numeric text throws InvalidCastException.
-        LagerArray(0) = CDbl(Tbx_System_Stuetzweite.Text) * 1000
+        Teilfelder(0) = CDbl(Tbx_System_Stuetzweite.Text) * 1000
 
         ' nur Innenlager 1
         If Me.HbvTraeger.InnenLager1.Lager_Existiert And Not Me.HbvTraeger.InnenLager2.Lager_Existiert Then
-            LagerArray(1) = Me.HbvTraeger.InnenLager1.LagerPosition
+            Teilfelder(1) = Me.HbvTraeger.InnenLager1.LagerPosition
             ' The second field is the remainder of the span. For a span of 6500 with the support
             ' at 2500, the fields are 2500 and 4000.
-            LagerArray(2) = LagerArray(0) - LagerArray(1)
-            LagerArray(3) = 0
+            Teilfelder(2) = Teilfelder(0) - Teilfelder(1)
+            Teilfelder(3) = 0
 
             ' nur Innenlager 2
         ElseIf Me.HbvTraeger.InnenLager2.Lager_Existiert And Not Me.HbvTraeger.InnenLager1.Lager_Existiert Then
-            LagerArray(1) = Me.HbvTraeger.InnenLager2.LagerPosition
-            LagerArray(2) = LagerArray(0) - LagerArray(1)
-            LagerArray(3) = 0
+            Teilfelder(1) = Me.HbvTraeger.InnenLager2.LagerPosition
+            Teilfelder(2) = Teilfelder(0) - Teilfelder(1)
+            Teilfelder(3) = 0
 
             ' Innenlager1 u. Innenlager2
         ElseIf Me.HbvTraeger.InnenLager1.Lager_Existiert And Me.HbvTraeger.InnenLager2.Lager_Existiert Then
-            LagerArray(1) = Me.HbvTraeger.InnenLager1.LagerPosition
-            LagerArray(2) = Me.HbvTraeger.InnenLager2.LagerPosition - Me.HbvTraeger.InnenLager1.LagerPosition
-            LagerArray(3) = LagerArray(0) - Me.HbvTraeger.InnenLager2.LagerPosition
+            Teilfelder(1) = Me.HbvTraeger.InnenLager1.LagerPosition
+            Teilfelder(2) = Me.HbvTraeger.InnenLager2.LagerPosition - Me.HbvTraeger.InnenLager1.LagerPosition
+            Teilfelder(3) = Teilfelder(0) - Me.HbvTraeger.InnenLager2.LagerPosition
         Else
-            LagerArray(1) = 0
-            LagerArray(2) = 0
-            LagerArray(3) = 0
+            Teilfelder(1) = 0
+            Teilfelder(2) = 0
+            Teilfelder(3) = 0
         End If
 
         ' sortieren vom kleinsten Feld zum Größten (wichtig, wegen der Stb-Platte); mit Innenlagern
         ' zählt die Gesamtlänge nicht mit
-        If Me.HbvTraeger.InnenLager1.Lager_Existiert Or Me.HbvTraeger.InnenLager2.Lager_Existiert Then LagerArray(0) = 0
-        Array.Sort(LagerArray)
+        If Me.HbvTraeger.InnenLager1.Lager_Existiert Or Me.HbvTraeger.InnenLager2.Lager_Existiert Then Teilfelder(0) = 0
+        Array.Sort(Teilfelder)
 
         ' Stahlbetonplatte neu definieren
-        Dim realDecDickBetonplAbschn1 As Double
+        Dim plattendickeMm As Double
         ' The thickness is scaled by 10, so an entry of 8 is passed as 80.
-        realDecDickBetonplAbschn1 = Parsing.ParseDbl(Tbx_System_Plattendicke.Text) * 10
+        plattendickeMm = Parsing.ParseDbl(Tbx_System_Plattendicke.Text) * 10
         ' After the ascending sort, index 3 holds the largest of the four values, and that length
         ' is given to the slab. Example: a support at 2500 of 6500 gives 0, 2500, 4000, 0, which
         ' sorts to 0, 0, 2500, 4000, so the slab gets 4000.
-        Me.HbvTraeger.BetonPlatte = New Betonplatte(BetonKlasse, Betonwerkstoffe, Me.StbNorm, realDecDickBetonplAbschn1, Me.HbvTraeger.BalkenAchsAbstand, LagerArray(3))
+        Me.HbvTraeger.BetonPlatte = New Betonplatte(BetonKlasse, Betonwerkstoffe, Me.StbNorm, plattendickeMm, Me.HbvTraeger.BalkenAchsAbstand, Teilfelder(3))
 
         ' die Schubdeckung ist ab nun ungültig, deshalb gelb markieren
         If Not Me.HbvTraeger.Einfeldtraeger Then

@@ -647,17 +647,16 @@ Partial Public Class MainForm
 
     Private Sub Btn_EmpfehlungDurchbiegung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_EmpfehlungDurchbiegung.Click
 
-        ' This local shadows the form's Configs field, because VB names ignore case. The
-        ' recommendations are read into a separate DataSet, and the loaded config.xml data is
-        ' never touched here.
-        Dim configs As New DataSet
+        ' The recommendations are read into their own DataSet; the loaded config.xml data is never
+        ' touched here.
+        Dim empfehlungsDaten As New DataSet
         Dim empfehlungen As New DataSet
 
 
         ' If the file cannot be read, the method stops right after the message, and no dialog
         ' opens.
         Try
-            configs.ReadXml(UserData_Dir & "\empfehlungen.xml")
+            empfehlungsDaten.ReadXml(UserData_Dir & "\empfehlungen.xml")
         Catch ex As Exception
             MsgBox(Sprache.EM_LoadingFileFailed, MsgBoxStyle.Exclamation)
             Exit Sub
@@ -681,7 +680,7 @@ Partial Public Class MainForm
                 empfehlungen.Tables(0).Columns.Add("w fin - w G,inst")
                 empfehlungen.Tables(0).Columns.Add("w fin - w0")
 
-                For Each r As DataRow In configs.Tables("din_neu").Rows
+                For Each r As DataRow In empfehlungsDaten.Tables("din_neu").Rows
                     ' The label comes from the column named after the current language. Columns 0
                     ' to 2 of the XML table must hold the three limits in the order of the headers
                     ' above.
@@ -709,7 +708,7 @@ Partial Public Class MainForm
                 empfehlungen.Tables(0).Columns.Add("w net,fin")
                 empfehlungen.Tables(0).Columns.Add("w fin")
 
-                For Each r As DataRow In configs.Tables("ec").Rows
+                For Each r As DataRow In empfehlungsDaten.Tables("ec").Rows
                     row(0) = r(Sprache.Sprache)
                     row(1) = r(0)
                     row(2) = r(1)
@@ -736,7 +735,7 @@ Partial Public Class MainForm
                 empfehlungen.Tables(0).Columns.Add("w Q,fin")
 
 
-                For Each r As DataRow In configs.Tables("sia").Rows
+                For Each r As DataRow In empfehlungsDaten.Tables("sia").Rows
                     row(0) = r(Sprache.Sprache)
                     row(1) = r(0)
                     row(2) = r(1)
@@ -761,7 +760,7 @@ Partial Public Class MainForm
                 empfehlungen.Tables(0).Columns.Add("w net,fin")
                 empfehlungen.Tables(0).Columns.Add("w fin")
 
-                For Each r As DataRow In configs.Tables("ec").Rows
+                For Each r As DataRow In empfehlungsDaten.Tables("ec").Rows
                     row(0) = r(Sprache.Sprache)
                     row(1) = r(0)
                     row(2) = r(1)
