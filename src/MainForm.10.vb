@@ -308,7 +308,7 @@ Partial Public Class MainForm
         Grafik.Dispose()
         print_Grafik.Dispose()
         plot_Grafik.Dispose()
-        ' The count is read only after all three Draw calls, so it is the value StaticDraw left
+        ' The count is read only after all three Draw calls, so it is the value the drawer left
         ' after the plot-size drawing.
         Lbl_Verbinder_aktuelleAnzahl.Text = Zeichner.VerbinderStueckzahl.ToString("0")
     End Sub

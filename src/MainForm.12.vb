@@ -58,7 +58,6 @@ Partial Public Class MainForm
                     MsgBox(Sprache.EM_OldVersion & " " & ds.Tables("metadata").Rows(0).Item("version").ToString & " (c) " & ds.Tables("metadata").Rows(0).Item("date").ToString)
                 End If
 
-                ' The following value will be needed in the ImportTOP procedure
                 Try
                     ' Files without a printdata table leave Projekt, Pos and the header texts
                     ' unchanged, because the empty Catch swallows the missing-table error.

@@ -46,7 +46,6 @@ Partial Public Class MainForm
         Dim psi2 As Single      'Kombinationsbeiwert psi2
         Dim lastHerkunft As String
 
-        'Datenumbau 2
         'Leute, drei Jahre und permanente fixes später, immer noch nicht genug. Falls man die Werte
         'Einzelweise berechnet, werden die numerischen Ergebnisse variieren (Ein bischen, nicht um viel).
         'Also muss das so sein, dass on first encounter der Wert auch in die Primary key Spalte geht

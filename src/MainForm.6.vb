@@ -323,7 +323,7 @@ Partial Public Class MainForm
                 Fkl = Enums.Beton.C20_25
         End Select
 
-        'Dequ berechnen
+        'Teilfelder (Feldlängen) bestimmen
         Dim Teilfelder(3) As Double
         Teilfelder(0) = CDbl(Tbx_System_Stuetzweite.Text) * 1000
         If HbvTraeger.InnenLager1.Lager_Existiert And Not HbvTraeger.InnenLager2.Lager_Existiert Then
@@ -360,7 +360,7 @@ Partial Public Class MainForm
         ' from the current class, norm, thickness, beam spacing and the largest partial span.
         _Platte = New Betonplatte(Fkl, Betonwerkstoffe, StbNorm, DEQU, HbvTraeger.BalkenAchsAbstand, Teilfelder(3))
 
-        'Punkt(2) -> Eigenschaften des Betonquerschnitts
+        'Eigenschaften des Betonquerschnitts
         HbvTraeger.BetonPlatte = _Platte
         ' The new slab takes the bars of the Stahlbeton tab: Mono may paint that tab before its Enter.
         _Platte.Betondeckung = CDbl(Cbx_Stb_Betondeckung.Text)

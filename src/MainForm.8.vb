@@ -162,7 +162,7 @@ Partial Public Class MainForm
             ' -------------------------------------------------------------------------
             ' jeden Verbinderabstand in der Array "zwischenspeichern"
             ' -------------------------------------------------------------------------
-            ' VB_arr wird auf den Schubfugen-Array von HBV_Statik weitergegeben- und bestimmt dort die Verbinderanordnung
+            ' VB_arr wird auf den Schubfugen-Array von HbvTraeger weitergegeben- und bestimmt dort die Verbinderanordnung
             Select Case Me.Cbx_Verbinderanordnung_OptiBereiche.SelectedIndex
                 ' VB_arr always has 10 entries. Index 0 repeats NumUp01 in all of them, 1 splits
                 ' 5/5, 2 splits 2/3/3/2, 3 uses five pairs, and any other index reads one box per
@@ -287,7 +287,7 @@ Partial Public Class MainForm
             input = "Benutzerwerkstoffe"
         End If
 
-        ' ComboBox_Festigkeitsklasse zurücksetzen
+        ' Cbx_System_Festigkeitsklasse zurücksetzen
         Me.Cbx_System_Festigkeitsklasse.Items.Clear()
 
         ' Holzwerkstofftabellen einlesen oder neu laden
@@ -486,7 +486,7 @@ Partial Public Class MainForm
             Dim cbx As ComboBox = CType(sender, ComboBox)
             Dim input As String = CStr(cbx.SelectedItem)
 
-            ' ComboBox_Festigkeitsklasse zurücksetzen
+            ' Cbx_System_FestigkeitsklasseBeton zurücksetzen
             Me.Cbx_System_FestigkeitsklasseBeton.Items.Clear()
 
             ' The selected text is used as the table name in Betonwerkstoffe, so both must match
@@ -514,13 +514,13 @@ Partial Public Class MainForm
             comboboxLastfaktorEinwirkung.Items.Add(row.Item(0).ToString & " - " & row.Item(Sprache.Sprache).ToString)
         Next
 
-        ' ComboBox Cbx_Belastung_Bemessungssituationen
+        ' Kategorie-Spalte der Lasttabelle
         DataGridView_Belastung.Columns(6).CellTemplate = comboboxLastfaktorEinwirkung
     End Sub
 
 #End Region
 
-#Region "Trägerkonzept-2: Verbinderanordnung"
+#Region "Verbinderanordnung"
 
     ''' <summary>
     ''' Reagiert bei Änderung der Verbinderanordnung und aktualisiert die Diagramm-Anzeige

@@ -128,7 +128,7 @@ Public Class Schubfuge
                 'Es ist nicht möglich, von der maximalbelegung von 3 Spalten
                 'auf die minimalbelegung von 2 Spalten zu wechseln.
 
-                'Neu: Randabstand = Abstand zwischen den Reihen
+                'Randabstand = Abstand zwischen den Reihen
 
                 Randabstand = (_hbv.Holzbalken.Balkenbreite _
                 - _hbv.Schubfuge.VerbinderSpalte.Verbinderreihen * 20.0F) _

@@ -203,7 +203,7 @@ Partial Public Class Sigmabox
             ystart += CInt(mscl * hbvsys.Holzbalken.Balkenhoehe)
             YEnd = ystart
             g.DrawLine(penaxis, xstart, ystart, XEnd, YEnd)
-            'Neustes rechte Achse
+            'Rechte Achse
             penaxis.DashStyle = DashStyle.DashDotDot
             xstart = bmp.Width * 1 / 10 + bmp.Width * 1 / 2
             ystart = bmp.Height * 1 / 6
@@ -340,7 +340,7 @@ Partial Public Class Sigmabox
         ystart += CInt(mscl * hbvsys.Holzbalken.Balkenhoehe)
         YEnd = ystart
         g.DrawLine(penaxis, xstart, ystart, XEnd, YEnd)
-        'Neustes rechte Achse
+        'Rechte Achse
         penaxis.DashStyle = DashStyle.DashDotDot
         xstart = TargetPicSize.Width * 1 / 10 + TargetPicSize.Width * 1 / 2
         ystart = TargetPicSize.Height * 1 / 6

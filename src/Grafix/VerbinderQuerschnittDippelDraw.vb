@@ -154,9 +154,9 @@ Public Class VerbinderQuerschnittDippelDraw
 
             PosX = PosX + CInt(scale * HBV.Holzbalken.Balkenbreite)
             MaszLinie.show(Graphics, WinkelFont, PosX, PosY, PosX, PosY + scale * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
-            'Zeichenschritt 3: Schalungsdicke
+            'Schalungsdicke
             PosY -= CInt(scale * HBV.Schalungsdicke)
-            'Zeichenschritt 4: Verbinder Positionieren
+            'Verbinder Positionieren
             Dim VerbinderReihe As Point
             Dim Step1 As Double
             ' Side margin that centres the rows in the beam, with each row 20 mm wide and 40 mm
@@ -174,7 +174,7 @@ Public Class VerbinderQuerschnittDippelDraw
             Dim Dim1 As Double
             Dim1 = scale * 20
 
-            'Zeichenschritt 5: Maszkette Verbinderreihen 
+            'Maszkette Verbinderreihen 
             Dim Mcp As New PointF
             Dim Mch As New PointF
 
