@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Drawing.Printing
-Imports DevExpress.Beta.XtraReports.UI
 Imports System.Globalization
 Imports System.ComponentModel
 Imports System.Math

@@ -1,7 +1,6 @@
 Option Strict On
 Option Explicit On
 Imports System
-Imports DevExpress.Utils
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 

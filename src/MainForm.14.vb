@@ -1,8 +1,3 @@
-Imports BradaVan.Hbv.Grafik
-Imports BradaVan.Hbv.Belastung
-Imports BradaVan.Hbv.Verbinder
-Imports BradaVan.Hbv.Berechnung
-Imports BradaVan.Hbv.Classes
 
 Partial Public Class MainForm
     Inherits Form

@@ -1,4 +1,3 @@
-Imports BradaVan.Hbv.Functions
 
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form

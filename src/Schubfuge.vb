@@ -1,6 +1,5 @@
 Option Explicit On 
 Imports DevExpress.XtraPrinting
-Imports DevExpress.Utils
 
 ''' <summary>
 ''' Shear joint over the span, split into 10 regions that each have one connector spacing in

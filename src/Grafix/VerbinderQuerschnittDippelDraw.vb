@@ -1,7 +1,6 @@
 Imports System.Data.OleDb
 Imports System.Drawing
 Imports BradaVan.Hbv.Enums
-Imports BradaVan.Hbv.Database
 Imports System.Math
 Imports System.Drawing.Text
 

@@ -4,7 +4,6 @@ Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 Imports System.Drawing.Text
 
-Imports BradaVan.OfficeApplications
 
 Namespace Grafix
 
