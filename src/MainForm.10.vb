@@ -105,7 +105,7 @@ Partial Public Class MainForm
 
     Private Sub CheckBox_System_Innenlager1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_System_Innenlager1.CheckedChanged
         ' sender is used as the CheckBox, so this handler only works when wired to a CheckBox.
-        Dim chb As New CheckBox
+        Dim chb As CheckBox
         chb = sender
         Tbx_System_Innenlager1.Enabled = chb.Checked
         ' An unchecked interior support gets position "0" and its box is locked.
@@ -118,7 +118,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CheckBox_System_Innenlager2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_System_Innenlager2.CheckedChanged
-        Dim chb As New CheckBox
+        Dim chb As CheckBox
         chb = sender
 
         Tbx_System_Innenlager2.Enabled = chb.Checked
@@ -130,7 +130,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub RadioBtn_System_Dippelbaum_CheckedChanged(sender As Object, e As EventArgs) Handles RadioBtn_System_Dippelbaum.CheckedChanged
-        Dim rbn As New RadioButton
+        Dim rbn As RadioButton
         rbn = sender
         PicBox_System_DippelbaumNummer.Visible = rbn.Checked
         PicBox_System_Dippelbaum.Visible = rbn.Checked

@@ -50,7 +50,7 @@ Partial Public Class MainForm
         With ds.Tables("metadata").Rows
             ' Date.Today.ToString follows the current culture, so the date format differs between
             ' machines. Metadata always holds exactly one row.
-            .Add({Version.ToString, Date.Today.ToString, My.Computer.Info.InstalledUICulture.ToString, My.Computer.Info.OSFullName, Norm.ToString, StbNorm.ToString})
+            .Add({Version, Date.Today.ToString, My.Computer.Info.InstalledUICulture.ToString, My.Computer.Info.OSFullName, Norm.ToString, StbNorm.ToString})
         End With
 
 #End Region 'Table Metadata
@@ -353,15 +353,15 @@ Partial Public Class MainForm
                 ' spacing of 15 as 150. String.ToString with a provider returns the same text, so
                 ' zsu and tbx_zso hold the label and box text exactly as displayed.
                 .Add({Me.HbvTraeger.BetonPlatte.VorhZsStuetzbewehrung(i).ToString(ciInvariant) _
-                    , Lbl_Stb_Zs1.Text.ToString(ciInvariant) _
+                    , Lbl_Stb_Zs1.Text _
                     , Me.HbvTraeger.BetonPlatte.ErfStuetzBew(i).ToString(ciInvariant) _
                     , (CType(Tbx_ErfAs.Text, Double) * 100).ToString(ciInvariant) _
                     , Me.HbvTraeger.BetonPlatte.VorhStuetzBew(i).ToString(ciInvariant) _
                     , (CType(Tbx_Stb_vorhLaengsbewehrung.Text, Double) * 100).ToString(ciInvariant) _
                     , (CType(Tbx_Stb_ErfQuerbewehrung.Text, Double) * 100).ToString(ciInvariant) _
                     , (CType(Tbx_Stb_vorhQuerbewehrung.Text, Double) * 100).ToString(ciInvariant) _
-                    , (CType(Tbx_Stb_DurchmesserLaengsbewehrung.Text, Double) * 1).ToString(ciInvariant) _
-                    , (CType(Cbx_Stb_StabdurchmesserQuer.Text, Double) * 1).ToString(ciInvariant) _
+                    , CType(Tbx_Stb_DurchmesserLaengsbewehrung.Text, Double).ToString(ciInvariant) _
+                    , CType(Cbx_Stb_StabdurchmesserQuer.Text, Double).ToString(ciInvariant) _
                     , (CType(Tbx_Stb_StababstandLaengs.Text, Double) * 10).ToString(ciInvariant) _
                     , (CType(Tbx_Stb_StababstandQuer.Text, Double) * 10).ToString(ciInvariant) _
                     , (CType(Tbx_Stuetzbewehrung_As1.Text, Double) * 100).ToString(ciInvariant) _
@@ -371,7 +371,7 @@ Partial Public Class MainForm
                     , (CType(Tbx_Stuetzbewehrung_As2.Text, Double) * 100).ToString(ciInvariant) _
                     , (CType(Tbx_Stuetzbewehrung_As2von.Text, Double) * 1000).ToString(ciInvariant) _
                     , (CType(Tbx_Stuetzbewehrung_As2bis.Text, Double) * 1000).ToString(ciInvariant) _
-                    , Me.Tbx_zs1.Text.ToString(ciInvariant)})
+                    , Me.Tbx_zs1.Text})
             End With
         Next i
 

@@ -53,7 +53,7 @@ Partial Public Class MainForm
                 ' after loading, just before revalidation.
                 FlagInitialized = False
                 ' A version mismatch only warns, and loading continues with the same file.
-                If Version.ToString <> ds.Tables("metadata").Rows(0).Item("version").ToString Then
+                If Version <> ds.Tables("metadata").Rows(0).Item("version").ToString Then
                     MsgBox(Sprache.EM_OldVersion & " " & ds.Tables("metadata").Rows(0).Item("version").ToString & " (c) " & ds.Tables("metadata").Rows(0).Item("date").ToString)
                 End If
 
@@ -369,8 +369,8 @@ Partial Public Class MainForm
                         Tbx_Stb_vorhLaengsbewehrung.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhAsu"), myCI) / 100).ToString("0.00")
                         Tbx_Stb_ErfQuerbewehrung.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("erfAs_quer"), myCI) / 100).ToString("0.00")
                         Tbx_Stb_vorhQuerbewehrung.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhAs_quer"), myCI) / 100).ToString("0.00")
-                        Tbx_Stb_DurchmesserLaengsbewehrung.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStabdurchmesser_laengs"), myCI) / 1).ToString("0.0")
-                        Cbx_Stb_StabdurchmesserQuer.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStabdurchmesser_quer"), myCI) / 1).ToString("0.0")
+                        Tbx_Stb_DurchmesserLaengsbewehrung.Text = Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStabdurchmesser_laengs"), myCI).ToString("0.0")
+                        Cbx_Stb_StabdurchmesserQuer.Text = Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStabdurchmesser_quer"), myCI).ToString("0.0")
                         Tbx_Stb_StababstandLaengs.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStababstand_laengs"), myCI) / 10).ToString("0.0")
                         Tbx_Stb_StababstandQuer.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("vorhStababstand_quer"), myCI) / 10).ToString("0.0")
                         Tbx_Stuetzbewehrung_As1.Text = (Double.Parse(ds.Tables("reinforcement").Rows(i).Item("Abschnitt1As"), myCI) / 100).ToString("0.00")

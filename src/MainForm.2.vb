@@ -27,7 +27,7 @@ Partial Public Class MainForm
     ''' This is the working directory when the form is built, not necessarily the exe folder, so
     ''' userdata and ressourcen resolve from where the program was started.
     ''' </summary>
-    Public ExeDir As String = System.Environment.CurrentDirectory.ToString
+    Public ExeDir As String = System.Environment.CurrentDirectory
     Public UserData_Dir As String = ExeDir & "\userdata"
 
     Private _HolzBalken As New BradaVan.Hbv.Holzbalken(Enums.Bemessungsnormen.EC5)

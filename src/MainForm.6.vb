@@ -93,7 +93,7 @@ Partial Public Class MainForm
     '##################################################################################
     Private Sub TabControl_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl.Selecting
         '1. Wenn Pfeilknöpfe in einem Register gedrückt werden -> Sperre
-        Dim senderTab As New TabControl
+        Dim senderTab As TabControl
         senderTab = CType(sender, TabControl)
         ' Choosing the first tab is always allowed and resets TabControlIndex.
         If senderTab.SelectedIndex = 0 Then

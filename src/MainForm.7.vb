@@ -177,7 +177,7 @@ Partial Public Class MainForm
         ' and category row 0. Example: Holzwichte 5, Balkenflaeche 24000, BalkenAchsAbstand 800
         ' give 0.150; Schalungswichte 6 with Schalungsdicke 27 gives 0.162; Plattendicke 120 gives
         ' 3.000; the cell shows "3.31".
-        Eigengewicht1 = HbvTraeger.Holzwichte * 1 / 1000000 * HbvTraeger.Holzbalken.Balkenflaeche / (HbvTraeger.BalkenAchsAbstand / 1000) _
+        Eigengewicht1 = HbvTraeger.Holzwichte / 1000000 * HbvTraeger.Holzbalken.Balkenflaeche / (HbvTraeger.BalkenAchsAbstand / 1000) _
                     + HbvTraeger.Schalungswichte * HbvTraeger.Schalungsdicke / 1000 _
                     + 25 * HbvTraeger.BetonPlatte.Plattendicke / 1000
 
@@ -563,7 +563,7 @@ Partial Public Class MainForm
         If HbvTraeger.Holzbalken.IsDippelbaum Then
             Cbx_Verbinder_Reihenanzahl.Items.Clear()
             Cbx_Verbinder_Reihenanzahl.Items.Add("1")
-            Cbx_Verbinder_Reihenanzahl.Text = CDbl("1").ToString("0")
+            Cbx_Verbinder_Reihenanzahl.Text = "1"
             HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = 1
             Cbx_Verbinder_Reihenanzahl.Enabled = False
         Else

@@ -142,7 +142,6 @@ Partial Public Class MainForm
         Dim VB_arr As Double()
         VB_arr = New Double(9) {}
         Dim numUp As NumericUpDown
-        numUp = New NumericUpDown()
         numUp = CType(sender, NumericUpDown)
 
         If Me.FlagInitialized Then
@@ -584,7 +583,7 @@ Partial Public Class MainForm
     Private Sub Cbx_Verbinder_Reihenanzahl_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Cbx_Verbinder_Reihenanzahl.SelectedIndexChanged
         If Me.FlagInitialized Then
             ' The row count is counted from 1, so index 0 gives one row.
-            Me.HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = CInt(Me.Cbx_Verbinder_Reihenanzahl.SelectedIndex + 1)
+            Me.HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = Me.Cbx_Verbinder_Reihenanzahl.SelectedIndex + 1
 
             If (Me.HbvTraeger.Einfeldtraeger) Then
                 Me.RefreshHBV()

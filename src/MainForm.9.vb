@@ -6,7 +6,7 @@ Partial Public Class MainForm
 
     Private Sub ComboBox_Durchbiegungsanteile_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_Durchbiegungsanteile.SelectedIndexChanged
 
-        Dim cbx As New ComboBox
+        Dim cbx As ComboBox
         cbx = sender
 
         ' Each array has 201 entries (indices 0 to 200), so every loop below assumes Rechenpunkte
