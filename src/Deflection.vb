@@ -148,7 +148,6 @@ Public Class Deflection
                 e.DrawString((i * Stuetzweite / 1000 / 4).ToString("0.0") & " m", drawFont, Labelbrush, CInt(startpointXMin + i * xOff * Stuetzweite / 4) - 4, (startpointY - 20))
 
             Next i
-            startpointXMin += 0
             For i As Integer = 0 To f.GetUpperBound(0)
                 Polygon(i).X = startpointXMin + xOff * x(i)
                 ' Screen y grows downward, so positive deflections are drawn below the baseline.
@@ -264,7 +263,6 @@ Public Class Deflection
                     g.DrawString((i * Stuetzweite / 1000 / 4).ToString("0.0") & " m", drawFont, Labelbrush, CInt(startpointXMin + i * xOff * Stuetzweite / 4) - 4, (startpointY - 20))
 
                 Next i
-                startpointXMin += 0
                 For i As Integer = 0 To f.GetUpperBound(0)
                     Polygon(i).X = startpointXMin + xOff * x(i)
                     Polygon(i).Y = startpointY + yOff * f(i)

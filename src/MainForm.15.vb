@@ -238,8 +238,6 @@ Partial Public Class MainForm
       End If
 
       Dim erfAs(Rechenpunkte) As Double
-      Dim erfAs_Beton_t0(Rechenpunkte) As Double
-      Dim erfAs_Beton_too(Rechenpunkte) As Double
       Dim zs As Double
 
 
@@ -299,8 +297,6 @@ Partial Public Class MainForm
             Or HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_t0(i).Normalkraft_Beton > 0 Then
 
             erfAs(i) = Math.Max(Math.Abs(CSng(b.As1)), Math.Abs(CSng(btoo.As1)))
-            erfAs_Beton_t0(i) = CDbl(b.As1)
-            erfAs_Beton_too(i) = CDbl(btoo.As1)
 
          Else
 

@@ -15,18 +15,6 @@ Partial Public Class MainForm
 
     Private Sub TabPage_Belastung_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        Dim EDLcell As New DataGridViewComboBoxCell
-        Dim initializing As Boolean
-        Dim zeile As Integer
-        Dim herkunft As String
-        initializing = True
-
-        zeile = 0
-
-
-        herkunft = Sprache.String_Eigengewicht
-
-
         If HbvTraeger.AbspriessungVorhanden Then
             Lbl_Belastung_HinweisMontage.Text = ""
 
@@ -99,7 +87,7 @@ Partial Public Class MainForm
         DataGridView_Belastung.Rows.Add(HbvTraeger.Lastfaelle.Count)
 
 
-        For i As Integer = zeile To HbvTraeger.Lastfaelle.Count - 1
+        For i As Integer = 0 To HbvTraeger.Lastfaelle.Count - 1
 
             DataGridView_Belastung.Rows(i).Cells(0).Value = HbvTraeger.Lastfaelle(i).LastfallNummer
             ' Rows.Clear recreated every row, so no ReadOnly or colour state carries over. Cells a

@@ -246,7 +246,6 @@ Public Class MomentenBox
             Loop Until ix > 4
 
             'Zeichnen des Polygons...
-            Rand_x = Rand_x
             ' Positive moments plot below the axis because screen Y grows downward. DrawPolygon
             ' closes from the last point back to the first, so the outline follows the axis only
             ' when both end moments are zero.
@@ -390,7 +389,6 @@ Public Class MomentenBox
 
             'Zeichnen des Polygons...
             Dim ix_ As Integer
-            Rand_x = Rand_x
             For ix_ = 0 To m.GetUpperBound(0)
                 MomPtKte(ix_).X = CInt(Rand_x + Span_maßstab * x(ix_))
                 ' The largest absolute moment reaches one third of the height. The minimum plays

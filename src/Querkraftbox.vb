@@ -345,7 +345,6 @@ Public Class Querkraftbox
                 g.DrawString((CDbl(i) * Me.l / 1000 / 4.0).ToString("0.0") & " m", fnt, schwarzerPinsel, CSng(CInt(NullPunkt + i * Strecke * Me.l / 4) - 4), CSng(startX - 20))
             Next
 
-            NullPunkt = NullPunkt
             pl(0).X = NullPunkt
             pl(0).Y = y1
 

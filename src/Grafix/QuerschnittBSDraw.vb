@@ -221,7 +221,6 @@ Public Class QuerschnittBSDraw
                 AbstandRight = x + CSng(scale * (HBV.Holzbalken.Balkenbreite - (Brandschutz.Abbrandtiefe + 24.0)))
 
                 x = x + CInt(scale * breitenmassRechts)
-                y = y
 
                 ' Each row adds two points 20 mm apart, so ptlist always holds pairs. The drawing
                 ' loop steps by 2 and depends on this.

@@ -121,7 +121,6 @@ Namespace Grafix
             _gfx.FillPolygon(BrushInnen, punktschraubenobere)
 
             startXPos += 4.3
-            startYPos = startYPos
 
 
             ' 22 teeth spaced 3.9 apart. The last one starts 81.9 below the first.

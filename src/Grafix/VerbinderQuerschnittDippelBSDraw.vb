@@ -171,7 +171,6 @@ Public Class VerbinderQuerschnittDippelBSDraw
             ' each side.
             Dim randabstreihe As Double = (HBV.Holzbalken.Balkenbreite - ((HBV.Schubfuge.VerbinderSpalte.Verbinderreihen * 20) + (HBV.Schubfuge.VerbinderSpalte.Verbinderreihen - 1) * 40)) / 2
             xKoord = xKoord + CInt(scale * randabstreihe)
-            yKoord = yKoord
 
             For i As Integer = 0 To HBV.Schubfuge.VerbinderSpalte.Verbinderreihen - 1 Step +1
                 SchubfugenKoord.X = xKoord

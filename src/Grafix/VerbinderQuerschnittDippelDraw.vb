@@ -162,7 +162,6 @@ Public Class VerbinderQuerschnittDippelDraw
             ' between rows. For example, a 200 mm beam with 2 rows gives (200 - 80) / 2 = 60.
             Step1 = (HBV.Holzbalken.Balkenbreite - ((HBV.Schubfuge.VerbinderSpalte.Verbinderreihen) * 20 + (HBV.Schubfuge.VerbinderSpalte.Verbinderreihen - 1) * 40)) / 2.0
             PosX += CInt(scale * Step1)
-            PosY = PosY
             For x As Integer = 0 To HBV.Schubfuge.VerbinderSpalte.Verbinderreihen - 1
                 VerbinderReihe.X = PosX
                 VerbinderReihe.Y = PosY

@@ -195,7 +195,6 @@ Namespace Grafix
 
             'Einrücken für die erste Verbinderzeile
             BetonTop.X += CInt(Scale * _e1)
-            BetonTop.Y = BetonTop.Y
 
             ' Each row adds two anchor points 20 mm apart, one per screw, then steps on by du +
             ' 20. In the first two branches, e1 + n * 20 + (n - 1) * du + e1 equals the beam
