@@ -256,7 +256,7 @@ Partial Public Class MainForm
         ' to its target. The print field keeps the last painted state for output.
         Laengsschnitt = New Bitmap(PicBox_System.Width, PicBox_System.Height)
         print_Laengsschnitt = New Bitmap(Seitenbreite, PicBox_System.Height * 2)
-        print_Laengsschnitt.SetResolution(300, 300)
+        print_Laengsschnitt.SetResolution(Resolution, Resolution)
 
         Dim Grafik, print_Grafik As Graphics
         Dim Zeichner As New StaticSystemDraw
@@ -273,7 +273,7 @@ Partial Public Class MainForm
     Private Sub PicBox_Belastung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Belastung.Paint
         LastGrafik = New Bitmap(PicBox_Belastung.Width, PicBox_Belastung.Height)
         print_LastGrafik = New Bitmap(Seitenbreite, PicBox_Belastung.Height * 2)
-        print_LastGrafik.SetResolution(300, 300)
+        print_LastGrafik.SetResolution(Resolution, Resolution)
 
         Dim Grafik, print_Grafik As Graphics
         Dim Zeichner As New Grafix.LoadsDraw
@@ -288,11 +288,11 @@ Partial Public Class MainForm
     Private Sub PicBox_Verbinderanordnung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Verbinderanordnung.Paint
         VB_Anordnung = New Bitmap(PicBox_Verbinderanordnung.Width, PicBox_Verbinderanordnung.Height)
         print_VB_Anordnung = New Bitmap(Seitenbreite, PicBox_Verbinderanordnung.Height * 2)
-        print_VB_Anordnung.SetResolution(300, 300)
+        print_VB_Anordnung.SetResolution(Resolution, Resolution)
 
         ' The plot bitmap is Plotbreite wide and four times the box height, also at 300 dpi.
         plot_VB_Anordnung = New Bitmap(Plotbreite, PicBox_Verbinderanordnung.Height * 2 * 2)
-        plot_VB_Anordnung.SetResolution(300, 300)
+        plot_VB_Anordnung.SetResolution(Resolution, Resolution)
 
         Dim Grafik, print_Grafik, plot_Grafik As Graphics
         Dim Zeichner As New Grafix.VB_VerteilungDraw
@@ -320,7 +320,7 @@ Partial Public Class MainForm
         If RadioBtn_System_Dippelbaum.Checked = True Then
             Querschnitt_ohneVB = New Bitmap(PicBox_SystemQuerschnitt.Width, PicBox_SystemQuerschnitt.Height)
             print_Querschnitt_ohneVB = New Bitmap(Seitenbreite, PicBox_SystemQuerschnitt.Height * 2)
-            print_Querschnitt_ohneVB.SetResolution(300, 300)
+            print_Querschnitt_ohneVB.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New Grafix.QuerschnittDippelDraw
@@ -333,7 +333,7 @@ Partial Public Class MainForm
         Else
             Querschnitt_ohneVB = New Bitmap(PicBox_SystemQuerschnitt.Width, PicBox_SystemQuerschnitt.Height)
             print_Querschnitt_ohneVB = New Bitmap(Seitenbreite, PicBox_SystemQuerschnitt.Height * 2)
-            print_Querschnitt_ohneVB.SetResolution(300, 300)
+            print_Querschnitt_ohneVB.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New Grafix.QuerschnittDraw
@@ -351,7 +351,7 @@ Partial Public Class MainForm
         VB_Schubdeckung = New Bitmap(PicBox_Schubdeckung.Width, PicBox_Schubdeckung.Height)
         ' The print copy here is five times the box height, not twice as for the other views.
         print_VB_Schubdeckung = New Bitmap(Seitenbreite, PicBox_Schubdeckung.Height * 5)
-        print_VB_Schubdeckung.SetResolution(300, 300)
+        print_VB_Schubdeckung.SetResolution(Resolution, Resolution)
 
         Dim Grafik, print_Grafik As Graphics
         Dim Zeichner As New Grafix.SchubdeckungDraw
@@ -369,7 +369,7 @@ Partial Public Class MainForm
         If RadioBtn_System_Dippelbaum.Checked = True Then
             Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
             print_Querschnitt_mitVB = New Bitmap(Seitenbreite, PictureBox_Verbinder_Queschnitt.Height * 5)
-            print_Querschnitt_mitVB.SetResolution(300, 300)
+            print_Querschnitt_mitVB.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New Grafix.VerbinderQuerschnittDippelDraw
@@ -382,7 +382,7 @@ Partial Public Class MainForm
         Else
             Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
             print_Querschnitt_mitVB = New Bitmap(Seitenbreite, PictureBox_Verbinder_Queschnitt.Height * 5)
-            print_Querschnitt_mitVB.SetResolution(300, 300)
+            print_Querschnitt_mitVB.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New BradaVan.Hbv.Grafix.VerbinderQuerschnittDraw
@@ -400,7 +400,7 @@ Partial Public Class MainForm
         If RadioBtn_System_Dippelbaum.Checked = True Then
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
             print_Querschnitt_BS = New Bitmap(Seitenbreite, PictureBox_BS_ideellerRestquerschnitt.Height * 5)
-            print_Querschnitt_BS.SetResolution(300, 300)
+            print_Querschnitt_BS.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New Grafix.VerbinderQuerschnittDippelBSDraw
@@ -413,7 +413,7 @@ Partial Public Class MainForm
         Else
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
             print_Querschnitt_BS = New Bitmap(Seitenbreite, PictureBox_BS_ideellerRestquerschnitt.Height * 5)
-            print_Querschnitt_BS.SetResolution(300, 300)
+            print_Querschnitt_BS.SetResolution(Resolution, Resolution)
 
             Dim Grafik, print_Grafik As Graphics
             Dim Zeichner As New Grafix.QuerschnittBSDraw
@@ -441,7 +441,7 @@ Partial Public Class MainForm
     Private Sub PictureBox_LegendeStahlbeton_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_LegendeStahlbeton.Paint
         StahlbetonGrafik = New Bitmap(PictureBox_LegendeStahlbeton.Width, PictureBox_LegendeStahlbeton.Height)
         print_StahlbetonGrafik = New Bitmap(Seitenbreite, PictureBox_LegendeStahlbeton.Height * 2)
-        print_StahlbetonGrafik.SetResolution(300, 300)
+        print_StahlbetonGrafik.SetResolution(Resolution, Resolution)
 
         Dim Grafik, print_Grafik As Graphics
         Dim Zeichner As New Grafix.StahlbetonDraw

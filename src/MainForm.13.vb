@@ -44,18 +44,18 @@ Partial Public Class MainForm
 
     'Aufbereitung des Tragfähigkeitsnachweises
     Private Sub SetTragfaehigkeitsBoxen()
-        ' Both arrays are replaced by the combination results below, which must hold at least 201
-        ' entries because the loops read indices 0 to 200.
-        Dim Zustand() As Zustandsvektor = New Zustandsvektor(200) {}
-        Dim Querkraft() As Zustandsvektor = New Zustandsvektor(200) {}
+        ' Both arrays are replaced by the combination results below, which must hold an entry per
+        ' calculation point because the loops read indices 0 to Rechenpunkte.
+        Dim Zustand() As Zustandsvektor = New Zustandsvektor(Rechenpunkte) {}
+        Dim Querkraft() As Zustandsvektor = New Zustandsvektor(Rechenpunkte) {}
 
-        ' New Double(200) gives 201 elements, one per calculation point from 0 to Rechenpunkte.
-        Dim ArrNormalkraftBeton() As Double = New Double(200) {}
-        Dim ArrnormalkraftHolz() As Double = New Double(200) {}
-        Dim ArrmomentBeton() As Double = New Double(200) {}
-        Dim ArrmomentHolz() As Double = New Double(200) {}
-        Dim ArrQuerkraftHolz() As Double = New Double(200) {}
-        Dim ArrEI() As Double = New Double(200) {}
+        ' One element per calculation point from 0 to Rechenpunkte.
+        Dim ArrNormalkraftBeton() As Double = New Double(Rechenpunkte) {}
+        Dim ArrnormalkraftHolz() As Double = New Double(Rechenpunkte) {}
+        Dim ArrmomentBeton() As Double = New Double(Rechenpunkte) {}
+        Dim ArrmomentHolz() As Double = New Double(Rechenpunkte) {}
+        Dim ArrQuerkraftHolz() As Double = New Double(Rechenpunkte) {}
+        Dim ArrEI() As Double = New Double(Rechenpunkte) {}
 
         'Parameter des Diagrammes anpassen!
         CurveNormBet.CurveRange = HbvTraeger.Stuetzweite
@@ -91,7 +91,7 @@ Partial Public Class MainForm
             ' shear-governing one, so the two arrays can belong to different combinations.
             Zustand = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Moment.Schnittgroessen_t0
             Querkraft = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Schnittgroessen_t0
-            For I = 0 To 200
+            For I = 0 To Rechenpunkte
                 ArrmomentHolz(I) = Zustand(I).Moment_Holz
                 ArrnormalkraftHolz(I) = Zustand(I).Normalkraft_Holz
                 ArrmomentBeton(I) = Zustand(I).Moment_Beton
@@ -118,7 +118,7 @@ Partial Public Class MainForm
             Zustand = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Moment.Schnittgroessen_too
             Querkraft = HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Schnittgroessen_too
 
-            For I = 0 To 200
+            For I = 0 To Rechenpunkte
                 ArrmomentHolz(I) = Zustand(I).Moment_Holz
                 ArrnormalkraftHolz(I) = Zustand(I).Normalkraft_Holz
                 ArrmomentBeton(I) = Zustand(I).Moment_Beton

@@ -98,7 +98,7 @@ Partial Public Class MainForm
 
             Schubdeckung_BS = New Bitmap(PictureBox_BS_Schubdeckung.Width, PictureBox_BS_Schubdeckung.Height)
             print_Schubdeckung_BS = New Bitmap(Seitenbreite, PictureBox_BS_Schubdeckung.Height * 5)
-            print_Schubdeckung_BS.SetResolution(300, 300)
+            print_Schubdeckung_BS.SetResolution(Resolution, Resolution)
             Dim Zeichner As New Grafix.SchubdeckungDraw
             Zeichner.Draw(HbvTraeger, Schubdeckung_BS.Size, Graphics.FromImage(Schubdeckung_BS))
             Zeichner.Draw(HbvTraeger, print_Schubdeckung_BS.Size, Graphics.FromImage(print_Schubdeckung_BS))

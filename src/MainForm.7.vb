@@ -308,7 +308,7 @@ Partial Public Class MainForm
             ' Converts metre positions into calculation-point indices. With Stuetzweite 5000, the
             ' step is 25, and a "von" value of 2.5 gives 2500 / 25 = index 100. CInt rounds to the
             ' nearest index.
-            punktAbstand = HbvTraeger.Stuetzweite / 200
+            punktAbstand = HbvTraeger.Stuetzweite / Rechenpunkte
 
             ' Reset the arrays first because the fill loops below only ever raise a value. Without
             ' this, a larger area from an earlier entry would survive a reduced input. Indices run
@@ -422,7 +422,7 @@ Partial Public Class MainForm
             Dim k As Integer
             ' Unlike the Enter handler, this does not zero the arrays. A point set earlier keeps
             ' its value unless the new input for it is larger.
-            punktAbstand = HbvTraeger.Stuetzweite / 200
+            punktAbstand = HbvTraeger.Stuetzweite / Rechenpunkte
 
             If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) Then
                 As1 = Max(0, CSng(Tbx_Stuetzbewehrung_As1.Text))

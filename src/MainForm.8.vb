@@ -154,8 +154,8 @@ Partial Public Class MainForm
                 numUp.Value = CDec(Me.HbvTraeger.Schubfuge.MaxVBAbstand)
             End If
 
-            If numUp.Value < 80 Then
-                numUp.Value = 80
+            If numUp.Value < Schubfuge._minAbstand Then
+                numUp.Value = Schubfuge._minAbstand
             End If
 
             ' -------------------------------------------------------------------------

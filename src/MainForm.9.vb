@@ -9,25 +9,24 @@ Partial Public Class MainForm
         Dim cbx As ComboBox
         cbx = sender
 
-        ' Each array has 201 entries (indices 0 to 200), so every loop below assumes Rechenpunkte
-        ' is at most 200; a larger value throws IndexOutOfRangeException.
-        Dim w_G_inst(200) As Double
-        Dim w_Q_inst_rare(200) As Double
-        Dim w_Q_inst_perm(200) As Double
-        Dim w_G_fin(200) As Double
-        Dim w_Q_fin_perm(200) As Double
-        Dim w_Q_fin_rare(200) As Double
-        Dim w_inst_rare(200) As Double
-        Dim w_fin_rare(200) As Double
-        Dim w_fin_perm(200) As Double
-        Dim w_net_fin_perm(200) As Double
-        Dim w_fin_rare_minus_G_inst(200) As Double
+        ' Each array has one entry per calculation point, indices 0 to Rechenpunkte.
+        Dim w_G_inst(Rechenpunkte) As Double
+        Dim w_Q_inst_rare(Rechenpunkte) As Double
+        Dim w_Q_inst_perm(Rechenpunkte) As Double
+        Dim w_G_fin(Rechenpunkte) As Double
+        Dim w_Q_fin_perm(Rechenpunkte) As Double
+        Dim w_Q_fin_rare(Rechenpunkte) As Double
+        Dim w_inst_rare(Rechenpunkte) As Double
+        Dim w_fin_rare(Rechenpunkte) As Double
+        Dim w_fin_perm(Rechenpunkte) As Double
+        Dim w_net_fin_perm(Rechenpunkte) As Double
+        Dim w_fin_rare_minus_G_inst(Rechenpunkte) As Double
 
-        Dim w_fin_perm_plus_w0(200) As Double
+        Dim w_fin_perm_plus_w0(Rechenpunkte) As Double
 
-        Dim eta_relativ_rare1(200) As Double
-        Dim eta_relativ_rare2(200) As Double
-        Dim eta_relativ_perm(200) As Double
+        Dim eta_relativ_rare1(Rechenpunkte) As Double
+        Dim eta_relativ_rare2(Rechenpunkte) As Double
+        Dim eta_relativ_perm(Rechenpunkte) As Double
 
         ' The span is passed on before the arrays, so the plot scales to the current beam.
         Durchbiegung.Stuetzweite = HbvTraeger.Stuetzweite
@@ -92,8 +91,6 @@ Partial Public Class MainForm
 
                 Spooler.Hide()
 
-                ' Feldmaximum runs over all 201 entries, so entries past Rechenpunkte (still 0)
-                ' also take part in the maximum.
                 EtaPanel_Durchbiegungsnachweis1.Value = Feldoperationen.Feldmaximum(eta_relativ_rare1)
                 EtaPanel_Durchbiegungsnachweis2.Value = Feldoperationen.Feldmaximum(eta_relativ_rare2)
                 EtaPanel_Durchbiegungsnachweis3.Value = Feldoperationen.Feldmaximum(eta_relativ_perm)
