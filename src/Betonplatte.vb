@@ -38,13 +38,13 @@ Public Class Betonplatte
     ''' Each array is declared with upper bound 200, so it holds 201 entries, indexed 0 to 200.
     ''' The constructors fill every entry.
     ''' </summary>
-    Dim _erfAs_oben(200), _Zustand(200) As Double
-    Dim _BiegeSteifigkeit_t0(200), _BiegeSteifigkeit_too(200), _DehnSteifigkeit_t0(200), _DehnSteifigkeit_too(200) As Double
-    Dim _effIy_t0(200), _effIy_too(200), _effA_t0(200), _effA_too(200) As Double
+    Dim _erfAs_oben(200), _Zustand(Lastfall.Rp) As Double
+    Dim _BiegeSteifigkeit_t0(200), _BiegeSteifigkeit_too(200), _DehnSteifigkeit_t0(200), _DehnSteifigkeit_too(Lastfall.Rp) As Double
+    Dim _effIy_t0(200), _effIy_too(200), _effA_t0(200), _effA_too(Lastfall.Rp) As Double
     ''' <summary>
     ''' The reinforcement arrays are Single, while the section and stiffness arrays are Double.
     ''' </summary>
-    Dim _vorhAsoben(200), _vorhZsOben(200), _vorhStatHoeheOben(200) As Single
+    Dim _vorhAsoben(200), _vorhZsOben(200), _vorhStatHoeheOben(Lastfall.Rp) As Single
     Dim _Schwindmass As Double
 #End Region
 
@@ -183,7 +183,7 @@ Public Class Betonplatte
         ' Every entry starts uncracked (Zustand 1.0) with the gross section, and the t0 and
         ' too values start equal, both using Ecm. Later changes to thickness, spacing or span
         ' do not refresh these arrays. _Schwindmass stays 0 on this path unless set.
-        For i As Integer = 0 To 200
+        For i As Integer = 0 To Lastfall.Rp
             _BiegeSteifigkeit_t0(i) = _Ecm * (EffPlattenbreite * Pow(_Dicke, 3)) / 12
             _BiegeSteifigkeit_too(i) = _Ecm * (EffPlattenbreite * Pow(_Dicke, 3)) / 12
             _DehnSteifigkeit_t0(i) = _Ecm * (EffPlattenbreite * _Dicke)
@@ -227,7 +227,7 @@ Public Class Betonplatte
         _Schwindmass = -0.0005
         ' Example with these defaults: width = min(1000, 0.25 * 6000) = 1000, so A = 1000 * 70
         ' = 70000, Iy = 1000 * 70³ / 12 ≈ 2.858E7, and EA = 28800 * 70000 = 2.016E9.
-        For i As Integer = 0 To 200
+        For i As Integer = 0 To Lastfall.Rp
             _effA_t0(i) = _Dicke * EffPlattenbreite
             _effIy_t0(i) = EffPlattenbreite * Math.Pow(_Dicke, 3) / 12
             _effA_too(i) = _Dicke * EffPlattenbreite

@@ -61,11 +61,11 @@ Public Class Blocklast
             Dim b As Double
             Dim c As Double
 
-            Dim xiVektor(200) As Double
-            Dim Q_FeldVektor(200) As Double
-            Dim M_FeldVektor(200) As Double
-            Dim Vxi(200) As Double
-            Dim Nxi(200) As Double
+            Dim xiVektor(Rp) As Double
+            Dim Q_FeldVektor(Rp) As Double
+            Dim M_FeldVektor(Rp) As Double
+            Dim Vxi(Rp) As Double
+            Dim Nxi(Rp) As Double
 
             Q_Feld = _Betrag * Balkenachsbstand / 1000
             a = _Position
@@ -79,8 +79,8 @@ Public Class Blocklast
             ' exception.
             Auflagerkraft_Links = (Q_Feld * c * (2 * b + c)) / 2 / L
             Auflagerkraft_rechts = (Q_Feld * c * (2 * a + c)) / 2 / L
-            dxi = Stuetzweite / 200
-            For i As Integer = 0 To 200
+            dxi = Stuetzweite / Rp
+            For i As Integer = 0 To Rp
                 xiVektor(i) = i * dxi
                 Q_FeldVektor(i) = Q_Feld
                 ' The moment is linear before the load, parabolic under it and linear after it. It

@@ -56,11 +56,11 @@ Public Class Einzellast
             Dim a As Double
             Dim b As Double
 
-            Dim xiVektor(200) As Double
-            Dim QuerkraftVektor(200) As Double
-            Dim MomentenVektor(200) As Double
-            Dim Vxi(200) As Double
-            Dim Nxi(200) As Double
+            Dim xiVektor(Rp) As Double
+            Dim QuerkraftVektor(Rp) As Double
+            Dim MomentenVektor(Rp) As Double
+            Dim Vxi(Rp) As Double
+            Dim Nxi(Rp) As Double
 
             F = _Betrag
             a = _Position
@@ -70,8 +70,8 @@ Public Class Einzellast
             Auflagerkraft_Links = (F * b) / Stuetzweite
             Auflagerkraft_rechts = (F * a) / Stuetzweite
 
-            dxi = Stuetzweite / 200
-            For i As Integer = 0 To 200
+            dxi = Stuetzweite / Rp
+            For i As Integer = 0 To Rp
                 xiVektor(i) = i * dxi
                 QuerkraftVektor(i) = 0.0
                 ' A grid point exactly at the load falls into the Else branch, so its shear is

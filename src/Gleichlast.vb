@@ -37,21 +37,20 @@ Public Class Gleichlast
             Dim dxi As Double
             Dim Auflagerkraft_Links As Double
             Dim Auflagerkraft_Rechts As Double
-            Dim xiVektor(200) As Double
-            Dim Q_Feld(200) As Double
-            Dim M_Feld(200) As Double
+            Dim xiVektor(Rp) As Double
+            Dim Q_Feld(Rp) As Double
+            Dim M_Feld(Rp) As Double
 
-            Dim Vxi(200) As Double
-            Dim Nxi(200) As Double
+            Dim Vxi(Rp) As Double
+            Dim Nxi(Rp) As Double
 
             ' Example: Betrag 2, spacing 800, span 5000 gives q = 1.6 and each reaction 1.6 * 5000
             ' / 2 = 4000.
             Auflagerkraft_Links = _Betrag * Balkenachsbstand / 1000 * Stuetzweite / 2
             Auflagerkraft_Rechts = _Betrag * Balkenachsbstand / 1000 * Stuetzweite / 2
-            ' The spacing uses Rp while the loop bound is a literal 200; both must stay equal.
             dxi = Stuetzweite / Rp
 
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Rp
                 xiVektor(i) = i * dxi
                 Q_Feld(i) = _Betrag * Balkenachsbstand / 1000
                 ' M = A x - q x^2 / 2 peaks at mid-span at q L^2 / 8, 5000000 in the example.

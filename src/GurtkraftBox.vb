@@ -3,13 +3,13 @@ Imports System.Drawing.Drawing2D
 Public Class GurtkraftBox
     Private Bezeichnung As String = ""
 
-    Private m(200) As Double
-    Private x(200) As Double
+    Private m(Lastfall.Rp) As Double
+    Private x(Lastfall.Rp) As Double
     Private _stuetzweite As Double = 4000.0#
 
     Public Sub New()
         InitializeComponent()
-        For i As Integer = 0 To 200
+        For i As Integer = 0 To Lastfall.Rp
             m(i) = 0.0#
             x(i) = 0.0#
         Next
@@ -26,7 +26,7 @@ Public Class GurtkraftBox
             ' span, so set Stuetzweite first. With a span of 4000 the step is 20 and x(200) =
             ' 4000.
             If Value.GetUpperBound(0) = 200 Then
-                For i As Integer = 0 To 200
+                For i As Integer = 0 To Lastfall.Rp
                     m(i) = Value(i) / 1000.0#
                     x(i) = i * (_stuetzweite / 200.0#)
                 Next
@@ -87,7 +87,7 @@ Public Class GurtkraftBox
             ' overwrites NachweispunktIndex. The strict < keeps the first index on ties and keeps
             ' the sign of the extreme value.
             _maxwert = 0.0#
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 If Math.Abs(_maxwert) < Math.Abs(m(i)) Then
                     _maxwert = m(i)
                     _np = i
@@ -152,7 +152,7 @@ Public Class GurtkraftBox
         Dim orig_y As Integer
 
 
-        Dim pts(200) As Point
+        Dim pts(Lastfall.Rp) As Point
         f = Me.Font
 
         Dim RText As RectangleF = New RectangleF(0, 0, bmp.Width - 5, bmp.Height - 5)
@@ -235,7 +235,7 @@ Public Class GurtkraftBox
         Dim rval As Bitmap
 
         Dim g As Graphics
-        Dim pts(200) As Point
+        Dim pts(Lastfall.Rp) As Point
         Dim xf As Integer
         Dim yf As Integer
 

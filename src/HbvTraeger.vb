@@ -53,40 +53,40 @@ Public Class HbvTraeger
   ''' All section arrays hold 201 values for indices 0 to 200, one per section spaced Stuetzweite
   ''' / 200 apart; index 100 is midspan.
   ''' </summary>
-  Private _sigM_oben_t0(200) As Double
-  Private _sigM_unten_t0(200) As Double
-  Private _sigN_t0(200) As Double
-  Private _sigV_t0(200) As Double
-  Private _EtaM_oben_t0(200) As Double
-  Private _EtaM_unten_t0(200) As Double
-  Private _EtaN_t0(200) As Double
-  Private _EtaV_t0(200) As Double
+  Private _sigM_oben_t0(Lastfall.Rp) As Double
+  Private _sigM_unten_t0(Lastfall.Rp) As Double
+  Private _sigN_t0(Lastfall.Rp) As Double
+  Private _sigV_t0(Lastfall.Rp) As Double
+  Private _EtaM_oben_t0(Lastfall.Rp) As Double
+  Private _EtaM_unten_t0(Lastfall.Rp) As Double
+  Private _EtaN_t0(Lastfall.Rp) As Double
+  Private _EtaV_t0(Lastfall.Rp) As Double
 
 
   'private too, , t->unendlich, Endwerte
-  Private _sigM_oben_too(200) As Double
-  Private _sigM_unten_too(200) As Double
-  Private _sigN_too(200) As Double
-  Private _sigV_too(200) As Double
-  Private _EtaM_oben_too(200) As Double
-  Private _EtaM_unten_too(200) As Double
-  Private _EtaN_too(200) As Double
-  Private _EtaV_too(200) As Double
+  Private _sigM_oben_too(Lastfall.Rp) As Double
+  Private _sigM_unten_too(Lastfall.Rp) As Double
+  Private _sigN_too(Lastfall.Rp) As Double
+  Private _sigV_too(Lastfall.Rp) As Double
+  Private _EtaM_oben_too(Lastfall.Rp) As Double
+  Private _EtaM_unten_too(Lastfall.Rp) As Double
+  Private _EtaN_too(Lastfall.Rp) As Double
+  Private _EtaV_too(Lastfall.Rp) As Double
 
   '########################Aussteifung Schubbeanspruchung des Verbundelementes ##########################
-  Private _EtaSU_t0(200) As Double
-  Private _EtaSU_too(200) As Double
+  Private _EtaSU_t0(Lastfall.Rp) As Double
+  Private _EtaSU_too(Lastfall.Rp) As Double
 
   '######################## Tragfähigkeit der Betonschicht ############################
-  Private _Sigma_M_oben_BS(200) As Double
-  Private _Sigma_M_unten_BS(200) As Double
-  Private _Sigma_N_BS(200) As Double
-  Private _Sigma_V_BS(200) As Double
+  Private _Sigma_M_oben_BS(Lastfall.Rp) As Double
+  Private _Sigma_M_unten_BS(Lastfall.Rp) As Double
+  Private _Sigma_N_BS(Lastfall.Rp) As Double
+  Private _Sigma_V_BS(Lastfall.Rp) As Double
 
   '######################## ETA Werte ############################
-  Private _Eta_Rand_oben_BS(200) As Double
-  Private _Eta_Rand_unten_BS(200) As Double
-  Private _Eta_Schub_BS(200) As Double
+  Private _Eta_Rand_oben_BS(Lastfall.Rp) As Double
+  Private _Eta_Rand_unten_BS(Lastfall.Rp) As Double
+  Private _Eta_Schub_BS(Lastfall.Rp) As Double
 
   Private _OptBereiche As Int32
   Private _Feuerwiderstand As Int32
@@ -107,7 +107,7 @@ Public Class HbvTraeger
     _Schubfuge = New Schubfuge(Me)
     ' Derived from the span set just above, e.g. 6000 / 200 = 30 mm. It keeps this value when
     ' Stuetzweite changes later.
-    Me._DelX = Me.Stuetzweite / 200
+    Me._DelX = Me.Stuetzweite / Lastfall.Rp
     _KombiNorm = Enums.Ueberlagerungsnorm.DIN1055_100
     _OptBereiche = 10
     _Feuerwiderstand = 30
@@ -116,7 +116,7 @@ Public Class HbvTraeger
   End Sub
   Sub ResetSteifigkeit()
     Dim i As Int32
-    For i = 0 To 200
+    For i = 0 To Lastfall.Rp
       ' Uncracked gross section of the slab at every section. Example: width 1000 and thickness
       ' 100 give Iy = 83333333 and A = 100000.
       BetonPlatte.effIy_t0(i) = BetonPlatte.EffPlattenbreite * Math.Pow(BetonPlatte.Plattendicke, 3) / 12
@@ -252,7 +252,7 @@ Public Class HbvTraeger
   ReadOnly Property Delta_X() As Double
     Get
       ' Reads the current span, unlike _DelX, which is fixed at construction.
-      Return _Stuetzweite / 200
+      Return _Stuetzweite / Lastfall.Rp
     End Get
   End Property
 
@@ -527,10 +527,10 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_t0() As Double()
     Get
-      Dim eta_oben_t0(200) As Double
-      Dim eta_unten_t0(200) As Double
-      Dim EtaMax_t0(200) As Double
-      For i As Int32 = 0 To 200
+      Dim eta_oben_t0(Lastfall.Rp) As Double
+      Dim eta_unten_t0(Lastfall.Rp) As Double
+      Dim EtaMax_t0(Lastfall.Rp) As Double
+      For i As Int32 = 0 To Lastfall.Rp
         ' Edge utilization adds bending and normal terms before the absolute value, so tension
         ' and compression of different sign can offset.
         eta_oben_t0(i) = Abs(_EtaM_oben_t0(i) + _EtaN_t0(i))
@@ -543,9 +543,9 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_t0_oben() As Double()
     Get
-      Dim eta_oben_t0(200) As Double
+      Dim eta_oben_t0(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         eta_oben_t0(i) = Abs(_EtaM_oben_t0(i) + _EtaN_t0(i))
       Next
       Return eta_oben_t0
@@ -554,9 +554,9 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_t0_unten() As Double()
     Get
-      Dim eta_unten_t0(200) As Double
+      Dim eta_unten_t0(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         eta_unten_t0(i) = Abs(_EtaM_unten_t0(i) + _EtaN_t0(i))
       Next
       Return eta_unten_t0
@@ -565,10 +565,10 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_too() As Double()
     Get
-      Dim eta_oben_t0(200) As Double
-      Dim eta_unten_t0(200) As Double
-      Dim EtaMax_t0(200) As Double
-      For i As Int32 = 0 To 200
+      Dim eta_oben_t0(Lastfall.Rp) As Double
+      Dim eta_unten_t0(Lastfall.Rp) As Double
+      Dim EtaMax_t0(Lastfall.Rp) As Double
+      For i As Int32 = 0 To Lastfall.Rp
         eta_oben_t0(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
         eta_unten_t0(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
         EtaMax_t0(i) = Max(eta_oben_t0(i), eta_unten_t0(i))
@@ -579,8 +579,8 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_too_oben() As Double()
     Get
-      Dim eta_oben_t0(200) As Double
-      For i As Int32 = 0 To 200
+      Dim eta_oben_t0(Lastfall.Rp) As Double
+      For i As Int32 = 0 To Lastfall.Rp
         eta_oben_t0(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
       Next
       Return eta_oben_t0
@@ -589,8 +589,8 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_too_unten() As Double()
     Get
-      Dim eta_unten_t0(200) As Double
-      For i As Int32 = 0 To 200
+      Dim eta_unten_t0(Lastfall.Rp) As Double
+      For i As Int32 = 0 To Lastfall.Rp
         eta_unten_t0(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
       Next
       Return eta_unten_t0
@@ -619,9 +619,9 @@ Public Class HbvTraeger
 
   ReadOnly Property MaxEtaRand_t0() As Double
     Get
-      Dim eta(200) As Double
+      Dim eta(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         eta(i) = EtaRandspannung_t0(i)
       Next
       ' The sort works on a local copy, so the stored diagram stays in section order; the last
@@ -633,9 +633,9 @@ Public Class HbvTraeger
 
   ReadOnly Property MaxEtaRand_too() As Double
     Get
-      Dim eta(200) As Double
+      Dim eta(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         eta(i) = EtaRandspannung_too(i)
       Next
       System.Array.Sort(Of Double)(eta)
@@ -645,9 +645,9 @@ Public Class HbvTraeger
 
   ReadOnly Property MaxEtaSchub_t0() As Double
     Get
-      Dim eta(200) As Double
+      Dim eta(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         ' Copied element by element because sorting _EtaV_t0 directly would reorder the shear
         ' diagram returned by EtaSchubspannung_t0.
         eta(i) = _EtaV_t0(i)
@@ -659,9 +659,9 @@ Public Class HbvTraeger
 
   ReadOnly Property MaxEtaSchub_too() As Double
     Get
-      Dim eta(200) As Double
+      Dim eta(Lastfall.Rp) As Double
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
         eta(i) = _EtaV_too(i)
       Next
       System.Array.Sort(Of Double)(eta)
@@ -703,34 +703,34 @@ Public Class HbvTraeger
 
   ReadOnly Property VerformungSchwingungWinstQperm() As Double
     Get
-      Dim w_g(200) As Double
-      Dim w_perm(200) As Double
+      Dim w_g(Lastfall.Rp) As Double
+      Dim w_perm(Lastfall.Rp) As Double
 
 
       Try
         ' If a combination or its results are missing, the exception sets the whole curve to
         ' zero, so the sum below then holds only the other combination.
-        For i = 0 To 200
+        For i = 0 To Lastfall.Rp
           w_g(i) = ParseDbl(LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung)
         Next
       Catch ex As Exception
-        For i = 0 To 200
+        For i = 0 To Lastfall.Rp
           w_g(i) = 0
         Next
       End Try
 
       Try
-        For i = 0 To 200
+        For i = 0 To Lastfall.Rp
           w_perm(i) = ParseDbl(LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung)
         Next
       Catch ex As Exception
-        For i = 0 To 200
+        For i = 0 To Lastfall.Rp
           w_perm(i) = 0
         Next
       End Try
 
-      Dim w(200) As Double
-      For i As Int32 = 0 To 200
+      Dim w(Lastfall.Rp) As Double
+      For i As Int32 = 0 To Lastfall.Rp
         ' Section by section sum of both deflection curves; the maximum is taken after summing,
         ' not of each curve separately.
         w(i) = w_g(i) + w_perm(i)
@@ -869,7 +869,7 @@ Public Class HbvTraeger
       _lf_ggt_perm = New Statik.LastkombinationGebrauchstauglichkeit(Me, Enums.Bemessungssituationen.perm_quasistaendig)
       _lf_ggt_rare = New Statik.LastkombinationGebrauchstauglichkeit(Me, Enums.Bemessungssituationen.rare_selten)
 
-      For i As Int32 = 0 To 200
+      For i As Int32 = 0 To Lastfall.Rp
 
         _sigM_oben_t0(i) = _lf_gzt.MassgebendeKombinationHolz_Moment.Schnittgroessen_t0(i).Moment_Holz / Holzbalken.BalkenWiderstand_Wy_o
         _sigM_unten_t0(i) = _lf_gzt.MassgebendeKombinationHolz_Moment.Schnittgroessen_t0(i).Moment_Holz / Holzbalken.BalkenWiderstand_Wy_u

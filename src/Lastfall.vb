@@ -8,8 +8,7 @@ Namespace Statik
 Public MustInherit Class Lastfall
 
     ''' <summary>
-    ''' Number of intervals along the span; arrays declared with (Rp) hold Rp + 1 = 201 entries. The
-    ''' subclasses also hard-code 200, so changing Rp alone leaves their arrays out of step.
+    ''' Number of intervals along the span; arrays declared with (Rp) hold Rp + 1 = 201 entries.
     ''' </summary>
     Public Const Rp As Integer = 200
 

@@ -78,7 +78,7 @@ Public Class LastkombinationenTragfaehigkeit
                 Case Else : psi1 = 0.65
             End Select
 
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 ' Only the t0 state is filled, as psi1 times the governing timber shear
                 ' combination. Every branch above sets psi1 to 0.65. If the combination list was
                 ' empty, _maxkombiHolz_Querkraft is Nothing and this line fails.
@@ -111,7 +111,7 @@ Public Class LastkombinationenTragfaehigkeit
         ' Strict greater-than keeps the earlier combination on ties, and if every value is zero
         ' the first combination is kept.
         For Each maxkomb As Lastkombination In _lastkombinationen
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 With maxkomb
                     ' Each value is divided by the combination's Kmod so that combinations of
                     ' different load duration are compared by their effect relative to timber
@@ -148,7 +148,7 @@ Public Class LastkombinationenTragfaehigkeit
         pf_maxquer = _lastkombinationen(0).Kmod
 
         For Each maxkomb As Lastkombination In _lastkombinationen
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 With maxkomb
                     If Math.Abs(.Schnittgroessen_t0(i).Querkraft_Holz / maxkomb.Kmod) > maxquer Then
                         maxquer = Math.Abs(maxkomb.Schnittgroessen_t0(i).Querkraft_Holz / maxkomb.Kmod)
@@ -181,7 +181,7 @@ Public Class LastkombinationenTragfaehigkeit
         pf_maxschub = _lastkombinationen(0).Kmod
 
         For Each maxkomb As Lastkombination In _lastkombinationen
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 With maxkomb
                     If Math.Abs(.Schnittgroessen_t0(i).Schubfluss / maxkomb.Kmod) > maxschub Then
                         maxschub = Math.Abs(maxkomb.Schnittgroessen_t0(i).Schubfluss / maxkomb.Kmod)
@@ -209,7 +209,7 @@ Public Class LastkombinationenTragfaehigkeit
             Exit Sub
         End Try
         For Each maxkomb As Lastkombination In _lastkombinationen
-            For i As Integer = 0 To 200
+            For i As Integer = 0 To Lastfall.Rp
                 With maxkomb
                     ' Concrete moments are compared without any Kmod scaling.
                     If Math.Abs(.Schnittgroessen_t0(i).Moment_Beton) > max Then
@@ -652,7 +652,7 @@ Public Class LastkombinationenTragfaehigkeit
     ''' counts it twice. A factor of 1.35 on a characteristic moment of 20 adds 27.
     ''' </summary>
     Private Sub SuperPosition(ByVal Lastfaktor As Double, ByRef Lk As Lastkombination, ByRef Lf As Lastfall)
-        For i As Integer = 0 To 200
+        For i As Integer = 0 To Lastfall.Rp
             ' Fuer jeden Zustandsvektor (differential) die Ueberlagerung bestimmen
             Lk.Schnittgroessen_t0(i) += Lastfaktor * Lf.CharakteristischeSchnittgroessen_t0(i)
             Lk.Schnittgroessen_too(i) += Lastfaktor * Lf.CharakteristischeSchnittgroessen_too(i)

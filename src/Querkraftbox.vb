@@ -1,8 +1,8 @@
 Public Class Querkraftbox
 
     Private Bezeichnung As String = "Querkraftverlauf"
-    Private v(200) As Double
-    Private x(200) As Double
+    Private v(Lastfall.Rp) As Double
+    Private x(Lastfall.Rp) As Double
     Private l As Double = 4000
 
 

@@ -183,7 +183,7 @@ Public Class LastfallSchnittgroessen
 
                 ' The loop runs from 0 to 200 inclusive, which is 201 points, so every
                 ' Schnittgroessen array must hold at least 201 entries.
-                For j = 0 To 200
+                For j = 0 To Lastfall.Rp
                     Lastfall.CharakteristischeSchnittgroessen_t0(j) = _schnittgroessen_AbspriessungKomplettFugenMit_Abspriessendruck_0_Abgebunden_t0.Schnittgroessen(j)
                     ' The long-term result adds the long-term change of the full-slab beam to
                     ' the construction-stage state. For example, a construction-stage value of
@@ -214,7 +214,7 @@ Public Class LastfallSchnittgroessen
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.too, Enums.Grenzzustand.Gebrauchstauglichkeit)
 
 
-                For i = 0 To 200
+                For i = 0 To Lastfall.Rp
                     Lastfall.CharakteristischeSchnittgroessen_t0(i) = _schnittgroessen_t0.Schnittgroessen(i)
                     Lastfall.CharakteristischeSchnittgroessen_too(i) = _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0.Schnittgroessen(i)
                     Lastfall.CharakteristischeSchnittgroessen_t0(i).Verformung = _schnittgroessen_AbspriessungKomplettFugenMit_t0.Schnittgroessen(i).Verformung

@@ -18,20 +18,20 @@ Public Class Schubfuge
     ''' Index k corresponds to position k*Stuetzweite/200, so indices 0 and 200 are the two
     ''' supports.
     ''' </summary>
-    Private _Schubdeckungslinie(200) As Double
+    Private _Schubdeckungslinie(Lastfall.Rp) As Double
 
-    Private _Verschiebungsmodullinie_gzt_t0(200) As Double
-    Private _Verschiebungsmodullinie_gzt_too(200) As Double
+    Private _Verschiebungsmodullinie_gzt_t0(Lastfall.Rp) As Double
+    Private _Verschiebungsmodullinie_gzt_too(Lastfall.Rp) As Double
 
-    Private _Verschiebungsmodullinie_ggt_t0(200) As Double
-    Private _Verschiebungsmodullinie_ggt_too(200) As Double
+    Private _Verschiebungsmodullinie_ggt_t0(Lastfall.Rp) As Double
+    Private _Verschiebungsmodullinie_ggt_too(Lastfall.Rp) As Double
 
     ''' <summary>
     ''' One spacing per region of length Stuetzweite/10. All lines divide the per-connector
     ''' values by these spacings.
     ''' </summary>
     Private _Verbinderanordnung(9) As Double
-    Private _VB_Abstaende(200) As Double
+    Private _VB_Abstaende(Lastfall.Rp) As Double
 
     ''' <summary>
     ''' The angle on this shared pair is overwritten point by point by both line computations.
@@ -243,7 +243,7 @@ Public Class Schubfuge
 
                 Case 2
                     'Ganze Länge
-                    For i As Integer = 0 To 200
+                    For i As Integer = 0 To Lastfall.Rp
                         _VB_Abstaende(i) = VB_Anordnung(0)
                     Next
 
@@ -270,7 +270,7 @@ Public Class Schubfuge
                     Next
 
                     'Letzte 4m
-                    For i As Integer = 160 To 200
+                    For i As Integer = 160 To Lastfall.Rp
                         _VB_Abstaende(i) = VB_Anordnung(9)
                     Next
 
@@ -304,7 +304,7 @@ Public Class Schubfuge
                     Next
 
                     'Letzte 4m
-                    For i As Integer = 160 To 200
+                    For i As Integer = 160 To Lastfall.Rp
                         _VB_Abstaende(i) = VB_Anordnung(9)
                     Next
 
@@ -354,7 +354,7 @@ Public Class Schubfuge
                     Next
 
                     'Letzte 2m
-                    For i As Integer = 180 To 200
+                    For i As Integer = 180 To Lastfall.Rp
                         _VB_Abstaende(i) = VB_Anordnung(9)
                     Next
             End Select
@@ -416,7 +416,7 @@ Public Class Schubfuge
         Get
             ' Distance between two sample points. The position of point k is k times this
             ' value.
-            Dim Laengenabstand As Double = _hbv.Stuetzweite / 200
+            Dim Laengenabstand As Double = _hbv.Stuetzweite / Lastfall.Rp
             ' Without LFK_Tragfaehigkeit every point is set to 0, so these starting values
             ' never enter the line.
             Dim GammaM As Single = 1.3
@@ -519,10 +519,10 @@ Public Class Schubfuge
     ''' </summary>
     Private Sub Aktualisiere_Verschiebungsmodulinie()
 
-        Dim Laengenabstand As Double = _hbv.Stuetzweite / 200
+        Dim Laengenabstand As Double = _hbv.Stuetzweite / Lastfall.Rp
         Dim Verschiebungsmodullinie() As Double
 
-        ReDim Verschiebungsmodullinie(200)
+        ReDim Verschiebungsmodullinie(Lastfall.Rp)
 
         Dim Zaehler As Integer = 0
 

@@ -124,15 +124,15 @@ Partial Public Class Sigmabox
     ''' <summary>
     ''' Each array holds points 0 to 200, 201 values in all.
     ''' </summary>
-    Dim ng(200) As Double
-    Dim mh(200) As Double
-    Dim mb(200) As Double
+    Dim ng(Lastfall.Rp) As Double
+    Dim mh(Lastfall.Rp) As Double
+    Dim mb(Lastfall.Rp) As Double
     Dim bmp As Bitmap
     Dim PolColH As Color = System.Drawing.Color.Blue
     Dim PolColB As Color = System.Drawing.Color.Red
     Dim hbvsys As HbvTraeger
     Dim MaxMoment, MaxNormalkraft, MaxStelle, RandspHolz, RandspBeton As Double
-    Dim sigR_Holz(200), sigR_Beton(200) As Double
+    Dim sigR_Holz(200), sigR_Beton(Lastfall.Rp) As Double
     Dim np As Integer
 
     Private Sub PicBx_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBx.Paint
@@ -211,8 +211,8 @@ Partial Public Class Sigmabox
             YEnd = ystart + CInt(mscl * (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke + hbvsys.Holzbalken.Balkenhoehe))
             g.DrawLine(penaxis, xstart, ystart - 8, XEnd, YEnd + 8)
 
-            Dim grenzSp(200), grenzSp_h(200) As Double
-            For i As Integer = 0 To 200
+            Dim grenzSp(200), grenzSp_h(Lastfall.Rp) As Double
+            For i As Integer = 0 To Lastfall.Rp
                 grenzSp(i) = mb(i) / hbvsys.BetonPlatte.PlattenWiderstand_Wy + ng(i) / hbvsys.BetonPlatte.Eff_Plattenflaeche
                 grenzSp_h(i) = mh(i) / hbvsys.Holzbalken.BalkenWiderstand_Wy_u + ng(i) / hbvsys.Holzbalken.Balkenflaeche
             Next
@@ -348,8 +348,8 @@ Partial Public Class Sigmabox
         YEnd = ystart + CInt(mscl * (hbvsys.BetonPlatte.Plattendicke + hbvsys.Schalungsdicke + hbvsys.Holzbalken.Balkenhoehe))
         g.DrawLine(penaxis, xstart, ystart - 8, XEnd, YEnd + 8)
 
-        Dim grenzSp(200), grenzSp_h(200) As Double
-        For i As Integer = 0 To 200
+        Dim grenzSp(200), grenzSp_h(Lastfall.Rp) As Double
+        For i As Integer = 0 To Lastfall.Rp
             grenzSp(i) = mb(i) / hbvsys.BetonPlatte.PlattenWiderstand_Wy + ng(i) / hbvsys.BetonPlatte.Eff_Plattenflaeche
             grenzSp_h(i) = mh(i) / hbvsys.Holzbalken.BalkenWiderstand_Wy_u + ng(i) / hbvsys.Holzbalken.Balkenflaeche
         Next

@@ -7,7 +7,7 @@ Namespace Grafix
         ''' <summary>
         ''' 201 entries, one per station along the span.
         ''' </summary>
-        Private _vbresist(200) As Double
+        Private _vbresist(Lastfall.Rp) As Double
 
         Public ReadOnly Property VerbinderWiderstand() As Double()
             Get
@@ -27,9 +27,9 @@ Namespace Grafix
                 grfx = Graphics
                 grfx.TextRenderingHint = Drawing.Text.TextRenderingHint.SingleBitPerPixelGridFit
 
-                Dim gelGndSchubdeckungslinie(200) As Double
-                Dim schubflussMinMax(200) As Double
-                Dim schubflussMaxMax(200) As Double
+                Dim gelGndSchubdeckungslinie(Lastfall.Rp) As Double
+                Dim schubflussMinMax(Lastfall.Rp) As Double
+                Dim schubflussMaxMax(Lastfall.Rp) As Double
                 Dim einteilung(9) As String
                 einteilung(0) = "I"
                 einteilung(1) = "II"
@@ -44,7 +44,7 @@ Namespace Grafix
                 ' Every source must hold at least 201 stations (0 to 200). Without
                 ' LFK_Tragfaehigkeit both shear flows are zero and only the coverage line carries
                 ' data.
-                For i As Integer = 0 To 200
+                For i As Integer = 0 To Lastfall.Rp
                     If Not IsNothing(Hbv.LFK_Tragfaehigkeit) Then
                         schubflussMinMax(i) = Hbv.LFK_Tragfaehigkeit.MassgebendeKombinationHolz_Querkraft.Schnittgroessen_t0(i).Schubfluss
                     Else
@@ -125,7 +125,7 @@ Namespace Grafix
                 Dim correctxPosition = padding.X
                 Dim correctyPosition = padding.Y
 
-                For i = 0 To 200
+                For i = 0 To Lastfall.Rp
                     rectLocation.X = correctxPosition + CInt(width * i)
                     rectLocation.Y = padding.Y - (factorZeichnung * (0.5 * Hbv.Schalungsdicke + Hbv.BetonPlatte.Plattendicke))
                     ' A Zustand of 2 marks a cracked slab station. Each one gets a red strip one
@@ -217,10 +217,10 @@ Namespace Grafix
                 Dim ursprungY As Integer = padding.Y
 
                 'punkte für die schubflusslinien erstellen
-                Dim punktMax(200) As PointF
-                Dim punktMin(200) As PointF
-                Dim punktGndMax(200) As PointF
-                Dim punktGndMin(200) As PointF
+                Dim punktMax(Lastfall.Rp) As PointF
+                Dim punktMin(Lastfall.Rp) As PointF
+                Dim punktGndMax(Lastfall.Rp) As PointF
+                Dim punktGndMin(Lastfall.Rp) As PointF
 
                 Dim anschlussVerbinderLinks As Enums.Einschraubwinkel
                 If Hbv.Schubfuge.AuflagerLinksAnders = True Then
@@ -269,7 +269,7 @@ Namespace Grafix
 
                 ' Stations are Delta_X apart. The lines end at the right end of the span only when
                 ' 200 * Delta_X equals Stuetzweite.
-                For i = 0 To 200
+                For i = 0 To Lastfall.Rp
                     punktMin(i).X = ursprungX + i * CSng(factorZeichnung * Hbv.Delta_X)
                     punktGndMin(i).X = ursprungX + i * CSng(factorZeichnung * Hbv.Delta_X)
 
@@ -299,7 +299,7 @@ Namespace Grafix
                 ursprungY = padding.Y
 
                 'schubflusslinien für t -> oo erstellen
-                For i = 0 To 200
+                For i = 0 To Lastfall.Rp
                     punktGndMax(i).X = ursprungX + i * CSng(factorZeichnung * Hbv.Delta_X)
                     punktMax(i).X = ursprungX + i * CSng(factorZeichnung * Hbv.Delta_X)
 
@@ -315,7 +315,7 @@ Namespace Grafix
                 sf.LineAlignment = StringAlignment.Near
                 Dim fehlerRect As New RectangleF(0, 0, TargetPicSize.Width, TargetPicSize.Height)
 
-                For i = 0 To 200
+                For i = 0 To Lastfall.Rp
 
                     If punktMin(i).Y > punktMax(i).Y Or punktMin(i).Y < punktGndMax(i).Y Then
                         pfennigGrun.Color = Color.Red
