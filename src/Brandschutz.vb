@@ -27,7 +27,7 @@ Public Class Brandschutz
     ''' </summary>
     Sub New(ByRef HolzBetonVerbundTraeger As HbvTraeger)
         Hbv = HolzBetonVerbundTraeger
-        tf = HolzBetonVerbundTraeger.Feuerwidestand
+        tf = HolzBetonVerbundTraeger.Feuerwiderstand
         Select Case Hbv.Bemessungsnorm
             Case Bemessungsnormen.DIN1052_2004
                 Bs_Nachweis_DIN()
@@ -218,29 +218,29 @@ Public Class Brandschutz
     ''' of the char zone. Every read also overwrites _VerbinderreihenBrand and
     ''' _VerbinderreihenAusfall.
     ''' </summary>
-    Public ReadOnly Property FuntionierendeVerbinderReihen() As Integer
+    Public ReadOnly Property FunktionierendeVerbinderReihen() As Integer
         Get
             Dim tmpPointF As New PointF
             Dim AusfallNaehe As Boolean
             Dim AusgefallenReihen As Integer ' Anzahl > Nachweis mit 50% der Verbinder
             Dim p As New PointF
-            Dim FunktioniernedeReihen As Integer
+            Dim FunktionierendeReihen As Integer
             Dim plistBrand As New ArrayList
-            Dim Durchmesser As Double
+            Dim randabstand As Double
             AusgefallenReihen = 0
-            Dim abstand As Double
+            Dim reihenabstand As Double
             'Mindestabstand der Verbinderspalier einhalten
-            abstand = (Hbv.Holzbalken.Balkenbreite - Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen * 20) / (Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen + 1)
-            Durchmesser = abstand
-            If Durchmesser < 30 Then
-                Durchmesser = 30
+            reihenabstand = (Hbv.Holzbalken.Balkenbreite - Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen * 20) / (Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen + 1)
+            randabstand = reihenabstand
+            If randabstand < 30 Then
+                randabstand = 30
                 ' Edges are pinned at 30 mm and the remaining width is shared by the n − 1
                 ' inner gaps.
-                abstand = (Hbv.Holzbalken.Balkenbreite - 2 * Durchmesser - Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen * 20) / (Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen - 1)
+                reihenabstand = (Hbv.Holzbalken.Balkenbreite - 2 * randabstand - Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen * 20) / (Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen - 1)
             End If
-            If abstand < 40 Then
-                Durchmesser = 30
-                abstand = 40
+            If reihenabstand < 40 Then
+                randabstand = 30
+                reihenabstand = 40
             End If
             Dim x As Single
             x = 0
@@ -252,7 +252,7 @@ Public Class Brandschutz
             ausfallZone2 = x + CSng(Hbv.Holzbalken.Balkenbreite - (30 + Abbrandtiefe))
 
             'Verbinderreihen eintragen'
-            x = x + CInt(Durchmesser)
+            x = x + CInt(randabstand)
             For i = 0 To Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen - 1
                 tmpPointF.X = x
                 ' Each row adds two points, left edge then right edge. The check below steps
@@ -260,7 +260,7 @@ Public Class Brandschutz
                 plistBrand.Add(tmpPointF)
                 tmpPointF.X = tmpPointF.X + 20
                 plistBrand.Add(tmpPointF)
-                x = x + CSng(abstand + 20)
+                x = x + CSng(reihenabstand + 20)
             Next
             'Nachweis
 
@@ -272,10 +272,10 @@ Public Class Brandschutz
                 If AusfallNaehe = True Then
                     AusgefallenReihen = AusgefallenReihen + 1
                 Else
-                    FunktioniernedeReihen = FunktioniernedeReihen + 1
+                    FunktionierendeReihen = FunktionierendeReihen + 1
                 End If
             Next
-            _VerbinderreihenBrand = FunktioniernedeReihen
+            _VerbinderreihenBrand = FunktionierendeReihen
             _VerbinderreihenAusfall = AusgefallenReihen
             Return _VerbinderreihenBrand
         End Get

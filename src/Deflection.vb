@@ -109,13 +109,13 @@ Public Class Deflection
             mflf(i) = f(i)
         Next
         Array.Sort(mflf)
-        ' After the ascending sort the last entry is the largest deflection, so fmin holds the
+        ' After the ascending sort the last entry is the largest deflection, so fmax holds the
         ' maximum. Nothing is drawn unless it is positive, and the print image then stays plain
         ' white.
-        Dim fmin As Double = mflf(f.GetUpperBound(0))
-        If fmin > 0 Then
+        Dim fmax As Double = mflf(f.GetUpperBound(0))
+        If fmax > 0 Then
 
-            Dim xmin As Double
+            Dim xBeiMax As Double
             '   Hintergrundbeschriftung
             Captionlabel.BackColor = Me.BackColor
 
@@ -127,7 +127,7 @@ Public Class Deflection
             xOff = TargetPicSize.Width * 4 / 5 / Stuetzweite
             ' The span fills 4/5 of the width and the largest deflection reaches 1/3 of the
             ' height.
-            yOff = TargetPicSize.Height * 1 / 3 / fmin
+            yOff = TargetPicSize.Height * 1 / 3 / fmax
 
             '   Zentrum der Durchbiegungsminima bzw. maxima beschreibt eine Linie in der Mitte
             '   des Controls
@@ -164,17 +164,17 @@ Public Class Deflection
             endpointX = startpointXMin
             ' Vertical scale bar at the left end of the span, from the baseline down to the
             ' largest deflection. Its label is rounded up, so 12.3 reads 13.00.
-            endpointY = CInt(Ceiling(yOff * fmin)) + startpointY
+            endpointY = CInt(Ceiling(yOff * fmax)) + startpointY
             e.DrawLine(Labelpen, startpointXMin, startpointY, endpointX, endpointY + 3)
 
             e.DrawLine(Labelpen, startpointXMin - 2, endpointY, startpointXMin + 2, endpointY)
-            e.DrawString(Ceiling(fmin).ToString("0.00"), drawFont, Labelbrush, startpointXMin - 20, (endpointY - 5))
+            e.DrawString(Ceiling(fmax).ToString("0.00"), drawFont, Labelbrush, startpointXMin - 20, (endpointY - 5))
             startpointY = TargetPicSize.Height - 30
             ' Position of the first point equal to the maximum, converted from millimetres to
-            ' metres. Exact equality holds because fmin was copied from f.
-            xmin = x(Array.IndexOf(f, fmin)) / 1000
+            ' metres. Exact equality holds because fmax was copied from f.
+            xBeiMax = x(Array.IndexOf(f, fmax)) / 1000
 
-            Dim Label As String = "max = " & fmin.ToString("0.000") & " mm, x = " & xmin.ToString("0.000") & " m"
+            Dim Label As String = "max = " & fmax.ToString("0.000") & " mm, x = " & xBeiMax.ToString("0.000") & " m"
             ' Far alignment in both directions puts the label in the bottom right corner, 5 pixels
             ' in from the edges.
             e.DrawString(Label, drawFont, PolygonBrush, sizef, strformat)
@@ -228,10 +228,10 @@ Public Class Deflection
             Array.Sort(mflf)
             ' The last entry after sorting is the largest deflection. Nothing is drawn unless it
             ' is positive.
-            Dim fmin As Double = mflf(f.GetUpperBound(0))
-            If fmin > 0 Then
+            Dim fmax As Double = mflf(f.GetUpperBound(0))
+            If fmax > 0 Then
 
-                Dim xmin As Double
+                Dim xBeiMax As Double
                 '   Hintergrundbeschriftung
                 Captionlabel.BackColor = Me.BackColor
 
@@ -244,7 +244,7 @@ Public Class Deflection
                 ' For a 589 x 206 control with l = 4000 and a maximum of 12, xOff is about 0.118.
                 ' The beam then spans 471 pixels from x = 59, the baseline lies at 82, and the
                 ' deepest point is about 69 pixels below it.
-                yOff = bmp.Height * 1 / 3 / fmin
+                yOff = bmp.Height * 1 / 3 / fmax
 
                 '   Zentrum der Durchbiegungsminima bzw. maxima beschreibt eine Linie in der Mitte
                 '   des Controls
@@ -275,15 +275,15 @@ Public Class Deflection
                 startpointY = bmp.Height / 2.5 - 3
                 endpointX = startpointXMin
                 ' Scale bar at the left end, reaching the depth of the largest deflection.
-                endpointY = CInt(Ceiling(yOff * fmin)) + startpointY
+                endpointY = CInt(Ceiling(yOff * fmax)) + startpointY
                 g.DrawLine(Labelpen, startpointXMin, startpointY, endpointX, endpointY + 3)
 
                 g.DrawLine(Labelpen, startpointXMin - 2, endpointY, startpointXMin + 2, endpointY)
-                g.DrawString(Ceiling(fmin).ToString("0.00"), drawFont, Labelbrush, startpointXMin - 20, (endpointY - 5))
+                g.DrawString(Ceiling(fmax).ToString("0.00"), drawFont, Labelbrush, startpointXMin - 20, (endpointY - 5))
                 startpointY = bmp.Height - 30
-                xmin = x(Array.IndexOf(f, fmin)) / 1000
+                xBeiMax = x(Array.IndexOf(f, fmax)) / 1000
 
-                Dim Label As String = "max = " & fmin.ToString("0.000") & " mm, x = " & xmin.ToString("0.000") & " m"
+                Dim Label As String = "max = " & fmax.ToString("0.000") & " mm, x = " & xBeiMax.ToString("0.000") & " m"
                 g.DrawString(Label, drawFont, PolygonBrush, sizef, strformat)
                 ' The image reaches the screen only when the maximum is positive.
                 e.Graphics.DrawImage(bmp, 0, 0)

@@ -348,7 +348,7 @@ Public Class HbvTraeger
   ''' <summary>
   ''' Bemessungsdauer der Brandsituation in Minuten
   ''' </summary>
-  Property Feuerwidestand() As Int32
+  Property Feuerwiderstand() As Int32
     Get
       Return _Feuerwiderstand
     End Get

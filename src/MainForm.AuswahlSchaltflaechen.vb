@@ -400,7 +400,7 @@ Partial Public Class MainForm
 
             ' CInt assumes the list items are whole-number strings. A fractional entry is rounded,
             ' with halves going to the even neighbour.
-            HbvTraeger.Feuerwidestand = CInt(Cbx_BS_Dauer.Text)
+            HbvTraeger.Feuerwiderstand = CInt(Cbx_BS_Dauer.Text)
             PictureBox_BS_ideellerRestquerschnitt.Refresh()
             Brandschutznachweis()
         End If
@@ -408,9 +408,9 @@ Partial Public Class MainForm
 
     Private Sub Cbx_BS_Dauer_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Cbx_BS_Dauer.Validating
         ' For non-numeric text only a message is shown. e.Cancel stays False, so focus can leave,
-        ' and Feuerwidestand keeps its previous value.
+        ' and Feuerwiderstand keeps its previous value.
         If IsNumeric(Cbx_BS_Dauer.Text) = True Then
-            HbvTraeger.Feuerwidestand = CInt(Cbx_BS_Dauer.Text)
+            HbvTraeger.Feuerwiderstand = CInt(Cbx_BS_Dauer.Text)
             Brandschutznachweis()
         Else
             MsgBox(Sprache.EM_NotNumeric)

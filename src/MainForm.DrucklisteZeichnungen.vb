@@ -407,8 +407,8 @@ Partial Public Class MainForm
             Grafik = Graphics.FromImage(Querschnitt_BS)
             print_Grafik = Graphics.FromImage(print_Querschnitt_BS)
 
-            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwidestand)
-            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwidestand)
+            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwiderstand)
+            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwiderstand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
         Else
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
@@ -420,8 +420,8 @@ Partial Public Class MainForm
             Grafik = Graphics.FromImage(Querschnitt_BS)
             print_Grafik = Graphics.FromImage(print_Querschnitt_BS)
 
-            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwidestand)
-            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwidestand)
+            Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwiderstand)
+            Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwiderstand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
         End If
 

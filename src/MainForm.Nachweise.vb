@@ -6,7 +6,7 @@ Partial Public Class MainForm
 #Region "Brandschutznachweis"
 
     ''' <summary>
-    ''' Fire check for HbvTraeger.Feuerwidestand: fire design values of the timber, stresses and
+    ''' Fire check for HbvTraeger.Feuerwiderstand: fire design values of the timber, stresses and
     ''' utilisations of the residual section under the fire combination, and the shear coverage
     ''' of the connector rows that still work in the fire.
     ''' </summary>
@@ -94,7 +94,7 @@ Partial Public Class MainForm
         Try
             Querkraft.Schnittgroessen_t0 = Brand.Schnittgroessen_t0
             Querkraft.Schnittgroessen_too = Brand.Schnittgroessen_t0
-            HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = bs.FuntionierendeVerbinderReihen
+            HbvTraeger.Schubfuge.VerbinderSpalte.Verbinderreihen = bs.FunktionierendeVerbinderReihen
 
             Schubdeckung_BS = New Bitmap(PictureBox_BS_Schubdeckung.Width, PictureBox_BS_Schubdeckung.Height)
             print_Schubdeckung_BS = New Bitmap(Seitenbreite, PictureBox_BS_Schubdeckung.Height * 5)

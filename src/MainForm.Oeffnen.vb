@@ -403,17 +403,17 @@ Partial Public Class MainForm
                     ' also skips all sound-insulation values.
                     Me.Cbx_BS_Dauer.SelectedIndex = CInt(ds.Tables("fire").Rows(0).Item("Brandschutzdauer"))
 
-                    ' Feuerwidestand is derived from the selected index, not read from the file: 0
+                    ' Feuerwiderstand is derived from the selected index, not read from the file: 0
                     ' gives 30, 1 gives 60, and anything else gives 90.
                     Select Case Me.Cbx_BS_Dauer.SelectedIndex
                         Case 0
-                            Me.HbvTraeger.Feuerwidestand = 30
+                            Me.HbvTraeger.Feuerwiderstand = 30
 
                         Case 1
-                            Me.HbvTraeger.Feuerwidestand = 60
+                            Me.HbvTraeger.Feuerwiderstand = 60
 
                         Case Else
-                            Me.HbvTraeger.Feuerwidestand = 90
+                            Me.HbvTraeger.Feuerwiderstand = 90
                     End Select
                     '==============================================================================
                     ' Tab 5 Schallschutz

@@ -238,7 +238,7 @@ Partial Public Class MainForm
         End If
 
         Cbx_BS_Dauer.Refresh()
-        Cbx_BS_Dauer.Text = HbvTraeger.Feuerwidestand.ToString("0")
+        Cbx_BS_Dauer.Text = HbvTraeger.Feuerwiderstand.ToString("0")
 
 
         Call Brandschutznachweis()

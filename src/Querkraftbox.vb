@@ -163,9 +163,9 @@ Public Class Querkraftbox
         MaxOrt = CDbl(Math.Abs(MaxArr(v.GetUpperBound(0))) + Math.Abs(MaxArr(0)))
         Me.LblBezeichnung.BackColor = PicBx.BackColor
 
-        Dim np As Pen
-        np = New Pen(Color.Black)
-        np.DashStyle = Drawing2D.DashStyle.DashDot
+        Dim nachweisStift As Pen
+        nachweisStift = New Pen(Color.Black)
+        nachweisStift.DashStyle = Drawing2D.DashStyle.DashDot
 
         ' MaxOrt is the full value range, e.g. +30 and -30 give 60. When every value is zero
         ' nothing is drawn, not even onto the control, which also avoids dividing by zero below.
@@ -190,7 +190,7 @@ Public Class Querkraftbox
             Next
 
             ' Nachweispunkt
-            g.DrawLine(np, CSng(NullPunkt + ((Strecke * Me.l * Me.np) / 200)), 0, CSng(NullPunkt + ((Strecke * Me.l * Me.np) / 200)), PicBx.Height)
+            g.DrawLine(nachweisStift, CSng(NullPunkt + ((Strecke * Me.l * Me.np) / 200)), 0, CSng(NullPunkt + ((Strecke * Me.l * Me.np) / 200)), PicBx.Height)
 
             g.DrawLine(schwarzerStift, NullPunkt - 3, startX, x1 + 3, y1)
             For i As Integer = 0 To 4
@@ -250,7 +250,7 @@ Public Class Querkraftbox
             g.DrawString(max1, fnt, pr, RechteckMasse, ysf)
             e.Graphics.DrawImage(Me.bmp, 0, 0)
         End If
-        np.Dispose()
+        nachweisStift.Dispose()
         ysf.Dispose()
         wr.Dispose()
         Kreuzschraff.Dispose()

@@ -67,7 +67,7 @@ Public Class ChecksTests
                 For Each t In {30, 60}
                     f.Cbx_BS_Dauer.Text = t.ToString
                     Klick(f.Btn_BS_Nachweis_fuehren)
-                    Assert.Equal(t, hbv.Feuerwidestand)
+                    Assert.Equal(t, hbv.Feuerwiderstand)
                     ' Residual section b - 2d by h - d, d = rate · t; fire load 0.65 × the shear combination.
                     Dim d = ParseDbl(f.Lbl_BS_Abbrandrate.Text) * t
                     Dim b = hbv.Holzbalken.Balkenbreite - 2 * d, h = hbv.Holzbalken.Balkenhoehe - d
@@ -87,7 +87,7 @@ Public Class ChecksTests
                 f.Cbx_BS_Dauer.Text = "x"
                 Aufruf(f, "Cbx_BS_Dauer_Validating", f.Cbx_BS_Dauer, New ComponentModel.CancelEventArgs)
                 Assert.Contains(f.Sprache.EM_NotNumeric, String.Join(vbLf, TestProgram.Dialogs))
-                Assert.Equal(60, hbv.Feuerwidestand)
+                Assert.Equal(60, hbv.Feuerwiderstand)
 
                 ' 90 minutes char the 120 mm beam through (2 · 0.8 · 90 > 120): no strength is left
                 ' and the shear check fails.

@@ -79,7 +79,7 @@ Public Class ProjectFileTests
             Return New Object() {vorher, Lasten(f), f.Tbx_System_Stuetzweite.Text, f.HbvTraeger.Stuetzweite,
                 f.HbvTraeger.InnenLager1.Lager_Existiert, f.HbvTraeger.InnenLager1.LagerPosition,
                 f.HbvTraeger.OptBereiche, f.NumUp02.Value, f.Tbx_Stuetzbewehrung_As1.Text, f.Tbx_Stb_StababstandQuer.Text,
-                f.ImageCmbAufbauten.SelectedIndex, f.HbvTraeger.Feuerwidestand, f.Tbx_Ausdruck_Projekt.Text, f.RadioBtn_System_Rechteckquerschnitt.Checked,
+                f.ImageCmbAufbauten.SelectedIndex, f.HbvTraeger.Feuerwiderstand, f.Tbx_Ausdruck_Projekt.Text, f.RadioBtn_System_Rechteckquerschnitt.Checked,
                 f.HbvTraeger.Holzbalken.IsDippelbaum, f.RadioButton_Verbinder_Gleichverteilung.Checked, f.HbvTraeger.Schubfuge.VerbinderBrandschutzOptimiert}
         End Function)
 

@@ -4,7 +4,7 @@ Public Class StahlbetonDraw
    
     Private anz As Integer
 	
-	Public ReadOnly Property VerbinderStueckzahl() As Integer
+	Public ReadOnly Property Stababstaende() As Integer
 		Get
 			Return anz
 		End Get
