@@ -17,7 +17,7 @@ Namespace Grafix
             G.TextRenderingHint = TextRenderingHint.ClearTypeGridFit
             G.Clear(Color.White)
 
-            Dim PlattenFarbe As New SolidBrush(Color.BurlyWood)
+            Dim HolzFarbe As New SolidBrush(Color.BurlyWood)
             Dim SchriftFarbe As New SolidBrush(Color.Black)
             Dim HintergrundFarbe As New SolidBrush(Color.Gray)
             Dim BalkenFarbe As New SolidBrush(Color.SaddleBrown)
@@ -88,10 +88,10 @@ Namespace Grafix
                     ' Each log is two circles of radius RadiusDippelbaum at the top corners and a
                     ' middle rectangle between them. Together with the lower full-width rectangle,
                     ' this gives a log with rounded top edges.
-                    G.FillEllipse(PlattenFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
-                    G.FillEllipse(PlattenFarbe, New RectangleF(Xmin + CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
-                    G.FillRectangle(PlattenFarbe, New RectangleF(Xmin + CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * (HBV.Holzbalken.Balkenhoehe))))
-                    G.FillRectangle(PlattenFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * HBV.Holzbalken.Balkenbreite), CSng(Skal * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))))
+                    G.FillEllipse(HolzFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
+                    G.FillEllipse(HolzFarbe, New RectangleF(Xmin + CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
+                    G.FillRectangle(HolzFarbe, New RectangleF(Xmin + CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * (HBV.Holzbalken.Balkenhoehe))))
+                    G.FillRectangle(HolzFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * HBV.Holzbalken.Balkenbreite), CSng(Skal * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))))
 
                     ' Each step is rounded to whole pixels, so the position can drift by up to
                     ' half a pixel per log.
@@ -117,10 +117,10 @@ Namespace Grafix
 
                 For i As Integer = 1 To CInt(Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite))
 
-                    G.FillEllipse(PlattenFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
-                    G.FillEllipse(PlattenFarbe, New RectangleF(Xmin + CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
-                    G.FillRectangle(PlattenFarbe, New RectangleF(Xmin + CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * (HBV.Holzbalken.Balkenhoehe))))
-                    G.FillRectangle(PlattenFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * HBV.Holzbalken.Balkenbreite), CSng(Skal * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))))
+                    G.FillEllipse(HolzFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
+                    G.FillEllipse(HolzFarbe, New RectangleF(Xmin + CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), 2 * CSng(Skal * HBV.Holzbalken.RadiusDippelbaum)))
+                    G.FillRectangle(HolzFarbe, New RectangleF(Xmin + CSng(Skal * HBV.Holzbalken.RadiusDippelbaum), Ymin + CSng(Skal * HBV.BetonPlatte.Plattendicke), CSng(Skal * (HBV.Holzbalken.Balkenbreite - 2 * HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * (HBV.Holzbalken.Balkenhoehe))))
+                    G.FillRectangle(HolzFarbe, New RectangleF(Xmin, Ymin + CSng(Skal * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.RadiusDippelbaum)), CSng(Skal * HBV.Holzbalken.Balkenbreite), CSng(Skal * (HBV.Holzbalken.Balkenhoehe - HBV.Holzbalken.RadiusDippelbaum))))
 
                     Xmin = Xmin + CInt(Skal * HBV.Holzbalken.Balkenbreite)
                 Next
@@ -159,7 +159,7 @@ Namespace Grafix
                             30, _
                             Color.Black)
 
-            PlattenFarbe.Dispose()
+            HolzFarbe.Dispose()
             SchriftFarbe.Dispose()
             HintergrundFarbe.Dispose()
             BalkenFarbe.Dispose()

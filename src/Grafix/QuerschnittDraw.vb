@@ -27,25 +27,25 @@ Namespace Grafix
             Dim Point As Point
             Dim Scale As Double
             Dim BetonTop As PointF
+            Dim TextFill As Brush
             Dim BetonFill As Brush
-            Dim BetonTextFill As Brush
             Dim BetonBorder As Pen
             Dim HolzTop As PointF
             Dim HolzFill As Brush
-            Dim HolzTextFill As Brush
+            Dim SchalungFill As Brush
             Dim HolzBorder As Pen
             Dim MaszLinie1 As MaszLinie
 
-            Dim PenHolzBold As Pen
+            Dim PenBewehrung As Pen
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.ClearTypeGridFit
             g.Clear(Color.White)
 
             HolzFill = New SolidBrush(Color.BurlyWood)
-            BetonFill = New SolidBrush(Color.Black)
-            BetonTextFill = New SolidBrush(Color.Gray)
-            HolzTextFill = New SolidBrush(Color.SaddleBrown)
+            TextFill = New SolidBrush(Color.Black)
+            BetonFill = New SolidBrush(Color.Gray)
+            SchalungFill = New SolidBrush(Color.SaddleBrown)
             BetonBorder = New Pen(Color.Black)
-            PenHolzBold = New Pen(Color.Black, 3)
+            PenBewehrung = New Pen(Color.Black, 3)
             Font = New Font("Arial", 7)
             MaszLinie1 = New MaszLinie
 
@@ -74,7 +74,7 @@ Namespace Grafix
             '***************************************************
             g.DrawRectangle(BetonBorder, BetonLeft.X, BetonLeft.Y, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite), CInt(Scale * HBV.BetonPlatte.Plattendicke))
             ' The fill is inset by 1 px so the border stays visible.
-            g.FillRectangle(BetonTextFill, BetonLeft.X + 1, BetonLeft.Y + 1, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.BetonPlatte.Plattendicke) - 1)
+            g.FillRectangle(BetonFill, BetonLeft.X + 1, BetonLeft.Y + 1, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.BetonPlatte.Plattendicke) - 1)
             '**********************************************************************************
             '*** Bemaßung der Betonplatte
             '**********************************************************************************
@@ -85,7 +85,7 @@ Namespace Grafix
             '*** die Schalung
             '*******************************************************
             g.DrawRectangle(BetonBorder, BetonLeft.X, BetonLeft.Y + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite), CInt(Scale * HBV.Schalungsdicke))
-            g.FillRectangle(HolzTextFill, BetonLeft.X + 1, BetonLeft.Y + 1 + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.Schalungsdicke) - 1)
+            g.FillRectangle(SchalungFill, BetonLeft.X + 1, BetonLeft.Y + 1 + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.Schalungsdicke) - 1)
             '*******************************************************
             '*** Start- und Endpunkt des hervorgehobenen Holzquerschnittes
             '*******************************************************
@@ -114,11 +114,11 @@ Namespace Grafix
             MaszLinie.show(g, Font, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y + Scale * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
 
             HolzFill.Dispose()
+            TextFill.Dispose()
             BetonFill.Dispose()
-            BetonTextFill.Dispose()
-            HolzTextFill.Dispose()
+            SchalungFill.Dispose()
             BetonBorder.Dispose()
-            PenHolzBold.Dispose()
+            PenBewehrung.Dispose()
             Font.Dispose()
         End Sub
 

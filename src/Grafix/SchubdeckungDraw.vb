@@ -64,11 +64,11 @@ Namespace Grafix
 
                 Dim rect As New RectangleF()
 
-                Dim brushBetonHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.BurlyWood))
+                Dim brushHolzHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.BurlyWood))
                 Dim brushSchwarz As Brush = New SolidBrush(Color.Black)
                 Dim brushZustand As Brush = New SolidBrush(Color.Red)
                 Dim brushText As Brush = New SolidBrush(Color.Black)
-                Dim brushSchalungHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.Gray))
+                Dim brushBetonHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.Gray))
                 Dim brushHolzbalken As Brush = New SolidBrush(Color.SaddleBrown)
                 Dim hatchSchubabstützung As Drawing2D.HatchBrush = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.DashedHorizontal, Color.Black)
                 Dim penSchwarz As Pen = New Pen(Color.Black)
@@ -105,20 +105,20 @@ Namespace Grafix
                 rectLocation.X = padding.X
                 rectLocation.Y = padding.Y + (factorZeichnung * 0.5 * Hbv.Schalungsdicke)
 
-                Dim restangle = New Rectangle(rectLocation, rectSize)
+                Dim rechteck = New Rectangle(rectLocation, rectSize)
 
-                grfx.DrawRectangle(penSchwarz, restangle)
-                grfx.FillRectangle(brushBetonHintergrund, restangle)
+                grfx.DrawRectangle(penSchwarz, rechteck)
+                grfx.FillRectangle(brushHolzHintergrund, rechteck)
 
 
                 rectLocation.Y = padding.Y - (factorZeichnung * (0.5 * Hbv.Schalungsdicke + Hbv.BetonPlatte.Plattendicke))
                 rectSize.Height = factorZeichnung * Hbv.BetonPlatte.Plattendicke
 
-                restangle.Location = rectLocation
-                restangle.Size = rectSize
+                rechteck.Location = rectLocation
+                rechteck.Size = rectSize
 
-                grfx.DrawRectangle(penSchwarz, restangle)
-                grfx.FillRectangle(brushSchalungHintergrund, restangle)
+                grfx.DrawRectangle(penSchwarz, rechteck)
+                grfx.FillRectangle(brushBetonHintergrund, rechteck)
 
                 Dim width As Single = factorZeichnung * Hbv.Stuetzweite / 200
 
@@ -203,14 +203,14 @@ Namespace Grafix
 
                 Dim factorZeichnungY As Double = TargetPicSize.Height * 0.25 / (Hbv.BetonPlatte.Plattendicke + Hbv.Schalungsdicke + Hbv.Holzbalken.Balkenhoehe)
 
-                'Pfennig für die Zeichnung erstelllen
-                Dim pfennigBlau As Pen = New Pen(Color.Blue, 3.0F)
-                Dim pfennigBraun As Pen = New Pen(Color.Brown, 3.0F)
-                Dim pfennigGrun As Pen = New Pen(Color.Green, 3.0F)
+                'Stifte für die Zeichnung erstellen
+                Dim stiftBlau As Pen = New Pen(Color.Blue, 3.0F)
+                Dim stiftBraun As Pen = New Pen(Color.Brown, 3.0F)
+                Dim stiftGruen As Pen = New Pen(Color.Green, 3.0F)
 
                 'strichart dash dot erstellen
-                pfennigBlau.DashStyle = DashStyle.DashDot
-                pfennigBraun.DashStyle = DashStyle.DashDot
+                stiftBlau.DashStyle = DashStyle.DashDot
+                stiftBraun.DashStyle = DashStyle.DashDot
 
                 'nullpunkt für die schubflusslinien
                 Dim ursprungX As Integer = padding.X
@@ -253,15 +253,15 @@ Namespace Grafix
                 End If
 
 
-                Dim pfennigStrichlienien = New Pen(Color.Black, 1.0F)
+                Dim stiftStrichlinien = New Pen(Color.Black, 1.0F)
                 maxAbsolutSchubfluss = System.Math.Max(schubflussMaxMinPositiv, schubflussMaxMaxPositiv)
 
-                pfennigStrichlienien.DashStyle = DashStyle.Dash
+                stiftStrichlinien.DashStyle = DashStyle.Dash
 
-                grfx.DrawLine(pfennigStrichlienien, ursprungX - 10, ursprungY, ursprungX + CInt(factorZeichnung * Hbv.Stuetzweite) + 10, ursprungY)
-                grfx.DrawLine(pfennigStrichlienien, ursprungX, ursprungY + CInt(((maxAbsolutSchubfluss + 5) * multiply)), ursprungX, ursprungY - CInt(((maxAbsolutSchubfluss + 5) * multiply)))
-                grfx.DrawLine(pfennigStrichlienien, ursprungX - 5, ursprungY + CInt(maxAbsolutSchubfluss * multiply), ursprungX + 5, ursprungY + CInt(maxAbsolutSchubfluss * multiply))
-                grfx.DrawLine(pfennigStrichlienien, ursprungX - 5, ursprungY - CInt(maxAbsolutSchubfluss * multiply), ursprungX + 5, ursprungY - CInt(maxAbsolutSchubfluss * multiply))
+                grfx.DrawLine(stiftStrichlinien, ursprungX - 10, ursprungY, ursprungX + CInt(factorZeichnung * Hbv.Stuetzweite) + 10, ursprungY)
+                grfx.DrawLine(stiftStrichlinien, ursprungX, ursprungY + CInt(((maxAbsolutSchubfluss + 5) * multiply)), ursprungX, ursprungY - CInt(((maxAbsolutSchubfluss + 5) * multiply)))
+                grfx.DrawLine(stiftStrichlinien, ursprungX - 5, ursprungY + CInt(maxAbsolutSchubfluss * multiply), ursprungX + 5, ursprungY + CInt(maxAbsolutSchubfluss * multiply))
+                grfx.DrawLine(stiftStrichlinien, ursprungX - 5, ursprungY - CInt(maxAbsolutSchubfluss * multiply), ursprungX + 5, ursprungY - CInt(maxAbsolutSchubfluss * multiply))
 
                 'Maximum text einfügen
                 grfx.DrawString(maxAbsolutSchubfluss.ToString("0"), fontMasszahlen, brushText, ursprungX - 50, ursprungY + CInt(maxAbsolutSchubfluss * multiply) - 3)
@@ -280,8 +280,8 @@ Namespace Grafix
                 Next
 
                 'schubflusslinien ziehen für t = 0
-                grfx.DrawLines(pfennigBlau, punktMin)
-                grfx.DrawLines(pfennigBraun, punktGndMin)
+                grfx.DrawLines(stiftBlau, punktMin)
+                grfx.DrawLines(stiftBraun, punktGndMin)
 
                 Dim brushSchubflusslinieMin As SolidBrush
                 brushSchubflusslinieMin = New SolidBrush(Color.Blue)
@@ -310,7 +310,7 @@ Namespace Grafix
                     punktMax(i).Y = ursprungY + CSng(multiply * gelGndSchubdeckungslinie(i))
                 Next
 
-                'falls schubflusslinie oberhalb oder unterhalb der maximum linien fällt dann wird eine roter pfennig eingesetzt
+                'falls schubflusslinie oberhalb oder unterhalb der maximum linien fällt dann wird ein roter Stift eingesetzt
                 sf.Alignment = StringAlignment.Near
                 sf.LineAlignment = StringAlignment.Near
                 Dim fehlerRect As New RectangleF(0, 0, TargetPicSize.Width, TargetPicSize.Height)
@@ -318,19 +318,19 @@ Namespace Grafix
                 For i = 0 To Lastfall.Rp
 
                     If punktMin(i).Y > punktMax(i).Y Or punktMin(i).Y < punktGndMax(i).Y Then
-                        pfennigGrun.Color = Color.Red
+                        stiftGruen.Color = Color.Red
                         ' The warning always goes to the top left corner. Each station that
                         ' exceeds the band draws it again in the same spot.
                         grfx.DrawString("T > max. T!", fontMasszahlen, brushText, fehlerRect)
                     ElseIf punktGndMin(i).Y > punktMax(i).Y Or punktGndMin(i).Y < punktGndMax(i).Y Then
-                        pfennigGrun.Color = Color.Red
+                        stiftGruen.Color = Color.Red
                         grfx.DrawString("T > max. T!", fontMasszahlen, brushText, fehlerRect)
                     End If
                 Next
 
                 'schubflusslinien ziehen für t -> oo
-                grfx.DrawLines(pfennigGrun, punktGndMax)
-                grfx.DrawLines(pfennigGrun, punktMax)
+                grfx.DrawLines(stiftGruen, punktGndMax)
+                grfx.DrawLines(stiftGruen, punktMax)
 
                 'verbindermitte jetzt
                 width = factorZeichnung * Hbv.Stuetzweite / 10
@@ -376,11 +376,11 @@ Namespace Grafix
                 Next
 
                 fontEinteilung.Dispose()
-                brushBetonHintergrund.Dispose()
+                brushHolzHintergrund.Dispose()
                 brushSchwarz.Dispose()
                 brushZustand.Dispose()
                 brushText.Dispose()
-                brushSchalungHintergrund.Dispose()
+                brushBetonHintergrund.Dispose()
                 brushHolzbalken.Dispose()
                 penSchwarz.Dispose()
                 penSchubfuge.Dispose()

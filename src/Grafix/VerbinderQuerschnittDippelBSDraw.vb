@@ -17,7 +17,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             .Clear(Color.White)
             Dim DippelbaumFarbe As Drawing.Brush = New Drawing.SolidBrush(Color.BurlyWood)
             Dim StahlbetonFarbe As Drawing.Brush = New Drawing.SolidBrush(Color.Black)
-            Dim SchalungFarbe As Brush = New SolidBrush(Color.Gray)
+            Dim BetonFarbe As Brush = New SolidBrush(Color.Gray)
             Dim BlindBodenFarbe As Brush = New SolidBrush(Color.SaddleBrown)
 
 
@@ -52,7 +52,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             .DrawRectangle(p, xKoord, yKoord, CInt(scale * 1000.0), CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
             ' The fill is inset by 1 px so the border drawn first stays visible; the beams are
             ' painted over this grey afterwards.
-            .FillRectangle(SchalungFarbe, xKoord + 1, yKoord + 1, CInt(scale * 1000.0) - 1, CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
+            .FillRectangle(BetonFarbe, xKoord + 1, yKoord + 1, CInt(scale * 1000.0) - 1, CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
 
             ML.show(Graphics, Font, xKoord, yKoord, xKoord + scale * 1000.0, yKoord, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)
             ML.show(Graphics, Font, xKoord + scale * 1000.0, yKoord, xKoord + scale * 1000.0, yKoord + scale * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString(), MaszLinie.Place.Rechts, 20, Color.Black)
@@ -146,10 +146,10 @@ Public Class VerbinderQuerschnittDippelBSDraw
                 .DrawRectangle(p, New Rectangle(Ursprung.X, Ursprung.Y, CInt(scale * 1000.0), CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
             End If
             'Brandschutzschicht berechnen
-            Dim brandtiefe As New Brandschutz(HBV)
+            Dim brandschutz As New Brandschutz(HBV)
             'Brandbereich
-            .FillRectangle(Brushes.Red, New Drawing.RectangleF(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandtiefe.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * brandtiefe.Abbrandtiefe)))
-            .DrawRectangle(Pens.Black, New Rectangle(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandtiefe.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * (brandtiefe.Abbrandtiefe))))
+            .FillRectangle(Brushes.Red, New Drawing.RectangleF(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandschutz.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * brandschutz.Abbrandtiefe)))
+            .DrawRectangle(Pens.Black, New Rectangle(Ursprung.X, Ursprung.Y + CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe - brandschutz.Abbrandtiefe)), CInt(scale * 1000.0), CInt(scale * (brandschutz.Abbrandtiefe))))
             'vektor zeichenpunkt balkendruck
             xKoord = Ursprung.X - CInt(scale * 0.5 * (Math.Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
             xKoord = xKoord + CInt(2.0 * (scale * HBV.Holzbalken.Balkenbreite))
@@ -160,7 +160,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             ML.show(Graphics, Font, xKoord, yKoord, bisX, bisY, HBV.Holzbalken.Balkenbreite.ToString("0"), MaszLinie.Place.Unten, 50, Color.Black)
             'Abbrandtiefe darstellen
             xKoord = xKoord + CInt(scale * HBV.Holzbalken.Balkenbreite)
-            ML.show(Graphics, Font, xKoord, yKoord, xKoord, yKoord - scale * brandtiefe.Abbrandtiefe, brandtiefe.Abbrandtiefe.ToString(), MaszLinie.Place.Rechts, 30, Color.Black)
+            ML.show(Graphics, Font, xKoord, yKoord, xKoord, yKoord - scale * brandschutz.Abbrandtiefe, brandschutz.Abbrandtiefe.ToString(), MaszLinie.Place.Rechts, 30, Color.Black)
             ' Raises the reference by the formwork thickness.
             yKoord = yKoord - CInt(scale * HBV.Schalungsdicke)
 
@@ -238,7 +238,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
 
             DippelbaumFarbe.Dispose()
             StahlbetonFarbe.Dispose()
-            SchalungFarbe.Dispose()
+            BetonFarbe.Dispose()
             BlindBodenFarbe.Dispose()
             p.Dispose()
             pd.Dispose()

@@ -33,18 +33,18 @@ Namespace Grafix
             Dim Point As Point
             Dim Scale As Double
             Dim BetonTop As PointF
+            Dim TextFill As Brush
             Dim BetonFill As Brush
-            Dim BetonTextFill As Brush
             Dim BetonBorder As Pen
             Dim HolzTop As PointF
             Dim HolzFill As Brush
-            Dim HolzTextFill As Brush
+            Dim SchalungFill As Brush
             Dim HolzBorder As Pen
             Dim MaszLinie1 As MaszLinie
             Dim ptEnd As PointF
             Dim Str As String
             Dim Start As PointF
-            Dim PenHolzBold As Pen
+            Dim PenBewehrung As Pen
             Dim ptTemp As PointF
             Dim TargetArea As RectangleF 'Zielfläche
 
@@ -61,11 +61,11 @@ Namespace Grafix
             TargetArea = New RectangleF()
 
             HolzFill = New SolidBrush(Color.BurlyWood)
-            BetonFill = New SolidBrush(Color.Black)
-            BetonTextFill = New SolidBrush(Color.Gray)
-            HolzTextFill = New SolidBrush(Color.SaddleBrown)
+            TextFill = New SolidBrush(Color.Black)
+            BetonFill = New SolidBrush(Color.Gray)
+            SchalungFill = New SolidBrush(Color.SaddleBrown)
             BetonBorder = New Pen(Color.Black)
-            PenHolzBold = New Pen(Color.Black, 3)
+            PenBewehrung = New Pen(Color.Black, 3)
             Font = New Font("Arial", 7)
             MaszLinie1 = New MaszLinie
 
@@ -94,7 +94,7 @@ Namespace Grafix
             '***************************************************
             g.DrawRectangle(BetonBorder, BetonLeft.X, BetonLeft.Y, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite), CInt(Scale * HBV.BetonPlatte.Plattendicke))
             ' The fill is inset by 1 px and narrowed by 1 px so the black border stays visible.
-            g.FillRectangle(BetonTextFill, BetonLeft.X + 1, BetonLeft.Y + 1, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.BetonPlatte.Plattendicke) - 1)
+            g.FillRectangle(BetonFill, BetonLeft.X + 1, BetonLeft.Y + 1, CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.BetonPlatte.Plattendicke) - 1)
 
             'Positionierung der Zielfläche
             TargetArea.X = BetonLeft.X
@@ -104,12 +104,12 @@ Namespace Grafix
             Str = HBV.BetonPlatte.Festigkeitsklasse & " b/h = " & CStr(HBV.BetonPlatte.EffPlattenbreite) & "/" & CStr(HBV.BetonPlatte.Plattendicke) & " mm"
 
             ' The slab label is right-aligned at the top inside the slab rectangle.
-            g.DrawString(Str, Font, BetonFill, TargetArea, TextFormat)
+            g.DrawString(Str, Font, TextFill, TargetArea, TextFormat)
             '*******************************************************
             '*** die Schalung
             '*******************************************************
             g.DrawRectangle(BetonBorder, BetonLeft.X, BetonLeft.Y + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite), CInt(Scale * HBV.Schalungsdicke))
-            g.FillRectangle(HolzTextFill, BetonLeft.X + 1, BetonLeft.Y + 1 + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.Schalungsdicke) - 1)
+            g.FillRectangle(SchalungFill, BetonLeft.X + 1, BetonLeft.Y + 1 + CInt(Scale * HBV.BetonPlatte.Plattendicke), CInt(Scale * HBV.BetonPlatte.EffPlattenbreite) - 1, CInt(Scale * HBV.Schalungsdicke) - 1)
             '*******************************************************
             '*** Start- und Endpunkt des hervorgehobenen Holzquerschnittes
             '*******************************************************
@@ -131,7 +131,7 @@ Namespace Grafix
             TargetArea.Height = Scale * HBV.Holzbalken.Balkenhoehe
             Str = HBV.Holzbalken.Festigkeitsklasse & vbCrLf & "b/h = " & CStr(HBV.Holzbalken.Balkenbreite) & "/" & CStr(HBV.Holzbalken.Balkenhoehe) & " mm" & vbCrLf & HBV.Schubfuge.Verbindertyp.Schraubenbezeichnung
 
-            g.DrawString(Str, Font, BetonFill, TargetArea, TextFormat)
+            g.DrawString(Str, Font, TextFill, TargetArea, TextFormat)
 
             Dim SOLLAVOVerbinderDraw As SOLLAVOVerbinderDraw
             ' Any connector type other than SOLLAVO_VB_100 is drawn with the VB165 sketch.
@@ -279,32 +279,32 @@ Namespace Grafix
                 BetonLeft.Y = Point.Y + CInt(Scale * (HBV.BetonPlatte.Plattendicke - 25))
                 ' The bottom bar is drawn as two halves from the slab centre, together spanning
                 ' the beam width.
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X - CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale), BetonLeft.Y)
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X + CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale), BetonLeft.Y)
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X - CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale), BetonLeft.Y)
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X + CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale), BetonLeft.Y)
                 BetonLeft.X -= CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale)
                 ' Each leg rises (thickness - 60) mm, ending 35 mm below the slab top. Example:
                 ' 120 mm gives a 60 mm leg from 95 mm down to 35 mm.
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y - CInt((HBV.BetonPlatte.Plattendicke - 60) * Scale))
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y - CInt((HBV.BetonPlatte.Plattendicke - 60) * Scale))
                 ' Stepping by 2 * CInt(half) rather than CInt(full) lands exactly on the end of
                 ' the half-line drawn before.
                 BetonLeft.X += 2 * CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale)
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y - CInt((HBV.BetonPlatte.Plattendicke - 60) * Scale))
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y - CInt((HBV.BetonPlatte.Plattendicke - 60) * Scale))
 
                 BetonLeft.X -= 2 * CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale)
                 ' From the top of each leg, a 200 mm arm runs outward, left and right.
                 BetonLeft.Y -= CInt((HBV.BetonPlatte.Plattendicke - 60) * Scale)
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X - CInt(Scale * 200), BetonLeft.Y)
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X - CInt(Scale * 200), BetonLeft.Y)
                 BetonLeft.X += 2 * CInt(HBV.Holzbalken.Balkenbreite / 2 * Scale)
-                g.DrawLine(PenHolzBold, BetonLeft.X, BetonLeft.Y, BetonLeft.X + CInt(Scale * 200), BetonLeft.Y)
+                g.DrawLine(PenBewehrung, BetonLeft.X, BetonLeft.Y, BetonLeft.X + CInt(Scale * 200), BetonLeft.Y)
             End If
 
             TextFormat.Dispose()
             HolzFill.Dispose()
+            TextFill.Dispose()
             BetonFill.Dispose()
-            BetonTextFill.Dispose()
-            HolzTextFill.Dispose()
+            SchalungFill.Dispose()
             BetonBorder.Dispose()
-            PenHolzBold.Dispose()
+            PenBewehrung.Dispose()
             Font.Dispose()
         End Sub
 
