@@ -565,35 +565,35 @@ Public Class HbvTraeger
 
   ReadOnly Property EtaRandspannung_too() As Double()
     Get
-      Dim eta_oben_t0(Lastfall.Rp) As Double
-      Dim eta_unten_t0(Lastfall.Rp) As Double
-      Dim EtaMax_t0(Lastfall.Rp) As Double
+      Dim eta_oben_too(Lastfall.Rp) As Double
+      Dim eta_unten_too(Lastfall.Rp) As Double
+      Dim EtaMax_too(Lastfall.Rp) As Double
       For i As Int32 = 0 To Lastfall.Rp
-        eta_oben_t0(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
-        eta_unten_t0(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
-        EtaMax_t0(i) = Max(eta_oben_t0(i), eta_unten_t0(i))
+        eta_oben_too(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
+        eta_unten_too(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
+        EtaMax_too(i) = Max(eta_oben_too(i), eta_unten_too(i))
       Next
-      Return EtaMax_t0
+      Return EtaMax_too
     End Get
   End Property
 
   ReadOnly Property EtaRandspannung_too_oben() As Double()
     Get
-      Dim eta_oben_t0(Lastfall.Rp) As Double
+      Dim eta_oben_too(Lastfall.Rp) As Double
       For i As Int32 = 0 To Lastfall.Rp
-        eta_oben_t0(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
+        eta_oben_too(i) = Abs(_EtaM_oben_too(i) + _EtaN_too(i))
       Next
-      Return eta_oben_t0
+      Return eta_oben_too
     End Get
   End Property
 
   ReadOnly Property EtaRandspannung_too_unten() As Double()
     Get
-      Dim eta_unten_t0(Lastfall.Rp) As Double
+      Dim eta_unten_too(Lastfall.Rp) As Double
       For i As Int32 = 0 To Lastfall.Rp
-        eta_unten_t0(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
+        eta_unten_too(i) = Abs(_EtaM_unten_too(i) + _EtaN_too(i))
       Next
-      Return eta_unten_t0
+      Return eta_unten_too
     End Get
   End Property
 

@@ -236,7 +236,7 @@ Public Class LastkombinationenTragfaehigkeit
         ' Lastfaelle ohne staendig
         Dim lf_nicht_staendig As New List(Of Lastfall)
 
-        Dim Lastfaktor As Single = 0.0
+        Dim KmodMax As Single = 0.0
         Dim LastString_maxlasten As String
 
         Dim LastString_mitmaxlasten_fett As String
@@ -280,7 +280,7 @@ Public Class LastkombinationenTragfaehigkeit
                 LastString_maxlasten = LastString_maxlasten + "+LF" & lf_staendig.Item(l).LastfallNummer.ToString
             Next
             LastString_maxlasten = LastString_maxlasten & ")"
-            Lastfaktor = lf_staendig.Item(0).Kmod
+            KmodMax = lf_staendig.Item(0).Kmod
             ' The permanent-only combination takes the beam's Kmod for permanent duration rather
             ' than the Kmod of a load case.
             Lastkombi_maxlasten = New Lastkombination(LastString_maxlasten, LastkombiNr, _hbv.Holzbalken.kmod(KLED.staendig))
@@ -293,32 +293,32 @@ Public Class LastkombinationenTragfaehigkeit
        
         ' die ständigen Lasten zusammenfassen mit den nicht ständigen und dann ueberlagern
 
-        Lastfaktor = 0
+        KmodMax = 0
         If lf_nicht_staendig.Count > 0 Then
 
 
             ' First stage: each variable load case alone at 1.5, together with all permanent load
             ' cases at 1.35.
-            For Each groessten_lfall In lf_nicht_staendig
+            For Each leitLastfall In lf_nicht_staendig
 
                 ' das ist die Nummer der Kombination
                 LastkombiNr = LastkombiNr + 1
 
                 ' Without permanent load cases LastString_maxlasten stays empty and the label
                 ' begins with "+".
-                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & groessten_lfall.LastfallNummer.ToString
+                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & leitLastfall.LastfallNummer.ToString
 
 
                 ' A combination with a single variable load case takes that load case's own Kmod,
                 ' not the largest one.
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, groessten_lfall.Kmod)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, leitLastfall.Kmod)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.35, Lastkombi_mitmaxlastfall, lf)
                 Next
 
 
-                SuperPosition(1.5, Lastkombi_mitmaxlastfall, groessten_lfall)
+                SuperPosition(1.5, Lastkombi_mitmaxlastfall, leitLastfall)
 
                 _lastkombinationen.Add(Lastkombi_mitmaxlastfall)
             Next
@@ -334,7 +334,7 @@ Public Class LastkombinationenTragfaehigkeit
                 ' hier wird der maximalkriechfaktor berechnet
 
 
-                Lastfaktor = 0
+                KmodMax = 0
 
                 LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & lf_nicht_staendig.Item(0).LastfallNummer.ToString
 
@@ -346,14 +346,14 @@ Public Class LastkombinationenTragfaehigkeit
                 Next
 
                 For Each lfall As Lastfall In lf_nicht_staendig
-                    If Lastfaktor < lfall.Kmod Then
-                        Lastfaktor = lfall.Kmod
+                    If KmodMax < lfall.Kmod Then
+                        KmodMax = lfall.Kmod
                     End If
                 Next
 
                 ' A combination that holds all variable load cases takes the largest Kmod among
                 ' them, so the shortest-duration load sets the strength modification.
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, Lastfaktor)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, KmodMax)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.35, Lastkombi_mitmaxlastfall, lf)
@@ -391,7 +391,7 @@ Public Class LastkombinationenTragfaehigkeit
         ' Lastfaelle ohne staendig
         Dim lf_nicht_staendig As New List(Of Lastfall)
 
-        Dim Lastfaktor As Single = 0.0
+        Dim KmodMax As Single = 0.0
         Dim LastString_maxlasten As String
 
         Dim LastString_mitmaxlasten_fett As String
@@ -431,7 +431,7 @@ Public Class LastkombinationenTragfaehigkeit
                 LastString_maxlasten = LastString_maxlasten + "+LF" & lf_staendig.Item(l).LastfallNummer.ToString
             Next
             LastString_maxlasten = LastString_maxlasten & ")"
-            Lastfaktor = lf_staendig.Item(0).Kmod
+            KmodMax = lf_staendig.Item(0).Kmod
             Lastkombi_maxlasten = New Lastkombination(LastString_maxlasten, LastkombiNr, _hbv.Holzbalken.kmod(KLED.staendig))
             For Each staendig As Lastfall In lf_staendig
                 SuperPosition(1.35, Lastkombi_maxlasten, staendig)
@@ -441,26 +441,26 @@ Public Class LastkombinationenTragfaehigkeit
 
         ' die ständigen Lasten zusammenfassen mit den nicht ständigen und dann ueberlagern
 
-        Lastfaktor = 0
+        KmodMax = 0
         If lf_nicht_staendig.Count > 0 Then
 
 
-            For Each groessten_lfall In lf_nicht_staendig
+            For Each leitLastfall In lf_nicht_staendig
 
                 ' das ist die Nummer der Kombination
                 LastkombiNr = LastkombiNr + 1
 
-                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & groessten_lfall.LastfallNummer.ToString
+                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & leitLastfall.LastfallNummer.ToString
 
 
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, groessten_lfall.Kmod)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, leitLastfall.Kmod)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.35, Lastkombi_mitmaxlastfall, lf)
                 Next
 
 
-                SuperPosition(1.5, Lastkombi_mitmaxlastfall, groessten_lfall)
+                SuperPosition(1.5, Lastkombi_mitmaxlastfall, leitLastfall)
 
                 _lastkombinationen.Add(Lastkombi_mitmaxlastfall)
             Next
@@ -473,7 +473,7 @@ Public Class LastkombinationenTragfaehigkeit
                 ' hier wird der maximalkriechfaktor berechnet
 
 
-                Lastfaktor = 0
+                KmodMax = 0
 
                 LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & lf_nicht_staendig.Item(0).LastfallNummer.ToString
 
@@ -483,12 +483,12 @@ Public Class LastkombinationenTragfaehigkeit
                 Next
 
                 For Each lfall As Lastfall In lf_nicht_staendig
-                    If Lastfaktor < lfall.Kmod Then
-                        Lastfaktor = lfall.Kmod
+                    If KmodMax < lfall.Kmod Then
+                        KmodMax = lfall.Kmod
                     End If
                 Next
 
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, Lastfaktor)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, KmodMax)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.35, Lastkombi_mitmaxlastfall, lf)
@@ -522,7 +522,7 @@ Public Class LastkombinationenTragfaehigkeit
         ' Lastfaelle ohne staendig
         Dim lf_nicht_staendig As New List(Of Lastfall)
 
-        Dim Lastfaktor As Single = 0.0
+        Dim KmodMax As Single = 0.0
         Dim LastString_maxlasten As String
 
         Dim LastString_mitmaxlasten_fett As String
@@ -564,7 +564,7 @@ Public Class LastkombinationenTragfaehigkeit
                 LastString_maxlasten = LastString_maxlasten + "+LF" & lf_staendig.Item(l).LastfallNummer.ToString
             Next
             LastString_maxlasten = LastString_maxlasten & ")"
-            Lastfaktor = lf_staendig.Item(0).Kmod
+            KmodMax = lf_staendig.Item(0).Kmod
             Lastkombi_maxlasten = New Lastkombination(LastString_maxlasten, LastkombiNr, _hbv.Holzbalken.kmod(KLED.staendig))
             For Each staendig As Lastfall In lf_staendig
                 SuperPosition(1.3, Lastkombi_maxlasten, staendig)
@@ -574,24 +574,24 @@ Public Class LastkombinationenTragfaehigkeit
 
         ' die ständigen Lasten zusammenfassen mit den nicht ständigen und dann ueberlagern
 
-        Lastfaktor = 0
+        KmodMax = 0
         If lf_nicht_staendig.Count > 0 Then
 
 
-            For Each groessten_lfall In lf_nicht_staendig
+            For Each leitLastfall In lf_nicht_staendig
 
                 ' das ist die Nummer der Kombination
                 LastkombiNr = LastkombiNr + 1
 
-                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & groessten_lfall.LastfallNummer.ToString
+                LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & leitLastfall.LastfallNummer.ToString
 
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, groessten_lfall.Kmod)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, leitLastfall.Kmod)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.3, Lastkombi_mitmaxlastfall, lf)
                 Next
 
-                SuperPosition(1.5, Lastkombi_mitmaxlastfall, groessten_lfall)
+                SuperPosition(1.5, Lastkombi_mitmaxlastfall, leitLastfall)
 
                 _lastkombinationen.Add(Lastkombi_mitmaxlastfall)
             Next
@@ -604,7 +604,7 @@ Public Class LastkombinationenTragfaehigkeit
                 ' hier wird der maximalkriechfaktor berechnet
 
 
-                Lastfaktor = 0
+                KmodMax = 0
 
                 LastString_mitmaxlasten_fett = "+" & 1.5 & "*LF" & lf_nicht_staendig.Item(0).LastfallNummer.ToString
 
@@ -614,12 +614,12 @@ Public Class LastkombinationenTragfaehigkeit
                 Next
 
                 For Each lfall As Lastfall In lf_nicht_staendig
-                    If Lastfaktor < lfall.Kmod Then
-                        Lastfaktor = lfall.Kmod
+                    If KmodMax < lfall.Kmod Then
+                        KmodMax = lfall.Kmod
                     End If
                 Next
 
-                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, Lastfaktor)
+                Lastkombi_mitmaxlastfall = New Lastkombination(LastString_maxlasten & LastString_mitmaxlasten_fett, LastkombiNr, KmodMax)
 
                 For Each lf As Lastfall In lf_staendig
                     SuperPosition(1.3, Lastkombi_mitmaxlastfall, lf)
@@ -651,11 +651,11 @@ Public Class LastkombinationenTragfaehigkeit
     ''' all 201 points, for both t0 and too. Calls accumulate, so adding the same load case twice
     ''' counts it twice. A factor of 1.35 on a characteristic moment of 20 adds 27.
     ''' </summary>
-    Private Sub SuperPosition(ByVal Lastfaktor As Double, ByRef Lk As Lastkombination, ByRef Lf As Lastfall)
+    Private Sub SuperPosition(ByVal KmodMax As Double, ByRef Lk As Lastkombination, ByRef Lf As Lastfall)
         For i As Integer = 0 To Lastfall.Rp
             ' Fuer jeden Zustandsvektor (differential) die Ueberlagerung bestimmen
-            Lk.Schnittgroessen_t0(i) += Lastfaktor * Lf.CharakteristischeSchnittgroessen_t0(i)
-            Lk.Schnittgroessen_too(i) += Lastfaktor * Lf.CharakteristischeSchnittgroessen_too(i)
+            Lk.Schnittgroessen_t0(i) += KmodMax * Lf.CharakteristischeSchnittgroessen_t0(i)
+            Lk.Schnittgroessen_too(i) += KmodMax * Lf.CharakteristischeSchnittgroessen_too(i)
         Next
     End Sub
 End Class

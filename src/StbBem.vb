@@ -144,21 +144,21 @@ Public Class StbBem
     End Sub
 
     Public Sub Beiw_alfaR_ka(ByVal ec As Double)
-        Dim es As Double
-        es = Math.Abs(ec)
+        Dim ecAbs As Double
+        ecAbs = Math.Abs(ec)
         If ec = -3.5 Then
             aR = 0.81
             ka = 0.416
         End If
         ' At exactly -3.5 this also applies and replaces the fixed values with 0.8095 and 0.416.
         If ec >= -3.5 And ec < -2.0 Then
-            aR = (3 * es - 2) / 3 / es
-            ka = (es * (3 * es - 4) + 2) / 2 / es / (3 * es - 2)
+            aR = (3 * ecAbs - 2) / 3 / ecAbs
+            ka = (ecAbs * (3 * ecAbs - 4) + 2) / 2 / ecAbs / (3 * ecAbs - 2)
         End If
         ' For ec > 0 no branch applies, so aR and ka keep their previous values.
         If ec >= -2.0 And ec <= 0.0 Then
-            aR = es / 2 - (es * es) / 12
-            ka = (8 - es) / (24 - 4 * es)
+            aR = ecAbs / 2 - (ecAbs * ecAbs) / 12
+            ka = (8 - ecAbs) / (24 - 4 * ecAbs)
         End If
     End Sub
     ''' <summary>
