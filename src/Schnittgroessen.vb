@@ -149,12 +149,12 @@ Public Class LastfallSchnittgroessen
         oInnenLager2.Lager_Existiert = hbv.InnenLager2.Lager_Existiert
         oInnenLager2.LagerPosition = hbv.InnenLager2.LagerPosition
 
-        Dim _schnittgroessen_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
-        Dim _schnittgroessen_AbspriessungKomplettFugenMit_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
-        Dim _schnittgroessen_AbspriessungKomplettFugenOhne_too As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
-        Dim _schnittgroessen_AbspriessungKomplettFugenMit_Abspriessendruck_0_Abgebunden_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
-        Dim _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
-        Dim _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_too As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim gzt_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim gzg_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim montage_gzg_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim montage_gzt_t0 As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim gzt_too As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
+        Dim gzg_too As BradaVan.Hbv.Statik.Verbundtraegerschnittgroessen
 
         Dim i As Integer
         Dim j As Integer
@@ -164,67 +164,65 @@ Public Class LastfallSchnittgroessen
 
             If Lastfall.Montagelastfall And hbv.AbspriessungVorhanden = False Then
                 hbv.BetonPlatte(Enums.Zeitpunkt.t0) = 0.0000001
-                _schnittgroessen_AbspriessungKomplettFugenMit_Abspriessendruck_0_Abgebunden_t0 _
+                montage_gzt_t0 _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
-                _schnittgroessen_AbspriessungKomplettFugenOhne_too _
+                montage_gzg_t0 _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
 
                 hbv.BetonPlatte(Enums.Zeitpunkt.t0) = dTempBP0
-                _schnittgroessen_t0 _
+                gzt_t0 _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
-                _schnittgroessen_AbspriessungKomplettFugenMit_t0 _
+                gzg_t0 _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
-                ' This run uses Zeitpunkt.too, which makes it the long-term ultimate state
-                ' despite the _t0 suffix.
-                _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0 _
+                gzt_too _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.too, Enums.Grenzzustand.Tragfaehigkeit)
-                _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_too _
+                gzg_too _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.too, Enums.Grenzzustand.Gebrauchstauglichkeit)
 
                 ' The loop runs from 0 to 200 inclusive, which is 201 points, so every
                 ' Schnittgroessen array must hold at least 201 entries.
                 For j = 0 To Lastfall.Rp
-                    Lastfall.CharakteristischeSchnittgroessen_t0(j) = _schnittgroessen_AbspriessungKomplettFugenMit_Abspriessendruck_0_Abgebunden_t0.Schnittgroessen(j)
+                    Lastfall.CharakteristischeSchnittgroessen_t0(j) = montage_gzt_t0.Schnittgroessen(j)
                     ' The long-term result adds the long-term change of the full-slab beam to
                     ' the construction-stage state. For example, a construction-stage value of
                     ' 10, a full-slab t0 value of 12 and a long-term value of 15 give 10 + (15
                     ' − 12) = 13.
-                    Lastfall.CharakteristischeSchnittgroessen_too(j) = _schnittgroessen_AbspriessungKomplettFugenMit_Abspriessendruck_0_Abgebunden_t0.Schnittgroessen(j) + _
-                            (_schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0.Schnittgroessen(j) - _schnittgroessen_t0.Schnittgroessen(j))
+                    Lastfall.CharakteristischeSchnittgroessen_too(j) = montage_gzt_t0.Schnittgroessen(j) + _
+                            (gzt_too.Schnittgroessen(j) - gzt_t0.Schnittgroessen(j))
                     ' Deformation must be assigned after the whole-entry assignment above, or
                     ' that assignment would overwrite it. It comes from the serviceability
                     ' runs rather than the ultimate ones.
-                    Lastfall.CharakteristischeSchnittgroessen_t0(j).Verformung = _schnittgroessen_AbspriessungKomplettFugenOhne_too.Schnittgroessen(j).Verformung
+                    Lastfall.CharakteristischeSchnittgroessen_t0(j).Verformung = montage_gzg_t0.Schnittgroessen(j).Verformung
                     ' This follows the same scheme as the forces: the construction-stage
                     ' deformation plus the long-term serviceability deflection minus the t0
                     ' serviceability deflection.
-                    Lastfall.CharakteristischeSchnittgroessen_too(j).Verformung = _schnittgroessen_AbspriessungKomplettFugenOhne_too.Schnittgroessen(j).Verformung + _
-                            (_schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_too.Schnittgroessen(j).Verformung - _schnittgroessen_AbspriessungKomplettFugenMit_t0.Schnittgroessen(j).Verformung)
+                    Lastfall.CharakteristischeSchnittgroessen_too(j).Verformung = montage_gzg_t0.Schnittgroessen(j).Verformung + _
+                            (gzg_too.Schnittgroessen(j).Verformung - gzg_t0.Schnittgroessen(j).Verformung)
                 Next
             Else
                 ' With shoring, or for a normal case, the results are taken directly from the
                 ' runs with the real slab value. Only the deformations are taken from the
                 ' serviceability runs.
-                _schnittgroessen_t0 = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
-                _schnittgroessen_AbspriessungKomplettFugenMit_t0 _
+                gzt_t0 = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Tragfaehigkeit)
+                gzg_t0 _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
-                _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0 _
+                gzt_too _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.too, Enums.Grenzzustand.Tragfaehigkeit)
-                _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_too _
+                gzg_too _
                     = New Statik.Verbundtraegerschnittgroessen(hbv, Lastfall, Enums.Zeitpunkt.too, Enums.Grenzzustand.Gebrauchstauglichkeit)
 
 
                 For i = 0 To Lastfall.Rp
-                    Lastfall.CharakteristischeSchnittgroessen_t0(i) = _schnittgroessen_t0.Schnittgroessen(i)
-                    Lastfall.CharakteristischeSchnittgroessen_too(i) = _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_t0.Schnittgroessen(i)
-                    Lastfall.CharakteristischeSchnittgroessen_t0(i).Verformung = _schnittgroessen_AbspriessungKomplettFugenMit_t0.Schnittgroessen(i).Verformung
-                    Lastfall.CharakteristischeSchnittgroessen_too(i).Verformung = _schnittgroessen_AbspriessungKomplettFugenMit_AbspriessendruckAuslast_Abgebunden_too.Schnittgroessen(i).Verformung
+                    Lastfall.CharakteristischeSchnittgroessen_t0(i) = gzt_t0.Schnittgroessen(i)
+                    Lastfall.CharakteristischeSchnittgroessen_too(i) = gzt_too.Schnittgroessen(i)
+                    Lastfall.CharakteristischeSchnittgroessen_t0(i).Verformung = gzg_t0.Schnittgroessen(i).Verformung
+                    Lastfall.CharakteristischeSchnittgroessen_too(i).Verformung = gzg_too.Schnittgroessen(i).Verformung
                 Next
             End If
-            ' In both branches, support reactions come from _schnittgroessen_t0, the t0
+            ' In both branches, support reactions come from gzt_t0, the t0
             ' ultimate run with the real slab value. They never come from the near-zero
             ' construction run.
-            Lastfall.CharakteristischeAuflagerkraefte = _schnittgroessen_t0.Auflagerkraefte
+            Lastfall.CharakteristischeAuflagerkraefte = gzt_t0.Auflagerkraefte
 
         Next
 
