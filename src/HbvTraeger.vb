@@ -711,7 +711,7 @@ Public Class HbvTraeger
         ' If a combination or its results are missing, the exception sets the whole curve to
         ' zero, so the sum below then holds only the other combination.
         For i = 0 To Lastfall.Rp
-          w_g(i) = ParseDbl(LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung)
+          w_g(i) = LFK_GGT_g.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
         Next
       Catch ex As Exception
         For i = 0 To Lastfall.Rp
@@ -721,7 +721,7 @@ Public Class HbvTraeger
 
       Try
         For i = 0 To Lastfall.Rp
-          w_perm(i) = ParseDbl(LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung)
+          w_perm(i) = LFK_GGT_perm.MassgebendeKombination.Schnittgroessen_t0(i).Verformung
         Next
       Catch ex As Exception
         For i = 0 To Lastfall.Rp
@@ -757,10 +757,10 @@ Public Class HbvTraeger
       ' EinzellastFall aufbringen in Laengsrichtung
       ' Da das die maximale Verformung ergeben muss
 
-      LastEinzelLast = New Einzellast(1, 10, Me.Stuetzweite / 2, False, Enums.KLED.kurz, 0, 1, 1, 1, "Einheitslast", Me.Stuetzweite, CInt(BalkenAchsAbstand))
+      LastEinzelLast = New Einzellast(1, 10, Me.Stuetzweite / 2, False, Enums.KLED.kurz, 0, 1, 1, 1, "Einheitslast", Me.Stuetzweite, BalkenAchsAbstand)
       ' Section forces for a single midspan load at t0 in the serviceability state, used only to
       ' read back the deflection.
-      Dim V_LastEinzelLast = New Statik.Verbundtraegerschnittgroessen(Me, CType(LastEinzelLast, Lastfall), Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
+      Dim V_LastEinzelLast = New Statik.Verbundtraegerschnittgroessen(Me, LastEinzelLast, Enums.Zeitpunkt.t0, Enums.Grenzzustand.Gebrauchstauglichkeit)
 
       'Hier den Wert in der Mitte des Trägers ermitteln
       Dim DurchbiegungMax As Double = V_LastEinzelLast.Durchbiegung(100)

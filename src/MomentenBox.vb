@@ -270,7 +270,7 @@ Public Class MomentenBox
             g.DrawLine(Stift, Rand_x, Rand_y, _
                 XBonde_x, XBonde_y + 3)
             g.DrawLine(Stift, Rand_x - 2, XBonde_y, Rand_x + 2, XBonde_y)
-            g.DrawString((Math.Ceiling(MaxWertFeld)).ToString("0.00"), Schriftart, Schriftfarbe, CInt(Rand_x - 20), CInt(XBonde_y - 5))
+            g.DrawString((Math.Ceiling(MaxWertFeld)).ToString("0.00"), Schriftart, Schriftfarbe, Rand_x - 20, XBonde_y - 5)
 
             'Ausgabe der Maxima
             Rand_y = bmp.Height - 40
@@ -413,7 +413,7 @@ Public Class MomentenBox
             g.DrawLine(Stift, Rand_x, Rand_y, _
                 XBonde_x, XBonde_y + 3)
             g.DrawLine(Stift, Rand_x - 2, XBonde_y, Rand_x + 2, XBonde_y)
-            g.DrawString((Math.Ceiling(MaxWertFeld)).ToString("0.00"), Schriftart, Schriftfarbe, CInt(Rand_x - 20), CInt(XBonde_y - 5))
+            g.DrawString((Math.Ceiling(MaxWertFeld)).ToString("0.00"), Schriftart, Schriftfarbe, Rand_x - 20, XBonde_y - 5)
 
             'Ausgabe der Maxima
             Rand_y = TargetPicSize.Height - 120

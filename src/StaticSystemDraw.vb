@@ -121,7 +121,7 @@ Public Class StaticSystemDraw
 		GraphWS.FillPath(brush_beton, p1_Lager)
 
 		' The label is Stuetzweite / 1000 with " m", so 5000 gives "5.00 m".
-		MaszLinie.show(GraphWS, cfont, CInt(Hargin), CInt(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe)), CInt(Hargin + scale * HBV.Stuetzweite), CInt(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe)), (HBV.Stuetzweite / 1000).ToString("0.00") + " m", MaszLinie.Place.Unten, 10, Color.Black)
+		MaszLinie.show(GraphWS, cfont, Hargin, CInt(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe)), CInt(Hargin + scale * HBV.Stuetzweite), CInt(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe)), (HBV.Stuetzweite / 1000).ToString("0.00") + " m", MaszLinie.Place.Unten, 10, Color.Black)
 		GraphWS.DrawString("A", cfont, Brushes.Black, CSng(Hargin), CSng(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe) + 10))
 		GraphWS.DrawString("C", cfont, Brushes.Black, CSng(Hargin + scale * HBV.Stuetzweite), CSng(Vargin + scale * (HBV.BetonPlatte.Plattendicke + HBV.Schalungsdicke + HBV.Holzbalken.Balkenhoehe) + 10))
 		If HBV.InnenLager1.Lager_Existiert = True Then
@@ -188,7 +188,7 @@ Public Class StaticSystemDraw
 			merkx = 0
 			merky = 0
 			Using fontAbspriessung As New System.Drawing.Font("Arial", 10, FontStyle.Bold)
-				GraphWS.DrawString(String_Abspriessung, fontAbspriessung, Brushes.Red, merkx, CInt(merky + 5))
+				GraphWS.DrawString(String_Abspriessung, fontAbspriessung, Brushes.Red, merkx, merky + 5)
 			End Using
 
 		End If

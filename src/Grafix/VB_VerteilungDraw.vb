@@ -262,7 +262,7 @@ Public Class VB_VerteilungDraw
 
             ' The count is screws along the beam times Verbinderreihen times 2. Example: 30 screws
             ' and 2 rows give 120.
-            anz = (CInt(SchraubenReihe.Count)) * ((Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen) * 2)
+            anz = SchraubenReihe.Count * ((Hbv.Schubfuge.VerbinderSpalte.Verbinderreihen) * 2)
 
             .DrawString(Sprachdaten.Lbl_Verbinder_BeschriftungaktuelleAnzahl & " " & anz.ToString("0"), fontBeschriftungGross, brushBeschriftung, 0, 0)
 

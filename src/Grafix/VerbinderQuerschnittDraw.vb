@@ -226,9 +226,9 @@ Namespace Grafix
             'Obere Totalbreite
             MaszLinie1.show(g, Font, Point.X, Point.Y, Point.X + Scale * HBV.BetonPlatte.EffPlattenbreite, Point.Y, HBV.BetonPlatte.EffPlattenbreite.ToString, MaszLinie.Place.Oben, 30, Color.Black)
             'Plattendicke
-            MaszLinie1.show(g, Font, Point.X + Scale * HBV.BetonPlatte.EffPlattenbreite, Point.Y, Point.X + Scale * HBV.BetonPlatte.EffPlattenbreite, Point.Y + Scale * HBV.BetonPlatte.Plattendicke, CStr(Format(HBV.BetonPlatte.Plattendicke, "0")), MaszLinie.Place.Rechts, 3, Color.Black)
+            MaszLinie1.show(g, Font, Point.X + Scale * HBV.BetonPlatte.EffPlattenbreite, Point.Y, Point.X + Scale * HBV.BetonPlatte.EffPlattenbreite, Point.Y + Scale * HBV.BetonPlatte.Plattendicke, Format(HBV.BetonPlatte.Plattendicke, "0"), MaszLinie.Place.Rechts, 3, Color.Black)
             'Schalungsdicke
-            MaszLinie1.show(g, Font, Point.X, Point.Y + Scale * HBV.BetonPlatte.Plattendicke, Point.X, Point.Y + Scale * (HBV.Schalungsdicke + HBV.BetonPlatte.Plattendicke), CStr(Format(HBV.Schalungsdicke, "0")), MaszLinie.Place.Rechts, 0, Color.Black)
+            MaszLinie1.show(g, Font, Point.X, Point.Y + Scale * HBV.BetonPlatte.Plattendicke, Point.X, Point.Y + Scale * (HBV.Schalungsdicke + HBV.BetonPlatte.Plattendicke), Format(HBV.Schalungsdicke, "0"), MaszLinie.Place.Rechts, 0, Color.Black)
 
             'Erste Bemaßung
             'Start
@@ -248,7 +248,7 @@ Namespace Grafix
                 Start.X = ptEnd.X
                 ptEnd.X = ptEnd.X + Scale * 20
                 Start.Y = ptEnd.Y
-                MaszLinie.show(g, Font, Start.X, Start.Y, ptEnd.X, ptEnd.Y, CStr(20), MaszLinie.Place.Unten, DuSch, Color.Black)
+                MaszLinie.show(g, Font, Start.X, Start.Y, ptEnd.X, ptEnd.Y, "20", MaszLinie.Place.Unten, DuSch, Color.Black)
                 'Abstand Du
                 Start.X = ptEnd.X
                 ptEnd.X = ptEnd.X + Scale * _du
@@ -259,7 +259,7 @@ Namespace Grafix
             Start.X = ptEnd.X
             ptEnd.X = ptEnd.X + Scale * 20
             Start.Y = ptEnd.Y
-            MaszLinie.show(g, Font, Start.X, Start.Y, ptEnd.X, ptEnd.Y, CStr(20), MaszLinie.Place.Unten, DuSch, Color.Black)
+            MaszLinie.show(g, Font, Start.X, Start.Y, ptEnd.X, ptEnd.Y, "20", MaszLinie.Place.Unten, DuSch, Color.Black)
             'Abstand e1
             Start.X = ptEnd.X
             ptEnd.X = ptEnd.X + Scale * _e1
