@@ -23,7 +23,6 @@ Public Class VerbinderQuerschnittDippelDraw
             Dim PenLinien As New Pen(Color.Black)
             Dim PenLinien_dick As New Pen(Color.Black, 3)
             Dim WinkelFont As New Font("Arial", 7)
-            Dim Maszlinie As New MaszLinie
 
             ' A span of 0 is replaced by 1 on the caller's object, not on a copy.
             If HBV.Stuetzweite = 0 Then
