@@ -87,11 +87,9 @@ Public Class Deflection
         Captionlabel.Text = caption
 
         Dim Labelbrush As Brush = New SolidBrush(Color.Black)
-        Dim LabelbrushBlue As Brush = New SolidBrush(Color.Blue)
         Dim PolygonBrush As Brush = New SolidBrush(PolCol)
         Dim Labelpen As Pen = New Pen(Color.Black)
 
-        Dim LabelpenBlau As Pen = New Pen(Color.Blue)
         Dim Polygonhatch As Brush = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, PolCol, Color.Transparent)
         Dim PolygonPen As Pen = New Pen(PolCol)
 
@@ -184,11 +182,9 @@ Public Class Deflection
         drawFont.Dispose()
         strformat.Dispose()
         Labelbrush.Dispose()
-        LabelbrushBlue.Dispose()
         PolygonBrush.Dispose()
         Polygonhatch.Dispose()
         Labelpen.Dispose()
-        LabelpenBlau.Dispose()
         PolygonPen.Dispose()
         Return prevbmp
     End Function
@@ -204,11 +200,9 @@ Public Class Deflection
 
 
             Dim Labelbrush As Brush = New SolidBrush(Color.Black)
-            Dim LabelbrushBlue As Brush = New SolidBrush(Color.Blue)
             Dim PolygonBrush As Brush = New SolidBrush(PolCol)
             Dim Labelpen As Pen = New Pen(Color.Black)
 
-            Dim LabelpenBlau As Pen = New Pen(Color.Blue)
             Dim Polygonhatch As Brush = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, PolCol, Color.Transparent)
             Dim PolygonPen As Pen = New Pen(PolCol)
 
@@ -291,11 +285,9 @@ Public Class Deflection
             g.Dispose()
             strformat.Dispose()
             Labelbrush.Dispose()
-            LabelbrushBlue.Dispose()
             PolygonBrush.Dispose()
             Polygonhatch.Dispose()
             Labelpen.Dispose()
-            LabelpenBlau.Dispose()
             PolygonPen.Dispose()
         Catch ex As Exception
 

@@ -46,7 +46,6 @@ Public Class EtaPanel
         Dim g As Graphics = e.Graphics
         ' Erzeugt einen Pinsel mit schwarzer Farbe.
         Dim blackBrush As Brush = New SolidBrush(Color.Black)
-        Dim redPen As Pen = New Pen(Color.Black)
         Dim h As Integer = PictureBox1.Height
         ' Bar width is the percentage of the box width. 50 at a width of 232 gives 116 pixels.
         Dim w As Integer = CInt(Max(Min(wert, 100), 0) * PictureBox1.Width / 100)
@@ -74,7 +73,6 @@ Public Class EtaPanel
         g.DrawString(Inftext, drawFont, blackBrush, CInt(PictureBox1.Width / 2), 3, drawFormat)
         Balkenfarbe.Dispose()
         drawFormat.Dispose()
-        redPen.Dispose()
         blackBrush.Dispose()
 
     End Sub

@@ -129,10 +129,8 @@ Public Class GurtkraftBox
         g.Clear(Color.Transparent)
 
         Dim blackBrush As New SolidBrush(Color.Black)
-        Dim blueBrush As New SolidBrush(Color.Blue)
         Dim pol As New SolidBrush(PolCol)
         Dim blackPen As New Pen(Color.Black)
-        Dim bluePen As New Pen(Color.Blue)
         Dim polbrush As HatchBrush = New HatchBrush(HatchStyle.Vertical, PolCol, Color.Transparent)
         Dim polpen As Pen = New Pen(PolCol)
         Dim tl As New Pen(Color.Black)
@@ -222,10 +220,8 @@ Public Class GurtkraftBox
         End If
         g.Dispose()
         blackBrush.Dispose()
-        blueBrush.Dispose()
         pol.Dispose()
         blackPen.Dispose()
-        bluePen.Dispose()
         polbrush.Dispose()
         polpen.Dispose()
         tl.Dispose()
@@ -260,12 +256,10 @@ Public Class GurtkraftBox
         TargetPicSize.Height = TargetPicSize.Height / 0.08466666666666667
 
         Dim blackBrush As New SolidBrush(Color.Black)
-        Dim blueBrush As New SolidBrush(Color.Blue)
 
         pol = New SolidBrush(PolCol)
 
         Dim blackPen As New Pen(Color.Black)
-        Dim bluePen As New Pen(Color.Blue)
 
         polbrush = New HatchBrush(HatchStyle.Vertical, PolCol, Color.Transparent)
         polpen = New Pen(PolCol)
@@ -337,10 +331,8 @@ Public Class GurtkraftBox
         g.Dispose()
         f.Dispose()
         blackBrush.Dispose()
-        blueBrush.Dispose()
         pol.Dispose()
         blackPen.Dispose()
-        bluePen.Dispose()
         polbrush.Dispose()
         polpen.Dispose()
         format.Dispose()

@@ -166,10 +166,8 @@ Public Class MomentenBox
     Private Sub PicBxMomente_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBxMomente.Paint
         Dim Schriftfarbe As Brush
         Dim Stift As Pen
-        Dim Hilflinie As Pen
         Dim Schriftfarbe_Polygon As Brush
         Dim Stift_Polygon As Pen
-        Dim Schriftfarbe_hellblau As Brush
 
         ' A zero width or height makes the Bitmap constructor throw, and the empty Catch then
         ' skips all drawing for this pass.
@@ -186,10 +184,8 @@ Public Class MomentenBox
             g.Clear(Color.Transparent)
 
             Schriftfarbe = New SolidBrush(Color.Black)
-            Schriftfarbe_hellblau = New SolidBrush(Color.Blue)
             Schriftfarbe_Polygon = New SolidBrush(PolCol)
             Stift = New Pen(Color.Black)
-            Hilflinie = New Pen(Color.Blue)
 
 
             Dim Schraffur As Brush = New System.Drawing.Drawing2D.HatchBrush( _
@@ -289,10 +285,8 @@ Public Class MomentenBox
 
             g.Dispose()
             Schriftfarbe.Dispose()
-            Schriftfarbe_hellblau.Dispose()
             Schriftfarbe_Polygon.Dispose()
             Stift.Dispose()
-            Hilflinie.Dispose()
             Schraffur.Dispose()
             Stift_Polygon.Dispose()
             NachweisPunkt.Dispose()
@@ -321,16 +315,12 @@ Public Class MomentenBox
 
         Dim Schriftfarbe As Brush
         Dim Stift As Pen
-        Dim Hilflinie As Pen
         Dim Schriftfarbe_Polygon As Brush
         Dim Stift_Polygon As Pen
-        Dim Schriftfarbe_hellblau As Brush
 
         Schriftfarbe = New SolidBrush(Color.Black)
-        Schriftfarbe_hellblau = New SolidBrush(Color.Blue)
         Schriftfarbe_Polygon = New SolidBrush(PolCol)
         Stift = New Pen(Color.Black)
-        Hilflinie = New Pen(Color.Blue)
 
         Dim Schraffur As Brush = New System.Drawing.Drawing2D.HatchBrush( _
                              System.Drawing.Drawing2D.HatchStyle.Vertical, PolCol, _
@@ -427,10 +417,8 @@ Public Class MomentenBox
         g.Dispose()
         Schriftart.Dispose()
         Schriftfarbe.Dispose()
-        Schriftfarbe_hellblau.Dispose()
         Schriftfarbe_Polygon.Dispose()
         Stift.Dispose()
-        Hilflinie.Dispose()
         Schraffur.Dispose()
         Stift_Polygon.Dispose()
         s.Dispose()

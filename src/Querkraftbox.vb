@@ -124,8 +124,6 @@ Public Class Querkraftbox
         Dim NullPunkt As Integer
         Dim schwarzerPinsel As System.Drawing.Brush
         Dim schwarzerStift As System.Drawing.Pen
-        Dim blauerPinsel As System.Drawing.Brush
-        Dim blauerStift As System.Drawing.Pen
         Dim RechteckMasse As System.Drawing.RectangleF
 
         Dim ysf As System.Drawing.StringFormat
@@ -138,10 +136,8 @@ Public Class Querkraftbox
         Dim Kreuzschraff As System.Drawing.Brush
 
         schwarzerPinsel = New SolidBrush(Drawing.Color.Black)
-        blauerPinsel = New SolidBrush(Drawing.Color.Blue)
         pr = New SolidBrush(PolCol)
         schwarzerStift = New Pen(Drawing.Color.Black)
-        blauerStift = New Pen(Drawing.Color.Blue)
         Kreuzschraff = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, PolCol, Color.Transparent)
         wr = New Pen(PolCol)
         fnt = Font
@@ -254,10 +250,8 @@ Public Class Querkraftbox
         ysf.Dispose()
         wr.Dispose()
         Kreuzschraff.Dispose()
-        blauerStift.Dispose()
         schwarzerStift.Dispose()
         pr.Dispose()
-        blauerPinsel.Dispose()
         schwarzerPinsel.Dispose()
         g.Dispose()
     End Sub
@@ -287,8 +281,6 @@ Public Class Querkraftbox
         Dim NullPunkt As Integer
         Dim schwarzerPinsel As System.Drawing.Brush
         Dim schwarzerStift As System.Drawing.Pen
-        Dim blauerPinsel As System.Drawing.Brush
-        Dim blauerStift As System.Drawing.Pen
         Dim RechteckMasse As System.Drawing.RectangleF
 
         Dim ysf As System.Drawing.StringFormat
@@ -301,10 +293,8 @@ Public Class Querkraftbox
         Dim Kreuzschraff As System.Drawing.Brush
 
         schwarzerPinsel = New SolidBrush(Drawing.Color.Black)
-        blauerPinsel = New SolidBrush(Drawing.Color.Blue)
         pr = New SolidBrush(PolCol)
         schwarzerStift = New Pen(Drawing.Color.Black)
-        blauerStift = New Pen(Drawing.Color.Blue)
         Kreuzschraff = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, PolCol, Color.Transparent)
         wr = New Pen(PolCol)
         ' The fixed font, the wider pen and the longer tick marks below are sized for the larger
@@ -393,10 +383,8 @@ Public Class Querkraftbox
         fnt.Dispose()
         wr.Dispose()
         Kreuzschraff.Dispose()
-        blauerStift.Dispose()
         schwarzerStift.Dispose()
         pr.Dispose()
-        blauerPinsel.Dispose()
         schwarzerPinsel.Dispose()
         g.Dispose()
 

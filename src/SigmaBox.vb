@@ -156,7 +156,6 @@ Partial Public Class Sigmabox
             Dim pen As New Pen(Color.Black)
             Dim penbackg As New Pen(PicBx.BackColor)
             Dim penaxis As New Pen(Color.Black)
-            Dim font As Font = Me.Font
             Dim sig(3), b, h As Double
             Dim plg(4) As Drawing.Point
             Dim rect As New RectangleF(0, 0, bmp.Width - 5, bmp.Height - 5)

@@ -22,10 +22,7 @@ Public Class StaticSystemDraw
 		Dim Abspriessung As Double
 		Dim merkx, merky As Integer
 		Dim GraphWS As Graphics
-		Dim PenSch As Pen
-		Dim Lager As System.Drawing.Drawing2D.GraphicsPath
 		Dim t As MaszLinie
-		Dim spsmoothpen As Pen
 
 		GraphWS = Graphics
 		GraphWS.TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
@@ -35,10 +32,8 @@ Public Class StaticSystemDraw
         brush_beton = New SolidBrush(Color.Black)
         brush_grau = New SolidBrush(Color.Gray)
         stift = New Pen(Color.Black)
-		PenSch = New Pen(Color.Red)
 		virgin = New Pen(Color.Blue)
 		Balkonergaenzung = New Pen(Color.Blue, 2)
-		spsmoothpen = New Pen(Color.Red, 2)
 		brushrot = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, Color.Red, Color.Transparent)
 		brushblau = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Vertical, Color.Blue, Color.Transparent)
 
@@ -88,7 +83,6 @@ Public Class StaticSystemDraw
 
 		p1_head = New System.Drawing.Drawing2D.GraphicsPath
 		p1_Lager = New System.Drawing.Drawing2D.GraphicsPath
-		Lager = New System.Drawing.Drawing2D.GraphicsPath
 		Ersatzstab = New System.Drawing.Drawing2D.GraphicsPath
 
 		'lager 1
@@ -200,14 +194,11 @@ Public Class StaticSystemDraw
 		brushrot.Dispose()
 		brushblau.Dispose()
 		stift.Dispose()
-		PenSch.Dispose()
 		virgin.Dispose()
 		Balkonergaenzung.Dispose()
-		spsmoothpen.Dispose()
 		cfont.Dispose()
 		p1_head.Dispose()
 		p1_Lager.Dispose()
-		Lager.Dispose()
 		Ersatzstab.Dispose()
 
 	End Sub

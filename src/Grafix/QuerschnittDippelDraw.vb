@@ -18,12 +18,9 @@ Namespace Grafix
             G.Clear(Color.White)
 
             Dim HolzFarbe As New SolidBrush(Color.BurlyWood)
-            Dim SchriftFarbe As New SolidBrush(Color.Black)
             Dim HintergrundFarbe As New SolidBrush(Color.Gray)
-            Dim BalkenFarbe As New SolidBrush(Color.SaddleBrown)
 
             Dim RahmenStift As New Pen(Color.Black)
-            Dim RahmenStiftDick As New Pen(Color.Black, 3)
 
             Dim SchriftA As New Font("Arial", 7)
 
@@ -160,11 +157,8 @@ Namespace Grafix
                             Color.Black)
 
             HolzFarbe.Dispose()
-            SchriftFarbe.Dispose()
             HintergrundFarbe.Dispose()
-            BalkenFarbe.Dispose()
             RahmenStift.Dispose()
-            RahmenStiftDick.Dispose()
             SchriftA.Dispose()
 
         End Sub

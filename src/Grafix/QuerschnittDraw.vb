@@ -21,31 +21,24 @@ Namespace Grafix
         Public Sub Draw(ByVal HBV As HbvTraeger, ByVal TargetPicSize As Size, ByVal Graphics As Graphics)
             Dim g As Graphics = Graphics
             Dim BetonLeft As PointF
-            Dim PenBlack As Pen
-            Dim TextFormat As StringFormat
             Dim Font As Font
             Dim Point As Point
             Dim Scale As Double
             Dim BetonTop As PointF
-            Dim TextFill As Brush
             Dim BetonFill As Brush
             Dim BetonBorder As Pen
             Dim HolzTop As PointF
             Dim HolzFill As Brush
             Dim SchalungFill As Brush
-            Dim HolzBorder As Pen
             Dim MaszLinie1 As MaszLinie
 
-            Dim PenBewehrung As Pen
             g.TextRenderingHint = System.Drawing.Text.TextRenderingHint.ClearTypeGridFit
             g.Clear(Color.White)
 
             HolzFill = New SolidBrush(Color.BurlyWood)
-            TextFill = New SolidBrush(Color.Black)
             BetonFill = New SolidBrush(Color.Gray)
             SchalungFill = New SolidBrush(Color.SaddleBrown)
             BetonBorder = New Pen(Color.Black)
-            PenBewehrung = New Pen(Color.Black, 3)
             Font = New Font("Arial", 7)
             MaszLinie1 = New MaszLinie
 
@@ -114,11 +107,9 @@ Namespace Grafix
             MaszLinie.show(g, Font, BetonLeft.X, BetonLeft.Y, BetonLeft.X, BetonLeft.Y + Scale * HBV.Holzbalken.Balkenhoehe, HBV.Holzbalken.Balkenhoehe.ToString, MaszLinie.Place.Rechts, 30, Color.Black)
 
             HolzFill.Dispose()
-            TextFill.Dispose()
             BetonFill.Dispose()
             SchalungFill.Dispose()
             BetonBorder.Dispose()
-            PenBewehrung.Dispose()
             Font.Dispose()
         End Sub
 

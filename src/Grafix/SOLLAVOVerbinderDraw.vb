@@ -42,7 +42,6 @@ Namespace Grafix
             _gfx.ScaleTransform(Scale, ScaleLenght * Scale)
             _gfx.RotateTransform(Winkel)
 
-            Dim PenAussen As New Pen(Farbe)
 
             Dim BrushInnen As New SolidBrush(Farbe)
 
@@ -161,7 +160,6 @@ Namespace Grafix
             ' call.
             _gfx.ResetTransform()
 
-            PenAussen.Dispose()
             BrushInnen.Dispose()
 
         End Sub

@@ -31,7 +31,6 @@ Public Class SOLLAVOVerbinderDraw_VB165
         _gfx.RotateTransform(Winkel)
 
         Dim BrushColor As SolidBrush
-		Dim PenColor As Pen = New Pen(Farbe)
 
 		'brush color
         BrushColor = New SolidBrush(Farbe)
@@ -149,7 +148,6 @@ Public Class SOLLAVOVerbinderDraw_VB165
         ' Reset states
         _gfx.ResetTransform()
         BrushColor.Dispose()
-        PenColor.Dispose()
 
 
     End Sub

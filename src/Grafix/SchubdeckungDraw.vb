@@ -65,11 +65,9 @@ Namespace Grafix
                 Dim rect As New RectangleF()
 
                 Dim brushHolzHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.BurlyWood))
-                Dim brushSchwarz As Brush = New SolidBrush(Color.Black)
                 Dim brushZustand As Brush = New SolidBrush(Color.Red)
                 Dim brushText As Brush = New SolidBrush(Color.Black)
                 Dim brushBetonHintergrund As Brush = New SolidBrush(Color.FromArgb(20, Color.Gray))
-                Dim brushHolzbalken As Brush = New SolidBrush(Color.SaddleBrown)
                 Dim hatchSchubabstützung As Drawing2D.HatchBrush = New Drawing2D.HatchBrush(Drawing2D.HatchStyle.DashedHorizontal, Color.Black)
                 Dim penSchwarz As Pen = New Pen(Color.Black)
                 Dim penSchubfuge As Pen = New Pen(hatchSchubabstützung)
@@ -377,11 +375,9 @@ Namespace Grafix
 
                 fontEinteilung.Dispose()
                 brushHolzHintergrund.Dispose()
-                brushSchwarz.Dispose()
                 brushZustand.Dispose()
                 brushText.Dispose()
                 brushBetonHintergrund.Dispose()
-                brushHolzbalken.Dispose()
                 penSchwarz.Dispose()
                 penSchubfuge.Dispose()
                 hatchSchubabstützung.Dispose()

@@ -16,7 +16,6 @@ Public Class StbQuerschnittDraw
         Dim Punkt1Beton As Point
         Dim schbrush As Brush
 
-        Dim Dicke As Pen
         Dim t As MaszLinie
 
 
@@ -29,7 +28,6 @@ Public Class StbQuerschnittDraw
         brush_grau = New SolidBrush(Color.Gray)
         schbrush = New SolidBrush(Color.SaddleBrown)
         stift = New Pen(Color.Black)
-        Dicke = New Pen(Color.Black, 3)
         cfont = New Font("Arial", 7)
         t = New MaszLinie
 
@@ -75,7 +73,6 @@ Public Class StbQuerschnittDraw
 		brush_grau.Dispose()
 		schbrush.Dispose()
 		stift.Dispose()
-		Dicke.Dispose()
 		cfont.Dispose()
 
 	End Sub

@@ -16,9 +16,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             .TextRenderingHint = Drawing.Text.TextRenderingHint.ClearTypeGridFit
             .Clear(Color.White)
             Dim DippelbaumFarbe As Drawing.Brush = New Drawing.SolidBrush(Color.BurlyWood)
-            Dim StahlbetonFarbe As Drawing.Brush = New Drawing.SolidBrush(Color.Black)
             Dim BetonFarbe As Brush = New SolidBrush(Color.Gray)
-            Dim BlindBodenFarbe As Brush = New SolidBrush(Color.SaddleBrown)
 
 
             Dim p As New Drawing.Pen(Color.Black)
@@ -237,9 +235,7 @@ Public Class VerbinderQuerschnittDippelBSDraw
             End If
 
             DippelbaumFarbe.Dispose()
-            StahlbetonFarbe.Dispose()
             BetonFarbe.Dispose()
-            BlindBodenFarbe.Dispose()
             p.Dispose()
             pd.Dispose()
             Font.Dispose()

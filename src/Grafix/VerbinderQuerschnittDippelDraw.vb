@@ -15,10 +15,8 @@ Public Class VerbinderQuerschnittDippelDraw
             .Clear(Color.White)
 
             Dim BrushBauteil As New SolidBrush(Color.BurlyWood)
-            Dim Brushtext As New SolidBrush(Color.Black)
 
             Dim Brushbackground As New SolidBrush(Color.Gray)
-            Dim Brushbackground_verbinder As New SolidBrush(Color.SaddleBrown)
 
             Dim PenLinien As New Pen(Color.Black)
             Dim PenLinien_dick As New Pen(Color.Black, 3)

@@ -27,7 +27,6 @@ Namespace Grafix
             ' CInt to whole pixels.
             Dim g As Graphics = Graphics
             Dim BetonLeft As PointF
-            Dim PenBlack As Pen
             Dim TextFormat As StringFormat
             Dim Font As Font
             Dim Point As Point
@@ -39,7 +38,6 @@ Namespace Grafix
             Dim HolzTop As PointF
             Dim HolzFill As Brush
             Dim SchalungFill As Brush
-            Dim HolzBorder As Pen
             Dim MaszLinie1 As MaszLinie
             Dim ptEnd As PointF
             Dim Str As String
