@@ -156,7 +156,7 @@ Partial Public Class Sigmabox
             Dim pen As New Pen(Color.Black)
             Dim penbackg As New Pen(PicBx.BackColor)
             Dim penaxis As New Pen(Color.Black)
-            Dim sig(3), b, h As Double
+            Dim sig(3) As Double
             Dim plg(4) As Drawing.Point
             Dim rect As New RectangleF(0, 0, bmp.Width - 5, bmp.Height - 5)
             Dim strf As New StringFormat
@@ -298,7 +298,7 @@ Partial Public Class Sigmabox
         Dim brushbv As Brush = New HatchBrush(HatchStyle.Vertical, PolColB, Color.Transparent)
         Dim pen As New Pen(Color.Black)
         Dim penbackg As New Pen(Color.White)
-        Dim sig(3), b, h As Double
+        Dim sig(3) As Double
         Dim plg(4) As Drawing.Point
 
         Dim penaxis As New Pen(Color.Black)

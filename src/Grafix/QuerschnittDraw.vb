@@ -24,10 +24,8 @@ Namespace Grafix
             Dim Font As Font
             Dim Point As Point
             Dim Scale As Double
-            Dim BetonTop As PointF
             Dim BetonFill As Brush
             Dim BetonBorder As Pen
-            Dim HolzTop As PointF
             Dim HolzFill As Brush
             Dim SchalungFill As Brush
             Dim MaszLinie1 As MaszLinie

@@ -35,7 +35,6 @@ Namespace Grafix
             Dim TextFill As Brush
             Dim BetonFill As Brush
             Dim BetonBorder As Pen
-            Dim HolzTop As PointF
             Dim HolzFill As Brush
             Dim SchalungFill As Brush
             Dim MaszLinie1 As MaszLinie
