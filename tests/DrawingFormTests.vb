@@ -167,6 +167,15 @@ Public Class DrawingFormTests
                                 If DrawingTests.Dunkel(dippel.GetPixel(x, unten + 2)) AndAlso Not DrawingTests.Dunkel(dippel.GetPixel(x - 1, unten + 2)) Then striche += 1
                             Next
                             Assert.True(striche > 3)
+                            ' Right of the strip, above its bottom edge, only the slab thickness
+                            ' dimension is drawn.
+                            Dim rechts = 0
+                            For x = DrawingTests.Spalten(dippel, unten, unten, AddressOf DrawingTests.Dunkel).Item2 + 5 To dippel.Width - 1
+                                For y = 0 To unten
+                                    If DrawingTests.Dunkel(dippel.GetPixel(x, y)) Then rechts += 1
+                                Next
+                            Next
+                            Assert.True(rechts > 20)
                         End Sub)
     End Sub
 

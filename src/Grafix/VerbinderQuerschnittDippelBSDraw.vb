@@ -53,7 +53,6 @@ Public Class VerbinderQuerschnittDippelBSDraw
             .FillRectangle(BetonFarbe, xKoord + 1, yKoord + 1, CInt(scale * 1000.0) - 1, CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
 
             ML.show(Graphics, Font, xKoord, yKoord, xKoord + scale * 1000.0, yKoord, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)
-            ML.show(Graphics, Font, xKoord + scale * 1000.0, yKoord, xKoord + scale * 1000.0, yKoord + scale * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString(), MaszLinie.Place.Rechts, 20, Color.Black)
 
             Dim DippelbaumPoint As New ArrayList
             'Dippelbaumquerschnitt einzeln vom linken Rand bis rechten Rand zeichnen
@@ -143,6 +142,8 @@ Public Class VerbinderQuerschnittDippelBSDraw
 
                 .DrawRectangle(p, New Rectangle(Ursprung.X, Ursprung.Y, CInt(scale * 1000.0), CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
             End If
+            ' The slab thickness is dimensioned right of the strip, so it comes after the masks.
+            ML.show(Graphics, Font, Ursprung.X + scale * 1000.0, Ursprung.Y, Ursprung.X + scale * 1000.0, Ursprung.Y + scale * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString(), MaszLinie.Place.Rechts, 20, Color.Black)
             'Brandschutzschicht berechnen
             Dim brandschutz As New Brandschutz(HBV)
             'Brandbereich

@@ -43,7 +43,6 @@ Public Class VerbinderQuerschnittDippelDraw
             ' The fill is inset by one pixel so the black outline stays visible.
             .FillRectangle(Brushbackground, PosX + 1, PosY + 1, CInt(scale * 1000) - 1, CInt(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)) - 1)
             MaszLinie.show(Graphics, WinkelFont, PosX, PosY, PosX + scale * 1000, PosY, "b = 1000 mm", MaszLinie.Place.Oben, 20, Color.Black)
-            MaszLinie.show(Graphics, WinkelFont, PosX + scale * 1000, PosY, PosX + scale * 1000, PosY + scale * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
 
             ' Zeichne mittels for schleife soviel balken bis die werte größer als 1m
             'Liste von Eckpunkten erstellen
@@ -139,6 +138,8 @@ Public Class VerbinderQuerschnittDippelDraw
                 .FillRectangle(New SolidBrush(Color.WhiteSmoke), New RectangleF(0, QuerschnittsOrigin.Y + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)), TargetPicSize.Width, (TargetPicSize.Height - QuerschnittsOrigin.Y) + CSng(scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe))))
                 .DrawRectangle(PenLinien, New Rectangle(QuerschnittsOrigin.X, QuerschnittsOrigin.Y, scale * 1000, scale * (HBV.BetonPlatte.Plattendicke + HBV.Holzbalken.Balkenhoehe)))
             End If
+            ' The slab thickness is dimensioned right of the strip, so it comes after the masks.
+            MaszLinie.show(Graphics, WinkelFont, QuerschnittsOrigin.X + scale * 1000, QuerschnittsOrigin.Y, QuerschnittsOrigin.X + scale * 1000, QuerschnittsOrigin.Y + scale * HBV.BetonPlatte.Plattendicke, HBV.BetonPlatte.Plattendicke.ToString, MaszLinie.Place.Rechts, 20, Color.Black)
             Dim X1, Y1 As Integer
             'Holzbalken skizzieren und bemaßen
             PosX = QuerschnittsOrigin.X - CInt(scale * 0.5 * (Ceiling(1000 / HBV.Holzbalken.Balkenbreite) * HBV.Holzbalken.Balkenbreite - 1000))
