@@ -57,7 +57,7 @@ Partial Public Class MainForm
         '
         Me.Kategorie.HeaderText = "Kategorie"
         Me.Kategorie.Name = "Kategorie"
-        Me.Kategorie.Width = Me.Rechenpunkte
+        Me.Kategorie.Width = 200
         '
         'psi0
         '
