@@ -268,6 +268,7 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(Laengsschnitt, 0, 0)
         Grafik.Dispose()
         print_Grafik.Dispose()
+        Laengsschnitt.Dispose()
     End Sub
 
     Private Sub PicBox_Belastung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Belastung.Paint
@@ -283,6 +284,9 @@ Partial Public Class MainForm
         Zeichner.Draw(HbvTraeger, LastGrafik.Size, Grafik)
         Zeichner.Draw(HbvTraeger, print_LastGrafik.Size, print_Grafik)
         e.Graphics.DrawImage(LastGrafik, 0, 0)
+        Grafik.Dispose()
+        print_Grafik.Dispose()
+        LastGrafik.Dispose()
     End Sub
 
     Private Sub PicBox_Verbinderanordnung_Paint(sender As Object, e As PaintEventArgs) Handles PicBox_Verbinderanordnung.Paint
@@ -308,6 +312,7 @@ Partial Public Class MainForm
         Grafik.Dispose()
         print_Grafik.Dispose()
         plot_Grafik.Dispose()
+        VB_Anordnung.Dispose()
         ' The count is read only after all three Draw calls, so it is the value the drawer left
         ' after the plot-size drawing.
         Lbl_Verbinder_aktuelleAnzahl.Text = Zeichner.VerbinderStueckzahl.ToString("0")
@@ -330,6 +335,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_ohneVB.Size, Grafik)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_ohneVB.Size, print_Grafik)
             e.Graphics.DrawImage(Querschnitt_ohneVB, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_ohneVB.Dispose()
         Else
             Querschnitt_ohneVB = New Bitmap(PicBox_SystemQuerschnitt.Width, PicBox_SystemQuerschnitt.Height)
             print_Querschnitt_ohneVB = New Bitmap(Seitenbreite, PicBox_SystemQuerschnitt.Height * 2)
@@ -343,6 +351,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_ohneVB.Size, Grafik)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_ohneVB.Size, print_Grafik)
             e.Graphics.DrawImage(Querschnitt_ohneVB, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_ohneVB.Dispose()
         End If
 
     End Sub
@@ -363,6 +374,7 @@ Partial Public Class MainForm
         e.Graphics.DrawImage(VB_Schubdeckung, 0, 0)
         Grafik.Dispose()
         print_Grafik.Dispose()
+        VB_Schubdeckung.Dispose()
     End Sub
 
     Private Sub PictureBox_Verbinder_Queschnitt_Paint(sender As Object, e As PaintEventArgs) Handles PictureBox_Verbinder_Queschnitt.Paint
@@ -379,6 +391,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_mitVB.Size, Grafik)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_mitVB.Size, print_Grafik)
             e.Graphics.DrawImage(Querschnitt_mitVB, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_mitVB.Dispose()
         Else
             Querschnitt_mitVB = New Bitmap(PictureBox_Verbinder_Queschnitt.Width, PictureBox_Verbinder_Queschnitt.Height)
             print_Querschnitt_mitVB = New Bitmap(Seitenbreite, PictureBox_Verbinder_Queschnitt.Height * 5)
@@ -392,6 +407,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_mitVB.Size, Grafik)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_mitVB.Size, print_Grafik)
             e.Graphics.DrawImage(Querschnitt_mitVB, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_mitVB.Dispose()
         End If
     End Sub
 
@@ -410,6 +428,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwiderstand)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwiderstand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_BS.Dispose()
         Else
             Querschnitt_BS = New Bitmap(PictureBox_BS_ideellerRestquerschnitt.Width, PictureBox_BS_ideellerRestquerschnitt.Height)
             print_Querschnitt_BS = New Bitmap(Seitenbreite, PictureBox_BS_ideellerRestquerschnitt.Height * 5)
@@ -423,6 +444,9 @@ Partial Public Class MainForm
             Zeichner.Draw(HbvTraeger, Querschnitt_BS.Size, Grafik, HbvTraeger.Feuerwiderstand)
             Zeichner.Draw(HbvTraeger, print_Querschnitt_BS.Size, print_Grafik, HbvTraeger.Feuerwiderstand)
             e.Graphics.DrawImage(Querschnitt_BS, 0, 0)
+            Grafik.Dispose()
+            print_Grafik.Dispose()
+            Querschnitt_BS.Dispose()
         End If
 
     End Sub
@@ -452,6 +476,9 @@ Partial Public Class MainForm
         Zeichner.Draw(HbvTraeger, StahlbetonGrafik.Size, Grafik)
         Zeichner.Draw(HbvTraeger, print_StahlbetonGrafik.Size, print_Grafik)
         e.Graphics.DrawImage(StahlbetonGrafik, 0, 0)
+        Grafik.Dispose()
+        print_Grafik.Dispose()
+        StahlbetonGrafik.Dispose()
 
     End Sub
 

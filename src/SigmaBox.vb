@@ -137,8 +137,9 @@ Partial Public Class Sigmabox
 
     Private Sub PicBx_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PicBx.Paint
         Try
-            ' A new bitmap is created on every paint. Grafik returns the one from the last paint,
-            ' and Nothing before the first.
+            ' A new bitmap is created on every paint and the previous one is released. Grafik
+            ' returns the one from the last paint, and Nothing before the first.
+            If bmp IsNot Nothing Then bmp.Dispose()
             bmp = New Bitmap(PicBx.Width, PicBx.Height)
             LblBezeichnung.Text = Caption
             LblBezeichnung.BackColor = PicBx.BackColor
