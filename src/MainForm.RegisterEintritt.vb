@@ -320,10 +320,10 @@ Partial Public Class MainForm
             Next
 
 
-            ' Any non-numeric field aborts with a message. At that point the arrays are already
-            ' zeroed, Deckungslinie is not reassigned, and Flag_StuetzbewehrungGesetzt is left
-            ' unchanged.
-            If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) Then
+            ' Any non-numeric field, zs1 included, aborts with a message. At that point the arrays
+            ' are already zeroed, Deckungslinie is not reassigned, and Flag_StuetzbewehrungGesetzt is
+            ' left unchanged.
+            If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) AndAlso IsNumeric(Tbx_zs1.Text) Then
                 As1 = Max(0, CSng(Tbx_Stuetzbewehrung_As1.Text))
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
@@ -424,7 +424,7 @@ Partial Public Class MainForm
             ' its value unless the new input for it is larger.
             punktAbstand = HbvTraeger.Stuetzweite / Rechenpunkte
 
-            If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) Then
+            If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) AndAlso IsNumeric(Tbx_zs1.Text) Then
                 As1 = Max(0, CSng(Tbx_Stuetzbewehrung_As1.Text))
             Else
                 MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)

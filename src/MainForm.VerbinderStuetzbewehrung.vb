@@ -241,6 +241,11 @@ Partial Public Class MainForm
       Dim zs As Double
 
 
+      ' The comparisons below throw on empty or non-numeric text.
+      If Not IsNumeric(Tbx_zs1.Text) Then
+         MsgBox(Sprache.EM_NotNumeric, 64)
+         Exit Sub
+      End If
       'Fehlermeldung wenn Zustand I sein soll aber sine negative Risshöhe eingegeben wird
       If Tbx_zs1.Text < 0 Then Tbx_zs1.Text = (0).ToString("0.0")
       ' zs1 is kept between 0 and h/2, so Lp stays between h/2 and h.
@@ -277,7 +282,7 @@ Partial Public Class MainForm
          b.Berechnen_EC2()
 
          ' Leaving here stores no ErfStuetzBew and leaves Flag_StuetzbewehrungBerechnet False, so
-         ' the previous curve stays.
+         ' the previous curve stays and the button stays orange.
          If b.Druckbewehrung_erforderlich Then Exit Sub
 
          MEd_too = Math.Abs(HbvTraeger.LFK_Tragfaehigkeit.MassgebendeKombinationBeton.Schnittgroessen_too(i).Moment_Beton)
@@ -323,8 +328,9 @@ Partial Public Class MainForm
       CurveErfAs.CalcTurningPoints()
       CurveErfAs.PicBoxCurve.Refresh()
 
-      ' Takes the colour of the other button, clearing the orange set when zs1 changes.
-      ZustandI_Btn_Berechnung.BackColor = Btn_Stuetzbewehrung_As_uebernehmen.BackColor
+      ' Takes the colour of the other button, clearing the orange set when zs1 changes, once the
+      ' reinforcement is calculated.
+      If Flag_StuetzbewehrungBerechnet Then ZustandI_Btn_Berechnung.BackColor = Btn_Stuetzbewehrung_As_uebernehmen.BackColor
    End Sub
 
    Private Sub Btn_Stuetzbewehrung_uebernehmen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Stuetzbewehrung_As_uebernehmen.Click
@@ -348,7 +354,7 @@ Partial Public Class MainForm
          Next
 
 
-         If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) Then
+         If IsNumeric(Tbx_Stuetzbewehrung_As1.Text) AndAlso IsNumeric(Tbx_zs1.Text) Then
             As1 = Math.Max(0, CSng(Tbx_Stuetzbewehrung_As1.Text))
          Else
             MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)

@@ -1,5 +1,6 @@
 Imports System.ComponentModel
 Imports System.Reflection
+Imports System.Linq
 
 ''' <summary>
 ''' The calculation as the program runs it: System tab, load grid, connector tab, Biegezug tab,
@@ -188,6 +189,21 @@ Public Class BerechnungTests
                 Dim EI = f.Get_Steifigkeit(p.EffPlattenbreite, p.Plattendicke, p.Plattendicke / 2 - p.VorhZsStuetzbewehrung(100), p.E_t0, 0.7 * p.fctm,
                                            p.VorhStuetzBew(100), z.Moment_Beton, z.Normalkraft_Beton, 1, p.fcd)
                 Assert.InRange(EI / p.BiegeSteifigkeit_t0(100), 0.96, 1.04)
+
+                ' An empty zs is refused with a message by both buttons, and the calculation
+                ' button stays orange; so it does where the slab needs compression reinforcement.
+                Dim zs = Ctl(Of TextBox)(f, "Tbx_zs1"), knopf = Ctl(Of Button)(f, "ZustandI_Btn_Berechnung")
+                zs.Text = ""
+                Ruf(f, "ZustandI_Btn_Berechnung_Click", f, EventArgs.Empty)
+                Ruf(f, "Btn_Stuetzbewehrung_uebernehmen_Click", f, EventArgs.Empty)
+                Assert.Equal(2, TestProgram.Dialogs.Where(Function(d) d.Contains(f.Sprache.EM_NotNumeric)).Count)
+                Assert.Equal(Color.Orange, knopf.BackColor)
+                h.Lastfaelle.Add(New Gleichlast(4, 100, False, Enums.KLED.mittel, 0, 0.7, 0.5, 0.3, "Q3", h.Stuetzweite, h.BalkenAchsAbstand))
+                h.Berechnung()
+                zs.Text = "0"
+                Ruf(f, "ZustandI_Btn_Berechnung_Click", f, EventArgs.Empty)
+                Assert.Contains(f.Sprache.String_Betonquerschnitt_zu_gering, TestProgram.Dialogs.Last)
+                Assert.Equal(Color.Orange, knopf.BackColor)
             End Sub)
     End Sub
 
