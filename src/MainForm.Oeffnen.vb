@@ -221,11 +221,12 @@ Partial Public Class MainForm
                                        ds.Tables("geometry").Rows(0).Item("stuetzweite"), ds.Tables("geometry").Rows(0).Item("achsabstand"))
                             End Select
 
-                            ' An error in any row ends the loop through the empty Catch. Cases
-                            ' added before that row stay in the list.
+                            ' An error in any row ends the loop with the loading-failed message.
+                            ' Cases added before that row stay in the list.
                             Me.HbvTraeger.Lastfaelle.Add(lf)
                         Next
                     Catch
+                        MsgBox(Sprache.EM_LoadingFileFailed)
                     End Try
                 Else 'Neue Version der .hb5-Datei
                     Try
@@ -287,6 +288,7 @@ Partial Public Class MainForm
                             Me.HbvTraeger.Lastfaelle.Add(lf)
                         Next
                     Catch
+                        MsgBox(Sprache.EM_LoadingFileFailed)
                     End Try
                 End If
 

@@ -112,6 +112,26 @@ Public Class ProjectFileTests
     End Sub
 
     <Fact>
+    Public Sub Open_LoadRowThatIsNoNumber_IsReported()
+        Dim file As String = Datei("h_last.hbv")
+        Dim s = TestProgram.Run(Function(f)
+            ZweifeldMitDreiLasten(f)
+            f.SaveFileDlg.FileName = file
+            f.MenuItem_save.PerformClick()
+            Dim ds As New DataSet
+            ds.ReadXml(file)
+            ds.Tables("loadingcase").Rows(2)("betrag") = "x"
+            ds.WriteXml(file)
+            f.OpenFileDlg.FileName = file
+            f.MenuItem_open.PerformClick()
+            Return New Object() {TestProgram.Dialogs.Last, f.Sprache.EM_LoadingFileFailed, f.HbvTraeger.Lastfaelle.Count}
+        End Function)
+
+        Assert.Contains(CStr(s(1)), CStr(s(0)))
+        Assert.Equal(2, s(2))
+    End Sub
+
+    <Fact>
     Public Sub DeleteRow_RemovesTheLoadButNeverTheSelfWeight()
         Dim s = TestProgram.Run(Function(f)
             ZweifeldMitDreiLasten(f)
