@@ -243,7 +243,7 @@ Partial Public Class MainForm
 
       ' The comparisons below throw on empty or non-numeric text.
       If Not IsNumeric(Tbx_zs1.Text) Then
-         MsgBox(Sprache.EM_NotNumeric, 64)
+         MsgBox(Sprache.EM_NotNumeric, MsgBoxStyle.Information)
          Exit Sub
       End If
       'Fehlermeldung wenn Zustand I sein soll aber sine negative Risshöhe eingegeben wird
